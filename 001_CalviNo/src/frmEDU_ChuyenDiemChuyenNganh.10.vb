@@ -1,0 +1,34 @@
+Partial Public Class frmEDU_ChuyenDiemChuyenNganh
+    Inherits System.Windows.Forms.Form
+
+    Private Sub cmdChuyenDiem_Click(sender As System.Object, e As System.EventArgs) Handles cmdChuyenDiem.Click
+        Try
+            ' Nothing moves unless the grid has rows and ID_dt is nonzero.
+            If grvHocPhanThi.RowCount = 0 Or ID_dt = 0 Then Exit Sub
+            ' Only rows visible under the grid's current filter are moved, even if hidden rows are
+            ' ticked.
+            Dim dv As DataView = GetFilteredDataView(grcHocPhanThi)
+
+            Dim db As New ESS.Bussines.DanhMuc_Bussines
+            Dim strID_diem As String
+            For i As Integer = 0 To dv.Count - 1
+                If dv.Item(i)("Chon") Then
+                    ' A failed update is swallowed so the remaining records still move.
+                    Try
+                        strID_diem = "UPDATE MARK_DIEM_TC SET ID_dt=" & ID_dt & " WHERE ID_diem=" & dv.Item(i)("ID_diem")
+                        db.Execute(strID_diem)
+                    Catch ex As Exception
+                    End Try
+                End If
+            Next
+
+            ' This appears even when single updates failed.
+            Thongbao("Chuyển dữ liệu điểm thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+
+        Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        End Try
+
+    End Sub
+
+End Class

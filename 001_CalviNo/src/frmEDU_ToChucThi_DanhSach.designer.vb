@@ -1,0 +1,56 @@
+Partial Class frmEDU_ToChucThi_DanhSach
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmbHoc_ky As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblLan_cap As System.Windows.Forms.Label
+    Friend WithEvents grcMonThi As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvMonThi As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colKy_hieu As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colTen_mon As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDot_thi As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colNgay_thi As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colLan_thi As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colID_thi As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colID_mon As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents grcPhongThi As DevExpress.XtraGrid.GridControl
+    Friend WithEvents grvPhongThi As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colTen_phong1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colSo_sv As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCa_thi As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colNhom_tiet As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colGio_thi As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colID_thi1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colID_phong_thi As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colID_phong As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colID_he As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colID_khoa As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colTen_he As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colGioi_tinh As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colCa_thi1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colTen_phong_main As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btnChon_phongthi As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents PopupMenu1 As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents cmdExport_All As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents process_bar As System.Windows.Forms.ProgressBar
+    Friend WithEvents grdDanhSach As System.Windows.Forms.DataGridView
+    Friend WithEvents optKy_Phu As System.Windows.Forms.CheckBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents cmbID_he As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbKy_dang_ky As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cmdPrint_DSThi1_TL As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdPrint_All_DSThi1_TL As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdPrint_DSDT_CND As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdPrint_DSDT_CND_All As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdPrint_DSPT_CND As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdPrint_DSPT_CND_All As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdLock As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdUnLock As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents colLocked As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents cmdPrint_DSDT_TN As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdPrint_DSDT_TN_All As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdPrint_DSDT_TA As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents cmdPrint_DSDT_TA_All As DevExpress.XtraBars.BarButtonItem
+End Class

@@ -1,0 +1,148 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class BangDiem_Tot_Nghiep_Full_Left
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+    'XtraReport overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Report Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Report Designer
+    'It can be modified using the Report Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim XrSummary1 As DevExpress.XtraReports.UI.XRSummary = New DevExpress.XtraReports.UI.XRSummary()
+        Me.Detail = New DevExpress.XtraReports.UI.DetailBand()
+        Me.XrTable2 = New DevExpress.XtraReports.UI.XRTable()
+        Me.XrTableRow2 = New DevExpress.XtraReports.UI.XRTableRow()
+        Me.So_thu_tu = New DevExpress.XtraReports.UI.XRTableCell()
+        Me.Ten_mon = New DevExpress.XtraReports.UI.XRTableCell()
+        Me.So_hoc_trinh = New DevExpress.XtraReports.UI.XRTableCell()
+        Me.Diem10 = New DevExpress.XtraReports.UI.XRTableCell()
+        Me.DiemChu = New DevExpress.XtraReports.UI.XRTableCell()
+        Me.Diem4 = New DevExpress.XtraReports.UI.XRTableCell()
+        Me.TopMargin = New DevExpress.XtraReports.UI.TopMarginBand()
+        Me.BottomMargin = New DevExpress.XtraReports.UI.BottomMarginBand()
+        CType(Me.XrTable2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).BeginInit()
+        '
+        'Detail
+        '
+        Me.Detail.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrTable2})
+        Me.Detail.HeightF = 20.0!
+        Me.Detail.Name = "Detail"
+        Me.Detail.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 0, 0, 0, 100.0!)
+        Me.Detail.TextAlignment = DevExpress.XtraPrinting.TextAlignment.TopLeft
+        '
+        'XrTable2
+        '
+        Me.XrTable2.Borders = CType(((DevExpress.XtraPrinting.BorderSide.Left Or DevExpress.XtraPrinting.BorderSide.Right) _
+                    Or DevExpress.XtraPrinting.BorderSide.Bottom), DevExpress.XtraPrinting.BorderSide)
+        Me.XrTable2.Font = New System.Drawing.Font("Times New Roman", 9.0!)
+        Me.XrTable2.LocationFloat = New DevExpress.Utils.PointFloat(0.0!, 0.0!)
+        Me.XrTable2.Name = "XrTable2"
+        Me.XrTable2.Rows.AddRange(New DevExpress.XtraReports.UI.XRTableRow() {Me.XrTableRow2})
+        Me.XrTable2.SizeF = New System.Drawing.SizeF(390.0!, 20.0!)
+        Me.XrTable2.StylePriority.UseBorders = False
+        Me.XrTable2.StylePriority.UseFont = False
+        Me.XrTable2.StylePriority.UseTextAlignment = False
+        Me.XrTable2.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
+        '
+        'XrTableRow2
+        '
+        Me.XrTableRow2.Cells.AddRange(New DevExpress.XtraReports.UI.XRTableCell() {Me.So_thu_tu, Me.Ten_mon, Me.So_hoc_trinh, Me.Diem10, Me.DiemChu, Me.Diem4})
+        Me.XrTableRow2.Name = "XrTableRow2"
+        Me.XrTableRow2.Weight = 1.0R
+        '
+        'So_thu_tu
+        '
+        Me.So_thu_tu.Name = "So_thu_tu"
+        XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        Me.So_thu_tu.Summary = XrSummary1
+        Me.So_thu_tu.Weight = 0.26519671978876047R
+        '
+        'Ten_mon
+        '
+        Me.Ten_mon.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Ten_mon.Name = "Ten_mon"
+        Me.Ten_mon.Padding = New DevExpress.XtraPrinting.PaddingInfo(5, 0, 0, 0, 100.0!)
+        Me.Ten_mon.StylePriority.UseFont = False
+        Me.Ten_mon.StylePriority.UsePadding = False
+        Me.Ten_mon.StylePriority.UseTextAlignment = False
+        Me.Ten_mon.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleLeft
+        Me.Ten_mon.Weight = 2.245934122658281R
+        '
+        'So_hoc_trinh
+        '
+        Me.So_hoc_trinh.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.So_hoc_trinh.Name = "So_hoc_trinh"
+        Me.So_hoc_trinh.StylePriority.UseFont = False
+        Me.So_hoc_trinh.Weight = 0.2934629044639096R
+        '
+        'Diem10
+        '
+        Me.Diem10.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Diem10.Name = "Diem10"
+        Me.Diem10.StylePriority.UseFont = False
+        Me.Diem10.Weight = 0.2551827587710976R
+        '
+        'DiemChu
+        '
+        Me.DiemChu.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DiemChu.Multiline = True
+        Me.DiemChu.Name = "DiemChu"
+        Me.DiemChu.StylePriority.UseFont = False
+        Me.DiemChu.Weight = 0.29686490880247929R
+        '
+        'Diem4
+        '
+        Me.Diem4.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Diem4.Multiline = True
+        Me.Diem4.Name = "Diem4"
+        Me.Diem4.StylePriority.UseFont = False
+        Me.Diem4.Weight = 0.26139975607236412R
+        '
+        'TopMargin
+        '
+        Me.TopMargin.HeightF = 0.0!
+        Me.TopMargin.Name = "TopMargin"
+        Me.TopMargin.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 0, 0, 0, 100.0!)
+        Me.TopMargin.TextAlignment = DevExpress.XtraPrinting.TextAlignment.TopLeft
+        '
+        'BottomMargin
+        '
+        Me.BottomMargin.HeightF = 0.0!
+        Me.BottomMargin.Name = "BottomMargin"
+        Me.BottomMargin.Padding = New DevExpress.XtraPrinting.PaddingInfo(0, 0, 0, 0, 100.0!)
+        Me.BottomMargin.TextAlignment = DevExpress.XtraPrinting.TextAlignment.TopLeft
+        '
+        'BangDiem_Tot_Nghiep_Full_Left
+        '
+        Me.Bands.AddRange(New DevExpress.XtraReports.UI.Band() {Me.Detail, Me.TopMargin, Me.BottomMargin})
+        Me.Margins = New System.Drawing.Printing.Margins(0, 0, 0, 0)
+        Me.Version = "10.1"
+        CType(Me.XrTable2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me, System.ComponentModel.ISupportInitialize).EndInit()
+
+    End Sub
+    Friend WithEvents Detail As DevExpress.XtraReports.UI.DetailBand
+    Friend WithEvents TopMargin As DevExpress.XtraReports.UI.TopMarginBand
+    Friend WithEvents BottomMargin As DevExpress.XtraReports.UI.BottomMarginBand
+    Friend WithEvents XrTable2 As DevExpress.XtraReports.UI.XRTable
+    Friend WithEvents XrTableRow2 As DevExpress.XtraReports.UI.XRTableRow
+    Friend WithEvents So_thu_tu As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents Ten_mon As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents So_hoc_trinh As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents DiemChu As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents Diem4 As DevExpress.XtraReports.UI.XRTableCell
+    Friend WithEvents Diem10 As DevExpress.XtraReports.UI.XRTableCell
+End Class
