@@ -1,0 +1,130 @@
+Imports ESSConnect
+
+Namespace ESS.Bussines
+    ''' <summary>
+    ''' Area E's part of the marks class: the whole-course transcript of a graduate and the summary
+    ''' of the certificate subjects, over the marks tables (MARK_Diem_TC, MARK_DiemThi_TC).
+    ''' </summary>
+    Partial Public Class Diem_Bussines
+        ''' <summary>The programme(s) (comma list) and the students the graduation calls work on.</summary>
+        Private mTN_ID_dt As String = "0"
+        Private mTN_dtSV As DataTable
+
+#Region "Khoi tao"
+        ''' <summary>Second-major review: level, unit, department, term, classes, programme, students.</summary>
+        Public Sub New(ByVal ID_he As Integer, ByVal ID_dv As String, ByVal ID_Bomon As Integer, ByVal Hoc_ky As Integer,
+                       ByVal Nam_hoc As String, ByVal dsID_lop As String, ByVal ID_dt As String, ByVal dtSV As DataTable)
+            mTN_ID_dt = ID_dt
+            mTN_dtSV = dtSV
+        End Sub
+
+        ''' <summary>Exempt subjects: unit, department, term, classes, programme, students.</summary>
+        Public Sub New(ByVal ID_dv As String, ByVal ID_Bomon As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String,
+                       ByVal dsID_lop As String, ByVal ID_dt As String, ByVal dtSV As DataTable)
+            mTN_ID_dt = ID_dt
+            mTN_dtSV = dtSV
+        End Sub
+
+        ''' <summary>Master's transcripts: level, unit, student, programme, term.</summary>
+        Public Sub New(ByVal ID_he As Integer, ByVal ID_dv As String, ByVal ID_sv As Integer, ByVal ID_dt As String,
+                       ByVal Hoc_ky As Integer, ByVal Nam_hoc As String)
+            mTN_ID_dt = ID_dt
+        End Sub
+#End Region
+
+#Region "Bang diem toan khoa"
+        ''' <summary>
+        ''' One row per subject of the programme the student has a mark in, with the best attempt:
+        ''' So_thu_tu, Hoc_ky (term of the programme), Ky_hieu, Ten_mon, So_hoc_trinh, TBCMH, Diem4, Diem_chu.
+        ''' </summary>
+        Public Function BangDiemSinhVienToanKhoa_TotNghiep(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String,
+                                                           ByVal Loai As Object) As DataTable
+            Dim dt As DataTable = Connect.Query("SELECT 0 AS So_thu_tu, ct.Ky_thu AS Hoc_ky, mh.ID_mon, mh.Ky_hieu, mh.Ten_mon, mh.Ten_tieng_anh," &
+                " ct.So_hoc_trinh, MAX(t.TBCMH) AS TBCMH, MIN(t.Diem_chu) AS Diem_chu" &
+                " FROM PLAN_ChuongTrinhDaoTaoChiTiet ct INNER JOIN MARK_MonHoc mh ON ct.ID_mon = mh.ID_mon" &
+                " INNER JOIN MARK_Diem_TC d ON d.ID_mon = ct.ID_mon AND d.ID_sv = ?" &
+                " INNER JOIN MARK_DiemThi_TC t ON t.ID_diem = d.ID_diem" &
+                " WHERE FIND_IN_SET(ct.ID_dt, ?) AND (? = 0 OR ct.Ky_thu = ?)" &
+                " GROUP BY ct.Ky_thu, mh.ID_mon, mh.Ky_hieu, mh.Ten_mon, mh.Ten_tieng_anh, ct.So_hoc_trinh" &
+                " ORDER BY ct.Ky_thu, mh.Ky_hieu", ID_sv, mTN_ID_dt.Replace(" ", ""), Hoc_ky, Hoc_ky)
+            dt.Columns.Add("Diem4", GetType(Double))
+            For i As Integer = 0 To dt.Rows.Count - 1
+                dt.Rows(i)("So_thu_tu") = i + 1
+                If Not IsDBNull(dt.Rows(i)("TBCMH")) Then dt.Rows(i)("Diem4") = Diem_He4(CDbl(dt.Rows(i)("TBCMH")))
+            Next
+            Return dt
+        End Function
+
+        ''' <summary>The master's transcript: the same rows as the undergraduate one.</summary>
+        Public Function BangDiemSinhVienToanKhoa_TotNghiep_SDH(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String,
+                                                               ByVal Loai As Object) As DataTable
+            Return BangDiemSinhVienToanKhoa_TotNghiep(ID_sv, Hoc_ky, Nam_hoc, Loai)
+        End Function
+
+        Private Function Diem_He4(ByVal TBCMH As Double) As Double
+            If TBCMH >= 8.5 Then Return 4
+            If TBCMH >= 8 Then Return 3.5
+            If TBCMH >= 7 Then Return 3
+            If TBCMH >= 6.5 Then Return 2.5
+            If TBCMH >= 5.5 Then Return 2
+            If TBCMH >= 5 Then Return 1.5
+            If TBCMH >= 4 Then Return 1
+            Return 0
+        End Function
+#End Region
+
+#Region "Chung chi"
+        ''' <summary>
+        ''' For each student given to the constructor: the average TBCHT over the certificate's
+        ''' subjects (weighted by credits, exempt subjects left out), its classification, and Ly_do:
+        ''' "" when every subject reaches TBCMH_min, "M" when every subject is exempt, else the
+        ''' subjects below it.
+        ''' </summary>
+        Public Function TongHopDiemMonChungChi(ByVal ID_dt As Integer, ByVal ID_chung_chi As Integer, ByVal TBCMH_min As Double,
+                                               ByVal TBCHT_min As Double) As DataTable
+            Dim dtMon As DataTable = Connect.Query("SELECT m.ID_mon, mh.Ky_hieu, IFNULL(ct.So_hoc_trinh, 1) AS So_hoc_trinh" &
+                " FROM MARK_LoaiChungChiDanhSachMon_TC m INNER JOIN MARK_MonHoc mh ON m.ID_mon = mh.ID_mon" &
+                " LEFT JOIN PLAN_ChuongTrinhDaoTaoChiTiet ct ON ct.ID_dt = m.ID_dt AND ct.ID_mon = m.ID_mon" &
+                " WHERE m.ID_chung_chi = ? AND m.ID_dt = ?", ID_chung_chi, ID_dt)
+            Dim dt As DataTable = ThemCotChon(mTN_dtSV.Copy)
+            dt.Columns.Add("ID_chung_chi", GetType(Integer))
+            dt.Columns.Add("TBCHT", GetType(Double))
+            dt.Columns.Add("ID_xep_loai", GetType(Integer))
+            dt.Columns.Add("Xep_hang", GetType(String))
+            dt.Columns.Add("Ly_do", GetType(String))
+            Dim dsID_sv As String = String.Join(",", dt.Rows.Cast(Of DataRow).Select(Function(r) r("ID_sv").ToString))
+            Dim dtDiem As DataTable = Connect.Query("SELECT d.ID_sv, d.ID_mon, MAX(t.TBCMH) AS TBCMH FROM MARK_Diem_TC d" &
+                " INNER JOIN MARK_DiemThi_TC t ON t.ID_diem = d.ID_diem WHERE FIND_IN_SET(d.ID_sv, ?) GROUP BY d.ID_sv, d.ID_mon", dsID_sv)
+            Dim dtMien As DataTable = Connect.Query("SELECT ID_sv, ID_mon FROM MARK_HocPhanMien WHERE ID_dt = ? AND Mien = 1 AND FIND_IN_SET(ID_sv, ?)",
+                ID_dt, dsID_sv)
+            For Each r As DataRow In dt.Rows
+                Dim Tong_diem As Double = 0, Tong_tc As Double = 0, So_mien As Integer = 0
+                Dim No_mon As New List(Of String)
+                For Each m As DataRow In dtMon.Rows
+                    If dtMien.Select("ID_sv=" & r("ID_sv") & " AND ID_mon=" & m("ID_mon")).Length > 0 Then
+                        So_mien += 1
+                        Continue For
+                    End If
+                    Dim d() As DataRow = dtDiem.Select("ID_sv=" & r("ID_sv") & " AND ID_mon=" & m("ID_mon"))
+                    Dim TBCMH As Double = If(d.Length > 0 AndAlso Not IsDBNull(d(0)("TBCMH")), CDbl(d(0)("TBCMH")), 0)
+                    If TBCMH < TBCMH_min Then No_mon.Add(m("Ky_hieu").ToString)
+                    Tong_diem += TBCMH * CDbl(m("So_hoc_trinh"))
+                    Tong_tc += CDbl(m("So_hoc_trinh"))
+                Next
+                r("ID_chung_chi") = ID_chung_chi
+                r("TBCHT") = If(Tong_tc > 0, Math.Round(Tong_diem / Tong_tc, 2), 0)
+                r("ID_xep_loai") = XepLoai(CDbl(r("TBCHT")))
+                r("Xep_hang") = TenXepLoai(CInt(r("ID_xep_loai")))
+                If dtMon.Rows.Count > 0 AndAlso So_mien = dtMon.Rows.Count Then
+                    r("Ly_do") = "M"
+                ElseIf No_mon.Count > 0 Then
+                    r("Ly_do") = "Chưa đạt: " & String.Join(", ", No_mon)
+                Else
+                    r("Ly_do") = ""
+                End If
+            Next
+            Return dt
+        End Function
+#End Region
+    End Class
+End Namespace
