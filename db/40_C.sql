@@ -124,3 +124,8 @@ CREATE TABLE tinchi.udeKetQua (
   KetQua INT NOT NULL DEFAULT 0,
   KetQuaHD INT NOT NULL DEFAULT 0
 );
+
+-- Subject flags of a curriculum and the subject group, read by the transcripts and the subject list.
+ALTER TABLE PLAN_ChuongTrinhDaoTaoChiTiet ADD COLUMN IF NOT EXISTS Khong_xet_diem TINYINT(1) NOT NULL DEFAULT 0;
+ALTER TABLE PLAN_ChuongTrinhDaoTaoChiTiet ADD COLUMN IF NOT EXISTS Khong_tinh_TBCHT TINYINT(1) NOT NULL DEFAULT 0;
+ALTER TABLE MARK_MonHoc ADD COLUMN IF NOT EXISTS ID_nhom_hp INT NOT NULL DEFAULT 0;
