@@ -3,7 +3,7 @@ Imports DevExpress.XtraGrid.Views.Grid
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraGrid
 Imports DevExpress.XtraSpellChecker
-Imports TELVILIO.Bussines
+Imports ESS.Bussines
 Imports DevExpress.XtraPrinting
 
 Public Class frmEDU_DanhSachHocPhanMienChungChi
@@ -11,13 +11,13 @@ Public Class frmEDU_DanhSachHocPhanMienChungChi
     Dim dsID_lop_ChuaTN As String = "0"
     Dim mdtDanhSachSinhVien_TN As New DataTable
     Dim mdtDanhSachSinhVien_ChuaTN As New DataTable
-    Dim clsDSXetTN As DanhSachXetTotNghiep_Bussines
+    Dim clsDSXetTN As New DanhSachXetTotNghiep_Bussines
     Dim mID_dt As String = "0", flag As Boolean = False
     Dim clsDM As New DanhMuc_Bussines
     Dim Loader As Boolean = False
     Private Sub frmEDU_DanhSachHocPhanMien_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         FillComboBox()
-        trvLop1.HienThi_TELVILIOTreeView(-1)
+        trvLop1.HienThi_ESSTreeView(-1)
         GetReportHeader()
         flag = True
         grvDanhSach.OptionsView.ColumnAutoWidth = True
@@ -95,12 +95,12 @@ Public Class frmEDU_DanhSachHocPhanMienChungChi
 
                 Dim clsTieuDe As New BaoCaoTieuDe_Bussines(gobjUser.ID_dv, gobjUser.UserID)
                 For i = 0 To dtInBangDiem.Rows.Count - 1
-                    dtInBangDiem.Rows(i).Item("Tieu_de_ten_bo") = clsTieuDe.get_TELVILIOBaoCaoTieuDe(0).Tieu_de_ten_bo
-                    dtInBangDiem.Rows(i).Item("Tieu_de_Ten_truong") = clsTieuDe.get_TELVILIOBaoCaoTieuDe(0).Tieu_de_Ten_truong
-                    dtInBangDiem.Rows(i).Item("Tieu_de_chuc_danh3") = clsTieuDe.get_TELVILIOBaoCaoTieuDe(0).Tieu_de_chuc_danh3
-                    dtInBangDiem.Rows(i).Item("Tieu_de_chuc_danh4") = clsTieuDe.get_TELVILIOBaoCaoTieuDe(0).Tieu_de_chuc_danh4
-                    dtInBangDiem.Rows(i).Item("Tieu_de_nguoi_ky3") = clsTieuDe.get_TELVILIOBaoCaoTieuDe(0).Tieu_de_nguoi_ky3
-                    dtInBangDiem.Rows(i).Item("Tieu_de_nguoi_ky4") = clsTieuDe.get_TELVILIOBaoCaoTieuDe(0).Tieu_de_nguoi_ky4
+                    dtInBangDiem.Rows(i).Item("Tieu_de_ten_bo") = clsTieuDe.get_ESSBaoCaoTieuDe(0).Tieu_de_ten_bo
+                    dtInBangDiem.Rows(i).Item("Tieu_de_Ten_truong") = clsTieuDe.get_ESSBaoCaoTieuDe(0).Tieu_de_Ten_truong
+                    dtInBangDiem.Rows(i).Item("Tieu_de_chuc_danh3") = clsTieuDe.get_ESSBaoCaoTieuDe(0).Tieu_de_chuc_danh3
+                    dtInBangDiem.Rows(i).Item("Tieu_de_chuc_danh4") = clsTieuDe.get_ESSBaoCaoTieuDe(0).Tieu_de_chuc_danh4
+                    dtInBangDiem.Rows(i).Item("Tieu_de_nguoi_ky3") = clsTieuDe.get_ESSBaoCaoTieuDe(0).Tieu_de_nguoi_ky3
+                    dtInBangDiem.Rows(i).Item("Tieu_de_nguoi_ky4") = clsTieuDe.get_ESSBaoCaoTieuDe(0).Tieu_de_nguoi_ky4
                     dtInBangDiem.Rows(i).Item("Ma_sv") = grvDanhSach.GetFocusedDataRow.Item("Ma_sv").ToString
                     dtInBangDiem.Rows(i).Item("Ho_ten") = grvDanhSach.GetFocusedDataRow.Item("Ho_ten").ToString
                     dtInBangDiem.Rows(i).Item("Ngay_sinh") = grvDanhSach.GetFocusedDataRow.Item("Ngay_sinh").ToString.Trim
@@ -207,7 +207,7 @@ Public Class frmEDU_DanhSachHocPhanMienChungChi
         End Try
     End Sub
 
-    Private Sub cmdLock_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdLock_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLock.Click
         Try
             Dim dv As DataView = grvDanhSach.DataSource
             Dim flag = False
@@ -229,7 +229,7 @@ Public Class frmEDU_DanhSachHocPhanMienChungChi
         End Try
 
     End Sub
-    Private Sub cmdUnLock_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdUnLock_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdUnLock.Click
         Try
             Dim dv As DataView = grvDanhSach.DataSource
             Dim flag = False

@@ -18,6 +18,9 @@ Public Class frmEDU_VanBangChungChi
         trvLop1.HienThi_ESSTreeView(-1)
         ' Access rights decide whether Thống kê, Thêm and Xóa are usable.
         Call SetQuyenTruyCap(Nothing, cmdTongHop, cmdAdd, cmdRemove)
+        ' The print menu opens on the granted list, the export menu on the list under review.
+        grcDanhSachChon.ContextMenuStrip = PopupMenu1
+        grcDanhSach.ContextMenuStrip = PopupMenu2
     End Sub
     Private Sub frmEDU_VanBangChungChi_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 

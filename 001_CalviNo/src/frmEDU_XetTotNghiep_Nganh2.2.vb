@@ -123,7 +123,7 @@ Partial Public Class frmEDU_XetTotNghiep_Nganh2
         End Try
     End Sub
 
-    Private Sub btnInBang_TN_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub btnInBang_TN_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnInBang_TN.ItemClick
         ' This checks the grid selection, not the Chon column; the filter below is what limits
         ' printing to checked students.
         If grvTotNghiep.GetSelectedRows.Length = 0 Then Exit Sub
@@ -177,7 +177,7 @@ Partial Public Class frmEDU_XetTotNghiep_Nganh2
         PrintXtraReport(bcDSTotNghiep_BanSao)
     End Sub
 
-    Private Sub btnLap_so_vb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLap_so_vb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLap_so_vb.Click
         Try
             ' Both the length and the start number must be non-empty and numeric; the prefix box
             ' may be empty.
@@ -259,7 +259,7 @@ Partial Public Class frmEDU_XetTotNghiep_Nganh2
         End Try
     End Sub
 
-    Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
         Try
             Dim dtvDS_SV As DataView = grvTotNghiep.DataSource
             For Each row As DataRowView In dtvDS_SV

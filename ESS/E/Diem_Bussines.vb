@@ -18,6 +18,14 @@ Namespace ESS.Bussines
             mTN_dtSV = dtSV
         End Sub
 
+        ''' <summary>Certificates and scholarships: unit, two numbers and a text left to the caller, classes,
+        ''' programme, students, and a last text.</summary>
+        Public Sub New(ByVal ID_dv As String, ByVal So1 As Integer, ByVal So2 As Integer, ByVal Chuoi1 As String,
+                       ByVal dsID_lop As String, ByVal ID_dt As Integer, ByVal dtSV As DataTable, ByVal Chuoi2 As String)
+            mTN_ID_dt = ID_dt.ToString
+            mTN_dtSV = dtSV
+        End Sub
+
         ''' <summary>Exempt subjects: unit, department, term, classes, programme, students.</summary>
         Public Sub New(ByVal ID_dv As String, ByVal ID_Bomon As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String,
                        ByVal dsID_lop As String, ByVal ID_dt As String, ByVal dtSV As DataTable)
@@ -40,17 +48,20 @@ Namespace ESS.Bussines
         Public Function BangDiemSinhVienToanKhoa_TotNghiep(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String,
                                                            ByVal Loai As Object) As DataTable
             Dim dt As DataTable = Connect.Query("SELECT 0 AS So_thu_tu, ct.Ky_thu AS Hoc_ky, mh.ID_mon, mh.Ky_hieu, mh.Ten_mon, mh.Ten_tieng_anh," &
-                " ct.So_hoc_trinh, MAX(t.TBCMH) AS TBCMH, MIN(t.Diem_chu) AS Diem_chu" &
+                " ct.So_hoc_trinh, MAX(t.TBCMH) AS TBCMH" &
                 " FROM PLAN_ChuongTrinhDaoTaoChiTiet ct INNER JOIN MARK_MonHoc mh ON ct.ID_mon = mh.ID_mon" &
                 " INNER JOIN MARK_Diem_TC d ON d.ID_mon = ct.ID_mon AND d.ID_sv = ?" &
                 " INNER JOIN MARK_DiemThi_TC t ON t.ID_diem = d.ID_diem" &
                 " WHERE FIND_IN_SET(ct.ID_dt, ?) AND (? = 0 OR ct.Ky_thu = ?)" &
                 " GROUP BY ct.Ky_thu, mh.ID_mon, mh.Ky_hieu, mh.Ten_mon, mh.Ten_tieng_anh, ct.So_hoc_trinh" &
                 " ORDER BY ct.Ky_thu, mh.Ky_hieu", ID_sv, mTN_ID_dt.Replace(" ", ""), Hoc_ky, Hoc_ky)
+            dt.Columns.Add("Diem_chu", GetType(String))
             dt.Columns.Add("Diem4", GetType(Double))
             For i As Integer = 0 To dt.Rows.Count - 1
                 dt.Rows(i)("So_thu_tu") = i + 1
-                If Not IsDBNull(dt.Rows(i)("TBCMH")) Then dt.Rows(i)("Diem4") = Diem_He4(CDbl(dt.Rows(i)("TBCMH")))
+                If IsDBNull(dt.Rows(i)("TBCMH")) Then Continue For
+                dt.Rows(i)("Diem_chu") = QuyDoiDiemChu(CDbl(dt.Rows(i)("TBCMH")))
+                dt.Rows(i)("Diem4") = QuyDoiDiemSo(dt.Rows(i)("Diem_chu").ToString)
             Next
             Return dt
         End Function
@@ -61,16 +72,6 @@ Namespace ESS.Bussines
             Return BangDiemSinhVienToanKhoa_TotNghiep(ID_sv, Hoc_ky, Nam_hoc, Loai)
         End Function
 
-        Private Function Diem_He4(ByVal TBCMH As Double) As Double
-            If TBCMH >= 8.5 Then Return 4
-            If TBCMH >= 8 Then Return 3.5
-            If TBCMH >= 7 Then Return 3
-            If TBCMH >= 6.5 Then Return 2.5
-            If TBCMH >= 5.5 Then Return 2
-            If TBCMH >= 5 Then Return 1.5
-            If TBCMH >= 4 Then Return 1
-            Return 0
-        End Function
 #End Region
 
 #Region "Chung chi"
