@@ -1,0 +1,47 @@
+Imports ESSConnect
+
+Namespace E
+    ''' <summary>Rows the graduation tests add: a programme with one class, students, subjects and marks.</summary>
+    Friend Class DuLieuE
+        Public ReadOnly ID_he, ID_khoa, ID_chuyen_nganh, ID_dt, ID_lop As Integer
+        Public ReadOnly Ma As String = "E" & New Random().Next(100000, 999999)
+
+        Public Sub New()
+            CalviNo.Start.KhoiTao()
+            CalviNo.mdlMsg.TuDongTraLoi = MsgBoxResult.Yes
+            ID_he = Connect.Insert("INSERT INTO STU_He (Ma_he, Ten_he) VALUES (?, ?)", Ma, "Hệ " & Ma)
+            ID_khoa = Connect.Insert("INSERT INTO STU_Khoa (Ma_khoa, Ten_khoa) VALUES (?, ?)", Ma, "Khoa " & Ma)
+            Dim ID_nganh As Integer = Connect.Insert("INSERT INTO STU_Nganh (Ma_nganh, Ten_nganh, ID_khoa) VALUES (?, ?, ?)", Ma, "Ngành " & Ma, ID_khoa)
+            ID_chuyen_nganh = Connect.Insert("INSERT INTO STU_ChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES (?, ?, ?)", Ma, "CN " & Ma, ID_nganh)
+            ID_dt = Connect.Insert("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, So_ky_hoc) VALUES (?, ?, 60, ?, 8)", ID_he, ID_khoa, ID_chuyen_nganh)
+            ID_lop = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa, ID_chuyen_nganh, ID_dt) VALUES (?, ?, ?, 60, '2020-2024', ?, ?)",
+                                    "Lớp " & Ma, ID_he, ID_khoa, ID_chuyen_nganh, ID_dt)
+        End Sub
+
+        Public Function SinhVien(ByVal Ten As String) As Integer
+            Dim id As Integer = Connect.Insert("INSERT INTO STU_HoSoSinhVien (Ma_sv, Ho_ten, Ho_dem, Ten, Ngay_sinh, Noi_sinh) VALUES (?, ?, 'Nguyễn', ?, '2002-03-05', 'Hà Nội')",
+                                               Ma & Ten, "Nguyễn " & Ten, Ten)
+            Connect.ExecuteSql("INSERT INTO STU_DanhSach (ID_sv, ID_lop) VALUES (?, ?)", id, ID_lop)
+            Return id
+        End Function
+
+        Public Function Mon(ByVal Ky_hieu As String, ByVal So_tc As Integer) As Integer
+            Dim id As Integer = Connect.Insert("INSERT INTO MARK_MonHoc (Ky_hieu, Ten_mon, Ten_viet_tat) VALUES (?, ?, ?)", Ma & Ky_hieu, "Môn " & Ky_hieu, Ky_hieu)
+            Connect.ExecuteSql("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (?, ?, 1, ?)", ID_dt, id, So_tc)
+            Return id
+        End Function
+
+        ''' <summary>A subject mark with one exam attempt per mark given.</summary>
+        Public Sub Diem(ByVal ID_sv As Integer, ByVal ID_mon As Integer, ByVal ParamArray TBCMH() As Double)
+            Dim id As Integer = Connect.Insert("INSERT INTO MARK_Diem_TC (ID_sv, ID_mon, ID_dt, Hoc_ky, Nam_hoc) VALUES (?, ?, ?, 1, '2022-2023')", ID_sv, ID_mon, ID_dt)
+            For i As Integer = 0 To TBCMH.Length - 1
+                Connect.ExecuteSql("INSERT INTO MARK_DiemThi_TC (ID_diem, Lan_thi, TBCMH) VALUES (?, ?, ?)", id, i + 1, TBCMH(i))
+            Next
+        End Sub
+
+        Public Sub TotNghiep(ByVal ID_sv As Integer, ByVal Nam_hoc As String, ByVal ID_xep_hang As Integer)
+            Connect.ExecuteSql("INSERT INTO MARK_DanhSachTotNghiep (ID_sv, ID_dt, Lan_thu, Nam_hoc, TBCHT, ID_xep_hang, XEP_hang) VALUES (?, ?, 1, ?, 7.5, ?, 'Khá')",
+                               ID_sv, ID_dt, Nam_hoc, ID_xep_hang)
+        End Sub
+    End Class
+End Namespace
