@@ -1,4 +1,4 @@
-Imports TELVILIOBussines.clsDiem
+Imports ESS.Bussines.Diem_Bussines
 Imports TELVILIOUtility.mdlCommon
 Imports TELVILIOUtility.mdlMsg
 Imports TorvoLor

@@ -111,7 +111,7 @@ Partial Class frmEDU_BangDiemChiTietSinhVien
         Me.cmdPrint_BD_Ky_TL.Id = 8
         Me.cmdPrint_BD_Ky_TL.ImageIndex = 16
         Me.cmdPrint_BD_Ky_TL.Name = "cmdPrint_BD_Ky_TL"
-        Me.cmdPrint_BD_Ky_TL.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
+        Me.cmdPrint_BD_Ky_TL.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
         'cmdPrint_BGDT
         Me.cmdPrint_BGDT.Caption = "BẢNG GHI CÁC ĐẦU ĐIỂM - TẤT CẢ"
         Me.cmdPrint_BGDT.Id = 6

@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports TELVILIO.Bussines
+Imports ESS.Bussines
 Imports DevExpress.XtraReports.UI
 
 Partial Public Class frmEDU_XetLenLop_New
