@@ -252,21 +252,40 @@ Namespace C1.Win.C1FlexGrid
             MyBase.OnCellFormatting(e)
         End Sub
 
-        ''' <summary>Merging: a cell equal to its neighbour in a merged row (or column) is painted as one with it.</summary>
+        ''' <summary>Merging: neighbours with equal text in a merged row (or column) are painted as one cell, the text over them all.</summary>
         Protected Overrides Sub OnCellPainting(ByVal e As DataGridViewCellPaintingEventArgs)
             MyBase.OnCellPainting(e)
             If e.Handled OrElse AllowMerging = AllowMergingEnum.None OrElse e.ColumnIndex < 0 Then Exit Sub
-            Dim r As Integer = e.RowIndex + 1
-            Dim trai As Boolean = e.ColumnIndex > 0 AndAlso RowMerging.Contains(r) AndAlso Giong(r, e.ColumnIndex - 1, r, e.ColumnIndex)
-            Dim phai As Boolean = e.ColumnIndex < Columns.Count - 1 AndAlso RowMerging.Contains(r) AndAlso Giong(r, e.ColumnIndex + 1, r, e.ColumnIndex)
-            Dim tren As Boolean = r > 1 AndAlso Cot(e.ColumnIndex).AllowMerging AndAlso Giong(r - 1, e.ColumnIndex, r, e.ColumnIndex)
-            Dim duoi As Boolean = r > 0 AndAlso r < MyBase.Rows.Count AndAlso Cot(e.ColumnIndex).AllowMerging AndAlso Giong(r + 1, e.ColumnIndex, r, e.ColumnIndex)
-            If Not (trai OrElse phai OrElse tren OrElse duoi) Then Exit Sub
-            e.PaintBackground(e.ClipBounds, False)
-            If Not (trai OrElse tren) Then e.PaintContent(e.ClipBounds)
+            Dim r As Integer = e.RowIndex + 1, c As Integer = e.ColumnIndex
+            Dim c1 As Integer = c, c2 As Integer = c, r1 As Integer = r, r2 As Integer = r
+            If RowMerging.Contains(r) Then
+                While c1 > 0 AndAlso Giong(r, c1 - 1, r, c) : c1 -= 1 : End While
+                While c2 < Columns.Count - 1 AndAlso Giong(r, c2 + 1, r, c) : c2 += 1 : End While
+            End If
+            If c1 = c2 AndAlso r > 0 AndAlso Cot(c).AllowMerging Then
+                While r1 > 1 AndAlso Giong(r1 - 1, c, r, c) : r1 -= 1 : End While
+                While r2 < MyBase.Rows.Count AndAlso Giong(r2 + 1, c, r, c) : r2 += 1 : End While
+            End If
+            If c1 = c2 AndAlso r1 = r2 Then Exit Sub
+            Dim o As Rectangle = e.CellBounds
+            For i As Integer = c1 To c2
+                If i <> c AndAlso Columns(i).Visible Then o.Width += Columns(i).Width : If i < c Then o.X -= Columns(i).Width
+            Next
+            For i As Integer = r1 To r2
+                If i <> r AndAlso MyBase.Rows(i - 1).Visible Then o.Height += MyBase.Rows(i - 1).Height : If i < r Then o.Y -= MyBase.Rows(i - 1).Height
+            Next
+            e.PaintBackground(e.CellBounds, False)
+            Dim clip As Region = e.Graphics.Clip
+            e.Graphics.SetClip(e.CellBounds)
+            Dim a As Integer = CInt(e.CellStyle.Alignment)
+            Dim fl As TextFormatFlags = If((a And &H444) <> 0, TextFormatFlags.Right, If((a And &H222) <> 0, TextFormatFlags.HorizontalCenter, TextFormatFlags.Left)) Or
+                If((a And &H700) <> 0, TextFormatFlags.Bottom, If((a And &H7) <> 0, TextFormatFlags.Top, TextFormatFlags.VerticalCenter)) Or
+                If(e.CellStyle.WrapMode = DataGridViewTriState.True, TextFormatFlags.WordBreak, TextFormatFlags.SingleLine Or TextFormatFlags.EndEllipsis)
+            TextRenderer.DrawText(e.Graphics, Convert.ToString(e.FormattedValue), e.CellStyle.Font, o, e.CellStyle.ForeColor, fl)
+            e.Graphics.Clip = clip
             Using p As New Pen(GridColor)
-                If Not phai Then e.Graphics.DrawLine(p, e.CellBounds.Right - 1, e.CellBounds.Top, e.CellBounds.Right - 1, e.CellBounds.Bottom - 1)
-                If Not duoi Then e.Graphics.DrawLine(p, e.CellBounds.Left, e.CellBounds.Bottom - 1, e.CellBounds.Right - 1, e.CellBounds.Bottom - 1)
+                If c = c2 Then e.Graphics.DrawLine(p, e.CellBounds.Right - 1, e.CellBounds.Top, e.CellBounds.Right - 1, e.CellBounds.Bottom - 1)
+                If r = r2 Then e.Graphics.DrawLine(p, e.CellBounds.Left, e.CellBounds.Bottom - 1, e.CellBounds.Right - 1, e.CellBounds.Bottom - 1)
             End Using
             e.Handled = True
         End Sub
