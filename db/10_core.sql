@@ -104,3 +104,12 @@ CREATE TABLE SYS_BaoCaoTieuDe (
   Tieu_de_noi_ky VARCHAR(200),
   PRIMARY KEY (ID_dv, UserID)
 );
+
+DROP TABLE IF EXISTS SYS_NhatKy;
+CREATE TABLE SYS_NhatKy (
+  ID INT AUTO_INCREMENT PRIMARY KEY,
+  UserName VARCHAR(50),
+  Loai_su_kien INT,
+  Noi_dung VARCHAR(500),
+  Thoi_gian DATETIME
+);

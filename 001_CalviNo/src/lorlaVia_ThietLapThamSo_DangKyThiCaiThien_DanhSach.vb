@@ -76,7 +76,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyThiCaiThien_DanhSach
             Dim rs As MsgBoxResult = Thongbao(strMessage, MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter)
             If rs = MsgBoxResult.Yes Then
                 Dim objSvTochucthiquydinhdangky As New DanhMuc_Bussines
-                objSvTochucthiquydinhdangky.Execute("delete svtochucthiquydinhdangky where hoc_ky=" & CStr(mHoc_ky) & " and nam_hoc='" & Replace(mNam_hoc, "'", "''") & "'")
+                objSvTochucthiquydinhdangky.Execute("delete PLAN_tochucthiquydinhdangky where hoc_ky=" & CStr(mHoc_ky) & " and nam_hoc='" & Replace(mNam_hoc, "'", "''") & "'")
                 Thongbao("Đã cập nhật thành công !", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
                 Call Reload()
             End If
@@ -155,8 +155,8 @@ Public Class lorlaVia_ThietLapThamSo_DangKyThiCaiThien_DanhSach
         ' Every period is closed first, then only the selected one is opened. This order leaves at
         ' most one period with cho_dang_ky=1; swapping the two statements would close the chosen
         ' one as well.
-        objDanhMuc.Execute("update svtochucthiquydinhdangky set cho_dang_ky=0")
-        objDanhMuc.Execute("update svtochucthiquydinhdangky set cho_dang_ky=1 where hoc_ky=" & CStr(mHoc_ky) & " and nam_hoc='" & Replace(mNam_hoc, "'", "''") & "'")
+        objDanhMuc.Execute("update PLAN_tochucthiquydinhdangky set cho_dang_ky=0")
+        objDanhMuc.Execute("update PLAN_tochucthiquydinhdangky set cho_dang_ky=1 where hoc_ky=" & CStr(mHoc_ky) & " and nam_hoc='" & Replace(mNam_hoc, "'", "''") & "'")
         Thongbao("Đã cập nhật thành công !", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
         Call Reload()
     End Sub

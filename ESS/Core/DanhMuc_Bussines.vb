@@ -44,6 +44,12 @@ Namespace ESS.Bussines
             Return Connect.ExecuteSql("INSERT INTO " & Ten_bang & " (" & String.Join(",", cols) & ") VALUES (" &
                                       String.Join(",", cols.Select(Function(c) "?")) & ")", vals.ToArray)
         End Function
+
+        ''' <summary>Opens an improvement-exam registration window (term, year, from, to).</summary>
+        Public Function ThemMoi_ESSQuyDinhSoTinChiSom(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Tu_ngay As Date, ByVal Den_ngay As Date) As Integer
+            Return Connect.ExecuteSql("INSERT INTO PLAN_tochucthiquydinhdangky (Hoc_ky, Nam_hoc, Tu_ngay, Den_ngay, Cho_dang_ky) VALUES (?, ?, ?, ?, 0)",
+                                      Hoc_ky, Nam_hoc, Tu_ngay, Den_ngay)
+        End Function
 #End Region
 
         ''' <summary>The last n characters, e.g. Cat_Xau("005", 2) = "05".</summary>
