@@ -61,6 +61,7 @@ Namespace C1.Win.C1FlexGrid
         Inherits DataGridView
 
         Private mDataSource As Object
+        Private mNap As Boolean
         Private mCols As ColumnCollection
         Private mStyles As CellStyleCollection
         Private ReadOnly mKieuO As New Dictionary(Of Point, CellStyle)
@@ -158,6 +159,7 @@ Namespace C1.Win.C1FlexGrid
                 For f As Integer = 1 To mRowsFixed - 1
                     MyBase.Rows.Add()
                 Next
+                mNap = True
                 For Each drv As DataRowView In dv
                     Dim i As Integer = MyBase.Rows.Add()
                     MyBase.Rows(i).Tag = drv.Row
@@ -165,6 +167,7 @@ Namespace C1.Win.C1FlexGrid
                         MyBase.Rows(i).Cells(dc.ColumnName).Value = drv.Row(dc)
                     Next
                 Next
+                mNap = False
                 CapNhatFixed()
             End Set
         End Property
@@ -194,7 +197,7 @@ Namespace C1.Win.C1FlexGrid
         End Property
 
         Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
-            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
+            If Not mNap AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
                 Dim dr As DataRow = TryCast(MyBase.Rows(e.RowIndex).Tag, DataRow)
                 Dim name As String = Columns(e.ColumnIndex).Name
                 If dr IsNot Nothing AndAlso dr.Table.Columns.Contains(name) Then
