@@ -26,6 +26,7 @@ Public Class lorlaVia_Main
     Public Sub New()
         Text = "Quản lý đào tạo"
         IsMdiContainer = True
+        Size = New Size(1280, 800)
         WindowState = FormWindowState.Maximized
         For Each ten As String In DanhSachManHinh
             If LayKieu(ten) IsNot Nothing Then lstManHinh.Items.Add(ten)
@@ -47,6 +48,7 @@ Public Class lorlaVia_Main
         Dim f As Form = CType(Activator.CreateInstance(kieu), Form)
         f.MdiParent = Me
         f.Show()
+        f.BringToFront()
         Return f
     End Function
 
