@@ -61,11 +61,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Using
         End Sub
 
-        Private Shared Function LookupText(ByVal lookup As RepositoryItemLookUpEdit, ByVal value As Object) As Object
+        Private Shared Function LookupRows(ByVal lookup As RepositoryItemLookUpEdit) As IEnumerable(Of DataRowView)
             Dim list As DataView = TryCast(lookup.DataSource, DataView)
             If list Is Nothing AndAlso TypeOf lookup.DataSource Is DataTable Then list = DirectCast(lookup.DataSource, DataTable).DefaultView
-            If list Is Nothing OrElse value Is Nothing OrElse IsDBNull(value) Then Return value
-            For Each r As DataRowView In list
+            If list Is Nothing OrElse Not list.Table.Columns.Contains(lookup.ValueMember) OrElse Not list.Table.Columns.Contains(lookup.DisplayMember) Then Return {}
+            Return list.Cast(Of DataRowView)
+        End Function
+
+        Private Shared Function LookupText(ByVal lookup As RepositoryItemLookUpEdit, ByVal value As Object) As Object
+            If value Is Nothing OrElse IsDBNull(value) Then Return value
+            For Each r As DataRowView In LookupRows(lookup)
                 If Object.Equals(r(lookup.ValueMember).ToString, value.ToString) Then Return r(lookup.DisplayMember)
             Next
             Return value

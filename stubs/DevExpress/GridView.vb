@@ -335,7 +335,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim cell As DataGridViewColumn
             Dim lookup As RepositoryItemLookUpEdit = TryCast(col.ColumnEdit, RepositoryItemLookUpEdit)
             If lookup IsNot Nothing Then
-                Dim combo As New DataGridViewComboBoxColumn With {.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing, .FlatStyle = FlatStyle.Flat}
+                Dim combo As New DataGridViewComboBoxColumn With {.CellTemplate = New LookupCell, .DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing, .FlatStyle = FlatStyle.Flat}
                 SetLookup(combo, lookup)
                 RemoveHandler lookup.Changed, AddressOf Lookup_Changed
                 AddHandler lookup.Changed, AddressOf Lookup_Changed
@@ -449,8 +449,24 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         ''' <summary>A user's edit reached the cell: the row takes the value, then CellValueChanged is raised.</summary>
+        Friend Sub OnBeginEdit(ByVal rowIndex As Integer, ByVal colIndex As Integer)
+            mEditing = True
+            mOriginal = Grid.Rows(rowIndex).Cells(colIndex).Value
+        End Sub
+
+        Friend Sub OnEndEdit()
+            mEditing = False
+        End Sub
+
+        Private mEditing As Boolean
+        Private mOriginal As Object
+
         Friend Sub OnCellValueChanged(ByVal rowIndex As Integer, ByVal colIndex As Integer)
             If mBusy > 0 OrElse rowIndex < 0 OrElse colIndex < 0 Then Exit Sub
+            ' Leaving an editor with the value unchanged is no change.
+            Dim now As Object = Grid.Rows(rowIndex).Cells(colIndex).Value
+            If mEditing AndAlso Object.Equals(now, mOriginal) Then Exit Sub
+            mOriginal = now
             Dim col As GridColumn = TryCast(Grid.Columns(colIndex).Tag, GridColumn)
             Dim item As DataRowView = TryCast(Grid.Rows(rowIndex).DataBoundItem, DataRowView)
             Dim raise As Action =
@@ -468,6 +484,50 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 End Sub
             ' The grid is still inside its own edit; the row is ended and the screen told once it is out.
             If GridControl.IsHandleCreated Then GridControl.BeginInvoke(raise) Else raise()
+        End Sub
+
+        ''' <summary>A lookup cell shows the text of its value and takes back the value of the text chosen.</summary>
+        Private Function LookupAt(ByVal colIndex As Integer) As RepositoryItemLookUpEdit
+            If colIndex < 0 Then Return Nothing
+            Return TryCast(TryCast(Grid.Columns(colIndex).Tag, GridColumn)?.ColumnEdit, RepositoryItemLookUpEdit)
+        End Function
+
+        Friend Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
+            Dim lookup As RepositoryItemLookUpEdit = LookupAt(e.ColumnIndex)
+            If lookup Is Nothing Then Exit Sub
+            e.Value = LookupText(lookup, e.Value)
+            e.FormattingApplied = True
+        End Sub
+
+        ''' <summary>A lookup cell that turns the text chosen back into its value when the grid commits it.</summary>
+        Private Class LookupCell
+            Inherits DataGridViewComboBoxCell
+            Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As TypeConverter, ByVal valueTypeConverter As TypeConverter) As Object
+                Dim lookup As RepositoryItemLookUpEdit = TryCast(TryCast(OwningColumn?.Tag, GridColumn)?.ColumnEdit, RepositoryItemLookUpEdit)
+                If lookup IsNot Nothing AndAlso formattedValue IsNot Nothing Then
+                    For Each r As DataRowView In LookupRows(lookup)
+                        If r(lookup.DisplayMember).ToString = formattedValue.ToString Then Return r(lookup.ValueMember)
+                    Next
+                    Return Value
+                End If
+                Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+            End Function
+        End Class
+
+        Friend Sub OnEditorShowing(ByVal editor As Control)
+            Dim combo As ComboBox = TryCast(editor, ComboBox)
+            Dim lookup As RepositoryItemLookUpEdit = LookupAt(Grid.CurrentCell.ColumnIndex)
+            If combo Is Nothing OrElse lookup Is Nothing Then Exit Sub
+            Dim text As Object = LookupText(lookup, Grid.CurrentCell.Value)
+            RemoveHandler combo.SelectedIndexChanged, AddressOf Combo_Chosen
+            combo.SelectedIndex = combo.FindStringExact(If(text, "").ToString)
+            AddHandler combo.SelectedIndexChanged, AddressOf Combo_Chosen
+        End Sub
+
+        Private Sub Combo_Chosen(ByVal sender As Object, ByVal e As EventArgs)
+            If Grid.EditingControl IsNot sender Then Exit Sub
+            DirectCast(sender, IDataGridViewEditingControl).EditingControlValueChanged = True
+            Grid.NotifyCurrentCellDirty(True)
         End Sub
 
         Friend Sub OnKeyDown(ByVal e As KeyEventArgs)

@@ -79,6 +79,9 @@ Namespace DevExpress.XtraGrid
             AddHandler Grid.KeyDown, AddressOf Grid_KeyDown
             AddHandler Grid.EnterPressed, AddressOf Grid_EnterPressed
             AddHandler Grid.DataError, Sub(s, e) e.ThrowException = False
+            AddHandler Grid.CellFormatting, Sub(s, e) View?.OnCellFormatting(e)
+            AddHandler Grid.CellBeginEdit, Sub(s, e) View?.OnBeginEdit(e.RowIndex, e.ColumnIndex)
+            AddHandler Grid.CellEndEdit, Sub(s, e) View?.OnEndEdit()
         End Sub
 
         Private ReadOnly Property View As GridView
@@ -136,6 +139,7 @@ Namespace DevExpress.XtraGrid
             AddHandler e.Control.KeyDown, AddressOf Editor_KeyDown
             RemoveHandler e.Control.TextChanged, AddressOf Editor_Changed
             AddHandler e.Control.TextChanged, AddressOf Editor_Changed
+            View?.OnEditorShowing(e.Control)
         End Sub
 
         Private Sub Editor_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
