@@ -30,6 +30,12 @@ Namespace ESS.Bussines
             Return ThemCotChon(dt)
         End Function
 
+        ''' <summary>The graduation review rounds with their level, untick.</summary>
+        Public Function DanhSachLanXetTotNghiep() As DataTable
+            Return ThemCotChon(Connect.Query("SELECT lx.ID_xet_tot_nghiep, lx.Lan_xet, lx.Nam_xet_tot_nghiep, h.Ten_he, lx.Mo_ta" &
+                " FROM MARK_XetTotNghiep_LanXet lx LEFT JOIN STU_He h ON lx.ID_he = h.ID_he ORDER BY lx.Nam_xet_tot_nghiep DESC, lx.Lan_xet"))
+        End Function
+
         ''' <summary>Graduates by programme, faculty, major, year and round, counted by classification.</summary>
         Public Function Mark_TotNghiep_ThongKe() As DataTable
             Return Connect.Query("SELECT h.Ten_he, k.Ten_khoa, n.Ten_nganh, cn.Chuyen_nganh, tn.Nam_hoc, tn.Lan_thu, COUNT(*) AS Tong_so," &

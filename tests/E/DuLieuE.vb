@@ -43,5 +43,40 @@ Namespace E
             Connect.ExecuteSql("INSERT INTO MARK_DanhSachTotNghiep (ID_sv, ID_dt, Lan_thu, Nam_hoc, TBCHT, ID_xep_hang, XEP_hang) VALUES (?, ?, 1, ?, 7.5, ?, 'Khá')",
                                ID_sv, ID_dt, Nam_hoc, ID_xep_hang)
         End Sub
+        ''' <summary>Opens a screen as the list of screens does.</summary>
+        Public Function MoManHinh(ByVal ten As String) As Form
+            Dim main As New CalviNo.lorlaVia_Main
+            main.Show()
+            Return main.MoManHinh(ten)
+        End Function
+
+        ''' <summary>Selects the node (at any depth) with the given Tag.</summary>
+        Public Shared Sub ChonNut(ByVal trv As TreeView, ByVal Tag As String)
+            Dim tim As Func(Of TreeNodeCollection, TreeNode) = Nothing
+            tim = Function(nodes)
+                      For Each n As TreeNode In nodes
+                          If n.Tag IsNot Nothing AndAlso n.Tag.ToString = Tag Then Return n
+                          Dim c As TreeNode = tim(n.Nodes)
+                          If c IsNot Nothing Then Return c
+                      Next
+                      Return Nothing
+                  End Function
+            trv.SelectedNode = tim(trv.Nodes)
+        End Sub
+
+        ''' <summary>Answers the next file dialog with the path, as a user typing it and pressing Open.</summary>
+        Public Shared Sub ChonTep(ByVal path As String)
+            Dim t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "DialogForm")
+                                   If dlg Is Nothing Then Exit Sub
+                                   t.Stop()
+                                   Dim bf As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                                   Dim fd As Object = dlg.GetType.GetFields(bf).Select(Function(fi) fi.GetValue(dlg)).First(Function(o) TypeOf o Is FileDialog)
+                                   CType(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(fd), ComboBox).Text = path
+                                   CType(GetType(FileDialog).GetField("openSaveButton", bf).GetValue(fd), Button).PerformClick()
+                               End Sub
+            t.Start()
+        End Sub
     End Class
 End Namespace
