@@ -1,5 +1,5 @@
 -- Area A2: registrations, other plans and registration rules.
-DROP TABLE IF EXISTS STU_DanhSachLopTinChi, PLAN_KeHoachKhac, PLAN_QuyDinhSoTinChi, PLAN_QuyDinhSoTinChiSom;
+DROP TABLE IF EXISTS STU_DanhSachLopTinChi, PLAN_KeHoachKhac, PLAN_QuyDinhSoTinChi, PLAN_QuyDinhSoTinChiSom, SYS_Report;
 
 CREATE TABLE STU_DanhSachLopTinChi (
   ID INT AUTO_INCREMENT PRIMARY KEY,
@@ -54,4 +54,11 @@ CREATE TABLE PLAN_QuyDinhSoTinChiSom (
   Tu_ngay DATETIME,
   Den_ngay DATETIME,
   PRIMARY KEY (ID_he, ID_khoa, Khoa_hoc, Hoc_ky, Nam_hoc)
+);
+
+-- Report layouts stored by name (ReportID), read by ReportView_Bussines.
+CREATE TABLE SYS_Report (
+  ReportID VARCHAR(100) PRIMARY KEY,
+  ReportName VARCHAR(200),
+  ReportNote LONGTEXT
 );

@@ -15,7 +15,7 @@ Public Class TreeViewMonTinChi
     ''' check.
     ''' </summary>
     Private mNode As New TreeNode
-    Dim clsMonTC As TELVILIO.Bussines.MonTinChi_Bussines
+    Dim clsMonTC As ESS.Bussines.MonTinChi_Bussines
     Public Event TreeNodeSelected_()
 
     ''' <summary>
@@ -96,9 +96,9 @@ Public Class TreeViewMonTinChi
         ' These users see every section of the round. Everyone else gets sections narrowed by
         ' their ID_Bomon and ID_khoa.
         If gobjUser.UserName.ToUpper = "DAOTAO" Or gobjUser.UserName.ToUpper = "ADMIN" Or Kiem_tra_AdminUser() = True Or gobjUser.ID_phong = 1 Then
-            clsMonTC = New TELVILIO.Bussines.MonTinChi_Bussines(mKy_dang_ky)
+            clsMonTC = New ESS.Bussines.MonTinChi_Bussines(mKy_dang_ky)
         Else
-            clsMonTC = New TELVILIO.Bussines.MonTinChi_Bussines(mKy_dang_ky, gobjUser.ID_Bomon, gobjUser.ID_khoa, "")
+            clsMonTC = New ESS.Bussines.MonTinChi_Bussines(mKy_dang_ky, gobjUser.ID_Bomon, gobjUser.ID_khoa, "")
         End If
         ' Semester and year come from the round itself, so Hoc_ky and Nam_hoc follow the round
         ' rather than the combos.
@@ -119,7 +119,7 @@ Public Class TreeViewMonTinChi
         End If
 
         'Set Kỳ phụ
-        Dim objDanhMuc As TELVILIO.Bussines.DanhMuc_Bussines = New TELVILIO.Bussines.DanhMuc_Bussines()
+        Dim objDanhMuc As ESS.Bussines.DanhMuc_Bussines = New ESS.Bussines.DanhMuc_Bussines()
         Dim dtDotDK As DataTable = objDanhMuc.LoadDanhMuc("SELECT Ky_phu FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky=" & mKy_dang_ky)
         ' optKy_Phu is disabled in the designer, so it only displays the round's flag.
         If dtDotDK.Rows.Count > 0 Then
@@ -404,7 +404,7 @@ Public Class TreeViewMonTinChi
         Try
             If Loader = False Then Exit Sub
             If cmbNam_hoc.Text = "" Or cmbHoc_ky.Text = "" Then Exit Sub
-            Dim objDanhMuc As TELVILIO.Bussines.DanhMuc_Bussines = New TELVILIO.Bussines.DanhMuc_Bussines()
+            Dim objDanhMuc As ESS.Bussines.DanhMuc_Bussines = New ESS.Bussines.DanhMuc_Bussines()
             Dim dtLop As DataTable = New DataTable()
             ' The semester goes through CInt, so only the year string needs its quotes doubled.
             Dim Sql As String = "SELECT DISTINCT isnull(c.ID_he,0) ID_he, Ten_he= case  when isnull(Ten_he,'') = '' Then N'Các Hệ đào tạo' ELSE Ten_he END " & _
@@ -431,7 +431,7 @@ Public Class TreeViewMonTinChi
         Try
             If Loader = False Then Exit Sub
             If cmbNam_hoc.Text = "" Or cmbHoc_ky.Text = "" Or cmbID_he.Text = "" Then Exit Sub
-            Dim objDanhMuc As TELVILIO.Bussines.DanhMuc_Bussines = New TELVILIO.Bussines.DanhMuc_Bussines()
+            Dim objDanhMuc As ESS.Bussines.DanhMuc_Bussines = New ESS.Bussines.DanhMuc_Bussines()
             Dim dtLop As DataTable = New DataTable()
             Dim Sql As String
             If cmbID_he.Text.Trim <> "" Then

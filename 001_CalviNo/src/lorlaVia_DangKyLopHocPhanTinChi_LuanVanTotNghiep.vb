@@ -62,7 +62,7 @@ Public Class lorlaVia_DangKyLopHocPhanTinChi_LuanVanTotNghiep
 
     Private Sub lorlaVia_LopTinChiList_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim mybrush As Brush
-        mybrush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0)
+        mybrush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(mybrush, 0, 0, Me.Width, Me.Height)
     End Sub
 

@@ -82,6 +82,20 @@ Namespace ESS.Bussines
                 " ORDER BY mh.Ky_hieu, ltc.STT_lop, hs.Ten, hs.Ho_dem", Ky_dang_ky, dsID_lop_tc)
         End Function
 
+        ''' <summary>
+        ''' Các lớp tín chỉ (chưa huỷ) của một kỳ đăng ký cho cây lớp tín chỉ, theo học phần; Khoa_hoc, Ten_he lấy từ
+        ''' phạm vi đăng ký đầu tiên của học phần.
+        ''' </summary>
+        Public Function DanhSachLopTinChi_KyDangKy(ByVal Ky_dang_ky As Integer) As DataTable
+            Return Connect.Query("SELECT ltc.ID_mon_tc, ltc.ID_lop_tc, mtc.ID_mon, mh.Ky_hieu, mh.Ten_mon, mtc.So_hoc_trinh," &
+                " " & LopTinChi_Bussines.TEN_LOP_TC & " AS Ten_lop_tc, ph.Ten_phong, ltc.So_sv_max - IFNULL(dk.So_sv,0) AS Con_trong," &
+                " IFNULL(mh.ID_khoa_nhap_diem,0) AS ID_khoa, k.Ten_khoa, IFNULL(pv.Khoa_hoc,0) AS Khoa_hoc, IFNULL(h.Ten_he,'') AS Ten_he" &
+                LopTinChi_Bussines.TU_LOP_TC & " LEFT JOIN PLAN_PhongHoc ph ON ltc.ID_phong=ph.ID_phong LEFT JOIN STU_Khoa k ON mh.ID_khoa_nhap_diem=k.ID_khoa" &
+                " LEFT JOIN (SELECT ID_mon_tc, MIN(ID_he) AS ID_he, MIN(Khoa_hoc) AS Khoa_hoc FROM PLAN_PhamViDangKy_TC GROUP BY ID_mon_tc) pv ON pv.ID_mon_tc=mtc.ID_mon_tc" &
+                " LEFT JOIN STU_He h ON pv.ID_he=h.ID_he" &
+                " WHERE mtc.Ky_dang_ky=? AND IFNULL(ltc.Huy_lop,0)=0 ORDER BY mh.Ten_mon, mtc.ID_mon_tc, ltc.ID_lop_lt, ltc.STT_lop", Ky_dang_ky)
+        End Function
+
         ''' <summary>Đăng ký (kể cả đã huỷ) của sinh viên trong lớp tín chỉ.</summary>
         Public Function DanhSachLopTinChi_TonTai(ByVal ID_lop_tc As Integer, ByVal ID_sv As Integer) As DataTable
             Return Connect.Query("SELECT * FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=? AND ID_sv=?", ID_lop_tc, ID_sv)
