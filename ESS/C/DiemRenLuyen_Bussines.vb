@@ -31,7 +31,7 @@ Namespace ESS.Bussines
             Dim dt As DataTable = Connect.Query("SELECT hs.ID_sv AS ID_SV, hs.Ma_sv, hs.Ho_ten, hs.Ngay_sinh, l.Ten_lop," &
                 " MAX(CASE WHEN r.Hoc_ky = 1 THEN r.Tong_diem END) AS Tong_diem_ky1," &
                 " MAX(CASE WHEN r.Hoc_ky = 2 THEN r.Tong_diem END) AS Tong_diem_ky2," &
-                " ROUND(AVG(r.Tong_diem), 0) AS Tong_diem" &
+                " AVG(r.Tong_diem) AS Tong_diem" &
                 " FROM STU_HoSoSinhVien hs INNER JOIN STU_DanhSach ds ON hs.ID_sv = ds.ID_sv INNER JOIN STU_Lop l ON ds.ID_lop = l.ID_lop" &
                 " INNER JOIN STU_DiemRenLuyen r ON r.ID_sv = hs.ID_sv" &
                 " WHERE " & mDieuKien & DieuKien_ky &

@@ -124,7 +124,10 @@ Namespace ESS.Bussines
                 " ORDER BY t.Lan_thi, tp.ID_thanh_phan", ID_sv, ID_mon, Hoc_ky, Nam_hoc, Ky_phu <> 0)
             dt.Columns.Add("Diem_so", GetType(Double))
             For Each r As DataRow In dt.Rows
-                If Not IsDBNull(r("Diem_chu")) Then r("Diem_so") = QuyDoiDiemSo(r("Diem_chu").ToString)
+                If Not IsDBNull(r("TBCMH")) Then
+                    r("Diem_chu") = QuyDoiDiemChu(CDbl(r("TBCMH")))
+                    r("Diem_so") = QuyDoiDiemSo(r("Diem_chu").ToString)
+                End If
             Next
             Return dt
         End Function

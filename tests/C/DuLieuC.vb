@@ -1,0 +1,38 @@
+Imports ESSConnect
+
+Namespace C
+    ''' <summary>Rows the mark tests add: a programme with one class, students, subjects and marks.</summary>
+    Friend Class DuLieuC
+        Public ReadOnly ID_he, ID_khoa, ID_dt, ID_lop As Integer
+        Public ReadOnly Ma As String = "C" & New Random().Next(100000, 999999)
+
+        Public Sub New()
+            CalviNo.Start.KhoiTao()
+            CalviNo.mdlMsg.TuDongTraLoi = MsgBoxResult.Yes
+            ID_he = Connect.Insert("INSERT INTO STU_He (Ma_he, Ten_he) VALUES (?, ?)", Ma, "Hệ " & Ma)
+            ID_khoa = Connect.Insert("INSERT INTO STU_Khoa (Ma_khoa, Ten_khoa) VALUES (?, ?)", Ma, "Khoa " & Ma)
+            ID_dt = Connect.Insert("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, ID_khoa, Khoa_hoc, So_ky_hoc) VALUES (?, ?, 45, 8)", ID_he, ID_khoa)
+            ID_lop = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa, ID_dt) VALUES (?, ?, ?, 45, '2019-2023', ?)", "Lớp " & Ma, ID_he, ID_khoa, ID_dt)
+        End Sub
+
+        Public Function SinhVien(ByVal Ten As String) As Integer
+            Dim id As Integer = Connect.Insert("INSERT INTO STU_HoSoSinhVien (Ma_sv, Ho_ten, Ho_dem, Ten, Ngay_sinh) VALUES (?, ?, 'Trần', ?, '2001-05-06')", Ma & Ten, "Trần " & Ten, Ten)
+            Connect.ExecuteSql("INSERT INTO STU_DanhSach (ID_sv, ID_lop) VALUES (?, ?)", id, ID_lop)
+            Return id
+        End Function
+
+        Public Function Mon(ByVal Ky_hieu As String, ByVal So_tc As Integer) As Integer
+            Dim id As Integer = Connect.Insert("INSERT INTO MARK_MonHoc (Ky_hieu, Ten_mon, ID_he) VALUES (?, ?, ?)", Ma & Ky_hieu, "Môn " & Ky_hieu, ID_he)
+            Connect.ExecuteSql("INSERT INTO PLAN_ChuongTrinhDaoTaoChiTiet (ID_dt, ID_mon, Ky_thu, So_hoc_trinh) VALUES (?, ?, 1, ?)", ID_dt, id, So_tc)
+            Return id
+        End Function
+
+        ''' <summary>A subject mark record with one first-attempt exam mark in a term; returns ID_diem.</summary>
+        Public Function Diem(ByVal ID_sv As Integer, ByVal ID_mon As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal TBCMH As Double, Optional ByVal ID_dt As Integer = -1) As Integer
+            Dim id As Integer = Connect.Insert("INSERT INTO MARK_Diem_TC (ID_dv, ID_sv, ID_mon, ID_dt, Hoc_ky, Nam_hoc) VALUES (?, ?, ?, ?, ?, ?)",
+                                               CalviNo.gobjUser.ID_dv, ID_sv, ID_mon, If(ID_dt < 0, Me.ID_dt, ID_dt), Hoc_ky, Nam_hoc)
+            Connect.ExecuteSql("INSERT INTO MARK_DiemThi_TC (ID_diem, Hoc_ky_thi, Nam_hoc_thi, Lan_thi, Diem_thi, TBCMH) VALUES (?, ?, ?, 1, ?, ?)", id, Hoc_ky, Nam_hoc, TBCMH, TBCMH)
+            Return id
+        End Function
+    End Class
+End Namespace
