@@ -323,6 +323,29 @@ Namespace DevExpress.XtraGrid.Views.Grid
             For i As Integer = 0 To shown.Count - 1
                 GridColumnOf(shown(i)).DisplayIndex = i
             Next
+            GridControl.FilterBar.Visible = OptionsView.ShowAutoFilterRow
+            If OptionsView.ShowAutoFilterRow Then GridControl.MakeFilterBoxes(shown.Select(Function(c) GridColumnOf(c)))
+        End Sub
+
+        Private mBaseFilter As String = ""
+        Private mAppliedFilter As String = ""
+
+        ''' <summary>
+        ''' Keeps the rows whose text in each filtered column begins with what the user typed there,
+        ''' on top of the filter the screen set on its DataView.
+        ''' </summary>
+        Friend Sub ApplyAutoFilter(ByVal filters As Dictionary(Of GridColumn, String))
+            If mData Is Nothing Then Exit Sub
+            If mData.RowFilter <> mAppliedFilter Then mBaseFilter = mData.RowFilter
+            Dim parts As New List(Of String)
+            If mBaseFilter <> "" Then parts.Add("(" & mBaseFilter & ")")
+            For Each f As KeyValuePair(Of GridColumn, String) In filters
+                If Not mData.Table.Columns.Contains(f.Key.FieldName) Then Continue For
+                Dim text As String = f.Value.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]")
+                parts.Add("Convert([" & f.Key.FieldName & "], 'System.String') LIKE '" & text & "%'")
+            Next
+            mAppliedFilter = String.Join(" AND ", parts)
+            mData.RowFilter = mAppliedFilter
         End Sub
 
         Private Function MakeColumn(ByVal col As GridColumn) As DataGridViewColumn

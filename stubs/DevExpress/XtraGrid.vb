@@ -41,6 +41,8 @@ Namespace DevExpress.XtraGrid
 
         Friend ReadOnly Grid As New HostedGrid
         Friend ReadOnly CaptionLabel As New Label
+        ''' <summary>The auto filter row: a box over each shown column.</summary>
+        Friend ReadOnly FilterBar As New Panel With {.Dock = DockStyle.Top, .Height = 22, .Visible = False}
         Private mDataSource As Object
         Private mMainView As BaseView
 
@@ -68,7 +70,12 @@ Namespace DevExpress.XtraGrid
                 .Visible = False
             End With
             Controls.Add(Grid)
+            Controls.Add(FilterBar)
             Controls.Add(CaptionLabel)
+            AddHandler Grid.ColumnWidthChanged, Sub() PlaceFilterBoxes()
+            AddHandler Grid.ColumnDisplayIndexChanged, Sub() PlaceFilterBoxes()
+            AddHandler Grid.Scroll, Sub() PlaceFilterBoxes()
+            AddHandler Grid.SizeChanged, Sub() PlaceFilterBoxes()
             AddHandler Grid.CurrentCellChanged, Sub() View?.OnCurrentCellChanged()
             AddHandler Grid.SelectionChanged, Sub() View?.OnSelectionChanged()
             AddHandler Grid.CellValueChanged, Sub(s, e) View?.OnCellValueChanged(e.RowIndex, e.ColumnIndex)
@@ -112,6 +119,32 @@ Namespace DevExpress.XtraGrid
                 End If
             End Set
         End Property
+
+        ''' <summary>One box per shown column; typing in one filters the rows.</summary>
+        Friend Sub MakeFilterBoxes(ByVal columns As IEnumerable(Of DataGridViewColumn))
+            Dim texts As Dictionary(Of Object, String) = FilterBar.Controls.Cast(Of Control).ToDictionary(Function(b) b.Tag, Function(b) b.Text)
+            FilterBar.Controls.Clear()
+            For Each cell As DataGridViewColumn In columns
+                Dim box As New TextBox With {.Tag = cell.Tag, .Text = If(texts.ContainsKey(cell.Tag), texts(cell.Tag), "")}
+                AddHandler box.TextChanged, AddressOf FilterChanged
+                FilterBar.Controls.Add(box)
+            Next
+            PlaceFilterBoxes()
+            If texts.Values.Any(Function(t) t <> "") Then FilterChanged()
+        End Sub
+
+        Private Sub FilterChanged()
+            View?.ApplyAutoFilter(FilterBar.Controls.Cast(Of Control).Where(Function(b) b.Text <> "").ToDictionary(Function(b) DirectCast(b.Tag, Columns.GridColumn), Function(b) b.Text))
+        End Sub
+
+        Private Sub PlaceFilterBoxes()
+            For Each box As Control In FilterBar.Controls
+                Dim cell As DataGridViewColumn = Grid.Columns.Cast(Of DataGridViewColumn).FirstOrDefault(Function(c) c.Tag Is box.Tag)
+                Dim area As Rectangle = If(cell Is Nothing, Rectangle.Empty, Grid.GetColumnDisplayRectangle(cell.Index, False))
+                box.Visible = area.Width > 0
+                box.SetBounds(area.Left, 0, area.Width, FilterBar.Height)
+            Next
+        End Sub
 
         Public Sub RefreshDataSource()
             View?.BindData()

@@ -27,6 +27,7 @@ Public Class LuoiDevExpressTests
                                       New GridColumn With {.FieldName = "Chon", .Caption = "Chọn", .VisibleIndex = 5}})
         grvDanhSach.SortInfo.AddRange({New GridColumnSortInfo(grvDanhSach.Columns("ID_sv"), DevExpress.Data.ColumnSortOrder.Ascending)})
         grvDanhSach.OptionsSelection.MultiSelect = True
+        grvDanhSach.OptionsView.ShowAutoFilterRow = True
         grcDanhSach.MainView = grvDanhSach
         mForm.Controls.Add(grcDanhSach)
         mForm.Show()
@@ -87,6 +88,17 @@ Public Class LuoiDevExpressTests
         grvDanhSach.SetRowCellValue(0, "chon", True)
         Assert.Equal("Chon", oSua.Column.FieldName)
         Assert.True(CBool(dtSinhVien.Select("ID_sv = 1")(0)("Chon")))
+    End Sub
+
+    <Fact>
+    Public Sub LocTuDong_ChongLenLocCuaManHinh()
+        dtSinhVien.DefaultView.RowFilter = "ID_sv > 1"
+        Dim oLoc As TextBox = grcDanhSach.Controls.OfType(Of Panel).First.Controls.OfType(Of TextBox).First
+        oLoc.Text = "l"
+        Assert.Equal(1, grvDanhSach.RowCount)
+        Assert.Equal("Lê B", grvDanhSach.GetFocusedDataRow("Ho_ten"))
+        oLoc.Text = ""
+        Assert.Equal(2, grvDanhSach.RowCount)
     End Sub
 
     <Fact>
