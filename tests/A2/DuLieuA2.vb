@@ -1,0 +1,64 @@
+Imports ESSConnect
+
+Namespace A2
+    ''' <summary>Rows the A2 tests add: a programme, faculty, class and students; helpers to open screens and answer dialogs.</summary>
+    Friend Class DuLieuA2
+        Public ReadOnly ID_he, ID_khoa, ID_chuyen_nganh, ID_lop As Integer
+        Public ReadOnly Ma As String = "A2" & New Random().Next(100000, 999999)
+        ''' <summary>The oldest school year the combos offer; the A2 tests own its rows.</summary>
+        Public ReadOnly Nam_hoc As String = (Today.Year - 10) & "-" & (Today.Year - 9)
+
+        Public Sub New()
+            CalviNo.Start.KhoiTao()
+            CalviNo.mdlMsg.TuDongTraLoi = MsgBoxResult.Yes
+            ID_he = Connect.Insert("INSERT INTO STU_He (Ma_he, Ten_he) VALUES (?, ?)", Ma, "Hệ " & Ma)
+            ID_khoa = Connect.Insert("INSERT INTO STU_Khoa (Ma_khoa, Ten_khoa) VALUES (?, ?)", Ma, "Khoa " & Ma)
+            ID_chuyen_nganh = Connect.Insert("INSERT INTO STU_ChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (?, ?)", Ma, "CN " & Ma)
+            ID_lop = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh) VALUES (?, ?, ?, 61, ?)", "Lớp " & Ma, ID_he, ID_khoa, ID_chuyen_nganh)
+        End Sub
+
+        Public Function SinhVien(ByVal Ten As String) As Integer
+            Dim id As Integer = Connect.Insert("INSERT INTO STU_HoSoSinhVien (Ma_sv, Ho_ten, Ho_dem, Ten, Ngay_sinh, Noi_sinh) VALUES (?, ?, 'Trần', ?, '2003-04-05', 'Huế')",
+                                               Ma & Ten, "Trần " & Ten, Ten)
+            Connect.ExecuteSql("INSERT INTO STU_DanhSach (ID_sv, ID_lop) VALUES (?, ?)", id, ID_lop)
+            Return id
+        End Function
+
+        ''' <summary>Opens a screen as the list of screens does.</summary>
+        Public Shared Function MoManHinh(Of T As Form)() As T
+            Dim main As New CalviNo.lorlaVia_Main
+            main.Show()
+            Return CType(main.MoManHinh(GetType(T).Name), T)
+        End Function
+
+        ''' <summary>Runs action while answering each visible dialog of type D with tra_loi (until it returns False).</summary>
+        Public Shared Sub TraLoi(Of D As Form)(ByVal action As Action, ByVal tra_loi As Func(Of D, Boolean))
+            Dim xong As Boolean = False
+            Dim t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   Dim dlg As D = Application.OpenForms.OfType(Of D).FirstOrDefault
+                                   If dlg Is Nothing OrElse Not dlg.Visible OrElse xong Then Exit Sub
+                                   t.Stop()
+                                   If Not tra_loi(dlg) Then xong = True
+                                   t.Start()
+                               End Sub
+            t.Start()
+            Try
+                action()
+            Finally
+                t.Stop()
+            End Try
+        End Sub
+
+        ''' <summary>Makes the grid row whose column has the value the current row.</summary>
+        Public Shared Sub ChonDong(ByVal grd As DataGridView, ByVal cot As String, ByVal gia_tri As Object)
+            For Each r As DataGridViewRow In grd.Rows
+                If r.Cells(cot).Value IsNot Nothing AndAlso r.Cells(cot).Value.ToString = gia_tri.ToString Then
+                    grd.CurrentCell = r.Cells(cot)
+                    Exit Sub
+                End If
+            Next
+            Throw New Exception("no row " & cot & "=" & gia_tri.ToString)
+        End Sub
+    End Class
+End Namespace
