@@ -51,6 +51,7 @@ Public Class lorlaVia_LuaChonGroup
             Dr("Chon") = False
             Dr("Ten_truong") = "Khoa_hoc"
             Dr("Ten_hien_thi") = "Khóa học"
+            Dt.Rows.Add(Dr)
             Dr = Dt.NewRow
             Dr("Chon") = False
             Dr("Ten_truong") = "Ten_lop"
@@ -138,7 +139,7 @@ Public Class lorlaVia_LuaChonGroup
             ' Each SUM(CASE ... THEN 1 END) is NULL rather than 0 when no row in a group matches.
             ' _ID_xet_tot_nghiep goes inside IN (...) unchanged, so it must already be a
             ' comma-separated id list.
-            Dim _SqlSelect = "SELECT COUNT(A.ID_sv) Tong_so, " & _SqlGroup & "SUM(CASE WHEN B.ID_gioi_tinh=0 THEN 1 END) Nam, SUM(CASE WHEN B.ID_gioi_tinh=1 THEN 1 END) Nu, SUM(CASE WHEN B.ID_Dan_toc <> 27 THEN 1 END) Dan_toc, SUM(CASE WHEN A.ID_xep_loai=1 THEN 1 END) Xuat_sac, SUM(CASE WHEN A.ID_xep_loai=2 THEN 1 END) Gioi, SUM(CASE WHEN A.ID_xep_loai=3 THEN 1 END) Kha, SUM(CASE WHEN A.ID_xep_loai=4 THEN 1 END) Trung_binh From MARK_DanhSachTotNghiep_TC A  JOIN STU_HoSoSinhVien B ON A.ID_sv=b.ID_sv Join STU_DanhSach C ON C.ID_sv=B.ID_sv JOIN STU_Lop D ON D.ID_lop=C.ID_lop Join STU_He E ON E.ID_he=D.ID_he JOIN STU_Khoa F ON F.ID_khoa=D.ID_khoa Join STU_ChuyenNganh G ON G.ID_chuyen_nganh=D.ID_chuyen_nganh INNER JOIN MARK_XetTotNghiep_PhamViSinhVien H On H.ID_SV=A.ID_SV And H.ID_dt=A.ID_dt INNER Join MARK_XetTotNghiep_LanXet I ON I.ID_xet_tot_nghiep=I.ID_xet_tot_nghiep Where I.ID_xet_tot_nghiep IN (" & _ID_xet_tot_nghiep & ")"
+            Dim _SqlSelect = "SELECT COUNT(A.ID_sv) Tong_so, " & _SqlGroup & "SUM(CASE WHEN B.ID_gioi_tinh=0 THEN 1 END) Nam, SUM(CASE WHEN B.ID_gioi_tinh=1 THEN 1 END) Nu, SUM(CASE WHEN B.ID_Dan_toc <> 27 THEN 1 END) Dan_toc, SUM(CASE WHEN A.ID_xep_loai=1 THEN 1 END) Xuat_sac, SUM(CASE WHEN A.ID_xep_loai=2 THEN 1 END) Gioi, SUM(CASE WHEN A.ID_xep_loai=3 THEN 1 END) Kha, SUM(CASE WHEN A.ID_xep_loai=4 THEN 1 END) Trung_binh From MARK_DanhSachTotNghiep_TC A  JOIN STU_HoSoSinhVien B ON A.ID_sv=b.ID_sv Join STU_DanhSach C ON C.ID_sv=B.ID_sv JOIN STU_Lop D ON D.ID_lop=C.ID_lop Join STU_He E ON E.ID_he=D.ID_he JOIN STU_Khoa F ON F.ID_khoa=D.ID_khoa Join STU_ChuyenNganh G ON G.ID_chuyen_nganh=D.ID_chuyen_nganh INNER JOIN MARK_XetTotNghiep_PhamViSinhVien H On H.ID_SV=A.ID_SV And H.ID_dt=A.ID_dt INNER Join MARK_XetTotNghiep_LanXet I ON I.ID_xet_tot_nghiep=H.ID_xet_tot_nghiep Where I.ID_xet_tot_nghiep IN (" & _ID_xet_tot_nghiep & ")"
             If _SqlGroup <> "" Then
                 ' Strips the last comma for GROUP BY. With nothing chosen there is no GROUP BY and
                 ' one totals row.

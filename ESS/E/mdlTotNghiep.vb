@@ -37,4 +37,8 @@ Namespace ESS.Bussines
     ''' <summary>The screens create it before printing; the printing itself is the reports'.</summary>
     Public Class BaoCao
     End Class
+
+    ''' <summary>The grouping dialog creates it; the fields to group by are its own list.</summary>
+    Public Class TruongDuLieuSapXep_Bussines
+    End Class
 End Namespace
