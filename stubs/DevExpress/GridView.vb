@@ -237,8 +237,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
 #Region "Binding and columns"
         ''' <summary>Shows GridControl.DataSource: builds the columns, sorts by the grouped and sorted columns, focuses a row.</summary>
+        Private mInGridEvent As Integer
+
         Friend Sub BindData()
             If GridControl Is Nothing Then Exit Sub
+            If mInGridEvent > 0 AndAlso GridControl.IsHandleCreated Then
+                ' A handler rebinds while the grid is inside its own edit: done once the grid is out of it.
+                GridControl.BeginInvoke(New Action(AddressOf BindData))
+                Exit Sub
+            End If
             Dim prevHandle As Integer = FocusedRowHandle
             Dim prevRow As DataRow = GetFocusedDataRow()
             Dim source As Object = GridControl.DataSource
@@ -471,7 +478,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(cell.RowIndex, TryCast(Grid.Columns(cell.ColumnIndex).Tag, GridColumn), value))
         End Sub
 
-        ''' <summary>A user's edit reached the cell: the row takes the value, then CellValueChanged is raised.</summary>
         Friend Sub OnBeginEdit(ByVal rowIndex As Integer, ByVal colIndex As Integer)
             mEditing = True
             mOriginal = Grid.Rows(rowIndex).Cells(colIndex).Value
@@ -484,6 +490,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private mEditing As Boolean
         Private mOriginal As Object
 
+        ''' <summary>A user's edit reached the cell.</summary>
         Friend Sub OnCellValueChanged(ByVal rowIndex As Integer, ByVal colIndex As Integer)
             If mBusy > 0 OrElse rowIndex < 0 OrElse colIndex < 0 Then Exit Sub
             ' Leaving an editor with the value unchanged is no change.
@@ -492,21 +499,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
             mOriginal = now
             Dim col As GridColumn = TryCast(Grid.Columns(colIndex).Tag, GridColumn)
             Dim item As DataRowView = TryCast(Grid.Rows(rowIndex).DataBoundItem, DataRowView)
-            Dim raise As Action =
-                Sub()
-                    Dim h As Integer = rowIndex
-                    If item IsNot Nothing Then
-                        item.EndEdit()
-                        h = -1
-                        For i As Integer = 0 To RowCount - 1
-                            If mData(i).Row Is item.Row Then h = i : Exit For
-                        Next
-                        If h < 0 Then Exit Sub
-                    End If
-                    RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(h, col, GetRowCellValue(h, col)))
-                End Sub
-            ' The grid is still inside its own edit; the row is ended and the screen told once it is out.
-            If GridControl.IsHandleCreated Then GridControl.BeginInvoke(raise) Else raise()
+            ' The edited row is still the focused one while the screen is told, as in the original.
+            mInGridEvent += 1
+            Try
+                RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(rowIndex, col, now))
+            Finally
+                mInGridEvent -= 1
+            End Try
+            ' The row takes the value for good once the grid is out of its own edit.
+            If item IsNot Nothing Then
+                If GridControl.IsHandleCreated Then GridControl.BeginInvoke(New Action(AddressOf item.EndEdit)) Else item.EndEdit()
+            End If
         End Sub
 
         ''' <summary>A lookup cell shows the text of its value and takes back the value of the text chosen.</summary>

@@ -65,25 +65,26 @@ Public Class LuoiDevExpressTests
     End Sub
 
     <Fact>
-    Public Sub SuaO_VaoBang_RoiCellValueChanged()
+    Public Sub SuaO_RoiBamDongKhac_HandlerThayDongDangSua()
         Dim oSua As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs = Nothing
-        Dim trongBang As Object = Nothing
+        Dim dongDangSua As DataRow = Nothing
         AddHandler grvDanhSach.CellValueChanged, Sub(s, e)
                                                      oSua = e
-                                                     trongBang = dtSinhVien.Select("ID_sv = 2")(0)("Ho_ten", DataRowVersion.Current)
+                                                     dongDangSua = grvDanhSach.GetFocusedDataRow
                                                  End Sub
-        ' The user types a new name in row 1 (ID_sv 2) and leaves the cell.
-        Luoi.CurrentCell = Luoi.Rows(1).Cells(1)
+        ' The user types a new name in row 1 (ID_sv 2), then clicks row 2.
+        Luoi.CurrentCell = Luoi.Rows(1).Cells("Ho_ten")
         Luoi.BeginEdit(True)
         Luoi.EditingControl.Text = "Lê Văn B"
-        Luoi.EndEdit()
+        Luoi.CurrentCell = Luoi.Rows(2).Cells("Ho_ten")
         Application.DoEvents()
 
-        Assert.NotNull(oSua)
         Assert.Equal(1, oSua.RowHandle)
         Assert.Equal("Ho_ten", oSua.Column.FieldName)
         Assert.Equal("Lê Văn B", oSua.Value)
-        Assert.Equal("Lê Văn B", trongBang)
+        Assert.Equal(2, dongDangSua("ID_sv"))
+        Assert.Equal(2, grvDanhSach.FocusedRowHandle)
+        Assert.Equal("Lê Văn B", dtSinhVien.Select("ID_sv = 2")(0)("Ho_ten", DataRowVersion.Current))
 
         grvDanhSach.SetRowCellValue(0, "chon", True)
         Assert.Equal("Chon", oSua.Column.FieldName)
