@@ -24,6 +24,11 @@ Namespace A2
             Return id
         End Function
 
+        ''' <summary>A registration round (đợt) of the test's school year.</summary>
+        Public Function KyDangKy(ByVal Dot As Integer, ByVal Hoc_ky As Integer) As Integer
+            Return Connect.Insert("INSERT INTO PLAN_HocKyDangKy_TC (Dot, Hoc_ky, Nam_hoc) VALUES (?, ?, ?)", Dot, Hoc_ky, Nam_hoc)
+        End Function
+
         ''' <summary>Opens a screen as the list of screens does.</summary>
         Public Shared Function MoManHinh(Of T As Form)() As T
             Dim main As New CalviNo.lorlaVia_Main

@@ -123,7 +123,7 @@ Public Class ESSToolBar
         If DesignMode Then Exit Sub
         Try
             NapCombo(cmbID_he, "SELECT ID_he, Ten_he FROM STU_He ORDER BY ID_he")
-            NapCombo(cmbKhoa_hoc, "SELECT DISTINCT Khoa_hoc, CAST(Khoa_hoc AS CHAR) AS Ten FROM STU_Lop ORDER BY Khoa_hoc")
+            NapCombo(cmbKhoa_hoc, "SELECT DISTINCT Khoa_hoc, CAST(Khoa_hoc AS CHAR) AS Ten FROM STU_Lop WHERE Khoa_hoc IS NOT NULL ORDER BY Khoa_hoc")
             NapCombo(cmbID_khoa, "SELECT ID_khoa, Ten_khoa FROM STU_Khoa ORDER BY Ten_khoa")
             NapCombo(cmbID_chuyen_nganh, "SELECT ID_chuyen_nganh, Chuyen_nganh FROM STU_ChuyenNganh ORDER BY Chuyen_nganh")
         Catch ex As Exception

@@ -21,7 +21,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi
                  New Control() {cmbID_he, cmbID_khoa, cmbKhoa_hoc, cmbKy_dang_ky, dtpTu_ngay1, dtpDen_ngay1, dtpTu_ngay2, dtpDen_ngay2})
         NapCombo(cmbID_he, "SELECT ID_he, Ten_he FROM STU_He ORDER BY ID_he")
         NapCombo(cmbID_khoa, "SELECT ID_khoa, Ten_khoa FROM STU_Khoa ORDER BY Ten_khoa")
-        NapCombo(cmbKhoa_hoc, "SELECT DISTINCT Khoa_hoc, CAST(Khoa_hoc AS CHAR) AS Ten FROM STU_Lop ORDER BY Khoa_hoc")
+        NapCombo(cmbKhoa_hoc, "SELECT DISTINCT Khoa_hoc, CAST(Khoa_hoc AS CHAR) AS Ten FROM STU_Lop WHERE Khoa_hoc IS NOT NULL ORDER BY Khoa_hoc")
         NapCombo(cmbKy_dang_ky, "SELECT Ky_dang_ky, CONCAT('Đợt ', Dot, ' (Học kỳ ', Hoc_ky, ' năm học ', Nam_hoc, ')') FROM PLAN_HocKyDangKy_TC ORDER BY Nam_hoc, Hoc_ky, Dot")
         cmbID_he.Enabled = Not Sua : cmbID_khoa.Enabled = Not Sua : cmbKhoa_hoc.Enabled = Not Sua : cmbKy_dang_ky.Enabled = Not Sua
     End Sub

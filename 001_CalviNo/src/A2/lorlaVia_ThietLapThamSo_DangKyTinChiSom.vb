@@ -17,7 +17,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChiSom
                  New Control() {cmbID_he, cmbID_khoa, cmbKhoa_hoc, cmbHoc_ky, cmbNam_hoc, dtpTu_ngay1, dtpDen_ngay1})
         NapCombo(cmbID_he, "SELECT ID_he, Ten_he FROM STU_He ORDER BY ID_he")
         NapCombo(cmbID_khoa, "SELECT ID_khoa, Ten_khoa FROM STU_Khoa ORDER BY Ten_khoa")
-        NapCombo(cmbKhoa_hoc, "SELECT DISTINCT Khoa_hoc, CAST(Khoa_hoc AS CHAR) AS Ten FROM STU_Lop ORDER BY Khoa_hoc")
+        NapCombo(cmbKhoa_hoc, "SELECT DISTINCT Khoa_hoc, CAST(Khoa_hoc AS CHAR) AS Ten FROM STU_Lop WHERE Khoa_hoc IS NOT NULL ORDER BY Khoa_hoc")
         FillComboHocky(cmbHoc_ky)
         FillComboNamhoc(cmbNam_hoc)
     End Sub
