@@ -13,7 +13,7 @@ Namespace ESS.Bussines
 
         ''' <summary>The curriculum's subjects; with ID_mon only that subject.</summary>
         Public Function DanhSachMonHoc(Optional ByVal ID_mon As Integer = 0) As DataTable
-            Return Connect.Query("SELECT ct.ID_dt, ct.ID_mon, m.Ky_hieu, m.Ten_mon, ct.So_hoc_trinh, ct.Ky_thu, ct.Khong_xet_diem, ct.Khong_tinh_TBCHT" &
+            Return Connect.Query("SELECT ct.ID_mon, m.Ten_mon, m.Ky_hieu, ct.So_hoc_trinh, ct.ID_dt, ct.Ky_thu, ct.Khong_xet_diem, ct.Khong_tinh_TBCHT" &
                 " FROM PLAN_ChuongTrinhDaoTaoChiTiet ct INNER JOIN MARK_MonHoc m ON m.ID_mon = ct.ID_mon" &
                 " WHERE ct.ID_dt = ? AND (? = 0 OR ct.ID_mon = ?) ORDER BY ct.Ky_thu, m.Ky_hieu", mID_dt, ID_mon, ID_mon)
         End Function

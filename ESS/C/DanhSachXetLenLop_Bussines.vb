@@ -119,27 +119,27 @@ Namespace ESS.Bussines
         ''' latest earlier review) and, in Ly_do, the reasons given so far.
         ''' </summary>
         Public Function getLan_canh_bao(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal ID_sv As Integer, ByRef Ly_do As String) As Integer
-            Dim dt As DataTable = Connect.Query("SELECT Muc_canh_bao_ky, Lan_canh_bao_hd, Ly_do_cac_ky FROM MARK_XetLenLop WHERE ID_sv = ?" &
+            Dim dt As DataTable = Connect.Query("SELECT Lan_canh_bao, Lan_canh_bao_hd, Ly_do_cac_ky FROM MARK_XetLenLop WHERE ID_sv = ?" &
                 " AND (Nam_hoc < ? OR (Nam_hoc = ? AND Hoc_ky < ?)) ORDER BY Nam_hoc DESC, Hoc_ky DESC LIMIT 1", ID_sv, Nam_hoc, Nam_hoc, Hoc_ky)
             Ly_do = ""
             If dt.Rows.Count = 0 Then Return 0
             Ly_do = dt.Rows(0)("Ly_do_cac_ky").ToString
-            Return Math.Max(CInt(dt.Rows(0)("Muc_canh_bao_ky")), CInt(dt.Rows(0)("Lan_canh_bao_hd")))
+            Return If(CInt(dt.Rows(0)("Lan_canh_bao_hd")) > 0, CInt(dt.Rows(0)("Lan_canh_bao_hd")), CInt(dt.Rows(0)("Lan_canh_bao")))
         End Function
 
         Public Function KiemTraTonTai_CanhBao(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String) As Boolean
             Return CInt(Connect.Scalar("SELECT COUNT(*) FROM MARK_XetLenLop WHERE ID_sv = ? AND Hoc_ky = ? AND Nam_hoc = ?", ID_sv, Hoc_ky, Nam_hoc)) > 0
         End Function
 
-        Public Function Insert_XetLenLop_KhiTongHop(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Muc_canh_bao_ky As Integer, ByVal Ly_do As Object,
+        Public Function Insert_XetLenLop_KhiTongHop(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Lan_canh_bao As Integer, ByVal Ly_do As Object,
                                                     ByVal So_TCTL As Object, ByVal TBCTL As Object, ByVal So_TCHT As Object, ByVal TBCHT_Ky As Object, ByVal Lan_xet As Integer,
                                                     ByVal XepHang_Nam_DaoTao As Object, ByVal Ly_do_cac_ky As String, ByVal TBCHT_Ky_Truoc As Object, ByVal Ly_do_ky_xet As String,
                                                     ByVal TBCTL_Ky As Object, ByVal TBCTL_Ky_Truoc As Object, ByVal So_TC_No As Object, ByVal ID_xep_hang As Object, ByVal ID_xep_loai As Object,
-                                                    ByVal Lan_canh_bao As Integer, ByVal So_TCHT_Ky As Object, ByVal Muc_canh_bao_ky_truoc As Integer, ByVal TBCHT_Nam As String) As Integer
-            Return Connect.ExecuteSql("INSERT INTO MARK_XetLenLop (ID_sv, Hoc_ky, Nam_hoc, Muc_canh_bao_ky, Ly_do, So_TCTL, TBCTL, So_TCHT, TBCHT_Ky, Lan_xet, XepHang_Nam_DaoTao," &
-                " Ly_do_cac_ky, TBCHT_Ky_Truoc, Ly_do_ky_xet, TBCTL_Ky, TBCTL_Ky_Truoc, So_TC_No, ID_xep_hang, ID_xep_loai, Lan_canh_bao, So_TCHT_Ky, Muc_canh_bao_ky_truoc, TBCHT_Nam)" &
-                " VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", ID_sv, Hoc_ky, Nam_hoc, Muc_canh_bao_ky, Ly_do, So_TCTL, TBCTL, So_TCHT, TBCHT_Ky, Lan_xet,
-                XepHang_Nam_DaoTao, Ly_do_cac_ky, TBCHT_Ky_Truoc, Ly_do_ky_xet, TBCTL_Ky, TBCTL_Ky_Truoc, So_TC_No, ID_xep_hang, ID_xep_loai, Lan_canh_bao, So_TCHT_Ky,
+                                                    ByVal Muc_canh_bao_ky As Integer, ByVal So_TCHT_Ky As Object, ByVal Muc_canh_bao_ky_truoc As Integer, ByVal TBCHT_Nam As String) As Integer
+            Return Connect.ExecuteSql("INSERT INTO MARK_XetLenLop (ID_sv, Hoc_ky, Nam_hoc, Lan_canh_bao, Ly_do, So_TCTL, TBCTL, So_TCHT, TBCHT_Ky, Lan_xet, XepHang_Nam_DaoTao," &
+                " Ly_do_cac_ky, TBCHT_Ky_Truoc, Ly_do_ky_xet, TBCTL_Ky, TBCTL_Ky_Truoc, So_TC_No, ID_xep_hang, ID_xep_loai, Muc_canh_bao_ky, So_TCHT_Ky, Muc_canh_bao_ky_truoc, TBCHT_Nam)" &
+                " VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", ID_sv, Hoc_ky, Nam_hoc, Lan_canh_bao, Ly_do, So_TCTL, TBCTL, So_TCHT, TBCHT_Ky, Lan_xet,
+                XepHang_Nam_DaoTao, Ly_do_cac_ky, TBCHT_Ky_Truoc, Ly_do_ky_xet, TBCTL_Ky, TBCTL_Ky_Truoc, So_TC_No, ID_xep_hang, ID_xep_loai, Muc_canh_bao_ky, So_TCHT_Ky,
                 Muc_canh_bao_ky_truoc, Val(TBCHT_Nam))
         End Function
 
@@ -157,7 +157,7 @@ Namespace ESS.Bussines
 
 #Region "Tổng hợp"
         Private Const SQL_XET As String = "SELECT x.*, hs.Ma_sv, hs.Ho_ten, hs.Ho_dem, hs.Ten, hs.Ngay_sinh, h.Ten_he, k.Ten_khoa, l.Khoa_hoc, l.ID_lop, l.Ten_lop," &
-            " IF(x.Muc_canh_bao_ky = 1, 'X', '') AS Muc_canh_cao1, IF(x.Muc_canh_bao_ky = 2, 'X', '') AS Muc_canh_cao2, IF(x.Muc_canh_bao_ky >= 3, 'X', '') AS Muc_canh_cao3," &
+            " IF(x.Lan_canh_bao = 1, 'X', '') AS Muc_canh_cao1, IF(x.Lan_canh_bao = 2, 'X', '') AS Muc_canh_cao2, IF(x.Lan_canh_bao >= 3, 'X', '') AS Muc_canh_cao3," &
             " IFNULL(x.Ly_do_ky_xet, '') AS Ly_do_xet" &
             " FROM MARK_XetLenLop x INNER JOIN STU_HoSoSinhVien hs ON hs.ID_sv = x.ID_sv INNER JOIN STU_DanhSach ds ON ds.ID_sv = x.ID_sv" &
             " INNER JOIN STU_Lop l ON l.ID_lop = ds.ID_lop LEFT JOIN STU_He h ON h.ID_he = l.ID_he LEFT JOIN STU_Khoa k ON k.ID_khoa = l.ID_khoa" &
@@ -170,10 +170,10 @@ Namespace ESS.Bussines
             Return dt
         End Function
 
-        ''' <summary>Students warned this term or before, with a mark in the column of their level.</summary>
+        ''' <summary>Students at a warning level up to the term, with a mark in the column of their level.</summary>
         Public Function TongHop_CanhBao_3Muc(ByVal dsID_lop As String, ByVal ID_he As Integer, ByVal ID_khoa As Integer, ByVal Khoa_hoc As Integer,
                                              ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Lan_xet As Integer, ByVal Loai As Integer) As DataTable
-            Return DanhSachXet(dsID_lop, Hoc_ky, Nam_hoc, " AND (x.Muc_canh_bao_ky > 0 OR x.Muc_canh_bao_ky_truoc > 0)")
+            Return DanhSachXet(dsID_lop, Hoc_ky, Nam_hoc, " AND x.Lan_canh_bao > 0")
         End Function
 
         ''' <summary>Every reviewed student; the prints keep those not expelled.</summary>
@@ -197,9 +197,9 @@ Namespace ESS.Bussines
                 Dim xl As Integer = i
                 nhom.Add(i.ToString, Function(r) CInt(r("ID_xep_loai")) = xl)
             Next
-            nhom.Add("HT", Function(r) CInt(r("Muc_canh_bao_ky")) < 3)
-            nhom.Add("CB", Function(r) CInt(r("Muc_canh_bao_ky")) >= 1 AndAlso CInt(r("Muc_canh_bao_ky")) < 3)
-            nhom.Add("TH", Function(r) CInt(r("Muc_canh_bao_ky")) >= 3)
+            nhom.Add("HT", Function(r) CInt(r("Lan_canh_bao")) < 3)
+            nhom.Add("CB", Function(r) CInt(r("Lan_canh_bao")) >= 1 AndAlso CInt(r("Lan_canh_bao")) < 3)
+            nhom.Add("TH", Function(r) CInt(r("Lan_canh_bao")) >= 3)
             For Each k As String In nhom.Keys
                 Dim p As String = If(IsNumeric(k), "", k)
                 For Each c As String In {"SL", "PT", "KPT", "HPT"}
@@ -243,7 +243,7 @@ Namespace ESS.Bussines
         End Function
 
         Public Function TongHop_LanCanhBao_Lop(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal dsID_lop As String) As DataTable
-            Return DemCanhBao(Hoc_ky, Nam_hoc, dsID_lop, "h.Ten_he, l.Khoa_hoc, l.Ten_lop", "GREATEST(x.Muc_canh_bao_ky, x.Lan_canh_bao_hd)")
+            Return DemCanhBao(Hoc_ky, Nam_hoc, dsID_lop, "h.Ten_he, l.Khoa_hoc, l.Ten_lop", "x.Lan_canh_bao")
         End Function
 
         Public Function TongHop_LanCanhBao_Lop_Ky_xet(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal dsID_lop As String) As DataTable
@@ -251,7 +251,7 @@ Namespace ESS.Bussines
         End Function
 
         Public Function TongHop_LanCanhBao_Khoa_New(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal dsID_lop As String) As DataTable
-            Return DemCanhBao(Hoc_ky, Nam_hoc, dsID_lop, "k.Ten_khoa", "GREATEST(x.Muc_canh_bao_ky, x.Lan_canh_bao_hd)")
+            Return DemCanhBao(Hoc_ky, Nam_hoc, dsID_lop, "k.Ten_khoa", "x.Lan_canh_bao")
         End Function
 #End Region
     End Class

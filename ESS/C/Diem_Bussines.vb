@@ -236,12 +236,22 @@ Namespace ESS.Bussines
 #End Region
 
 #Region "Xét lên lớp"
-        ''' <summary>The stored review results of the students of some classes (comma list) in a term.</summary>
+        ''' <summary>
+        ''' The stored review results of the students of some classes (comma list) in a term, with the
+        ''' grades of the accumulated (Xep_hang) and term (Xep_loai) averages.
+        ''' </summary>
         Public Function HienThi_DanhSach_XetLenLop_DaXet(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal dsID_lop As String) As DataTable
-            Return Connect.Query("SELECT x.*, hs.Ma_sv, hs.Ho_ten, hs.Ho_dem, hs.Ten, hs.Ngay_sinh, l.ID_lop, l.Ten_lop, l.Khoa_hoc," &
-                " x.Lan_canh_bao AS Xep_hang, '' AS Xep_loai FROM MARK_XetLenLop x" &
+            Dim dt As DataTable = Connect.Query("SELECT x.*, hs.Ma_sv, hs.Ho_ten, hs.Ho_dem, hs.Ten, hs.Ngay_sinh, l.ID_lop, l.Ten_lop, l.Khoa_hoc" &
+                " FROM MARK_XetLenLop x" &
                 " INNER JOIN STU_HoSoSinhVien hs ON hs.ID_sv = x.ID_sv INNER JOIN STU_DanhSach ds ON ds.ID_sv = x.ID_sv INNER JOIN STU_Lop l ON l.ID_lop = ds.ID_lop" &
                 " WHERE x.Hoc_ky = ? AND x.Nam_hoc = ? AND FIND_IN_SET(ds.ID_lop, ?) ORDER BY l.Ten_lop, hs.Ten, hs.Ho_ten", Hoc_ky, Nam_hoc, dsID_lop)
+            dt.Columns.Add("Xep_hang", GetType(String))
+            dt.Columns.Add("Xep_loai", GetType(String))
+            For Each r As DataRow In dt.Rows
+                r("Xep_hang") = XepLoai(CDbl(r("TBCTL")))
+                r("Xep_loai") = XepLoai(CDbl(r("TBCHT_Ky")))
+            Next
+            Return dt
         End Function
 
         ''' <summary>Stores the review board's warning level of a student in a term.</summary>
