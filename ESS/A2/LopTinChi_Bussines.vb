@@ -24,29 +24,39 @@ Namespace ESS.Bussines
             " LEFT JOIN PLAN_LopTinChi_TC lt ON ltc.ID_lop_lt=lt.ID_lop_tc" &
             " LEFT JOIN (SELECT ID_lop_tc, COUNT(*) AS So_sv FROM STU_DanhSachLopTinChi WHERE Huy_dang_ky=0 GROUP BY ID_lop_tc) dk ON dk.ID_lop_tc=ltc.ID_lop_tc"
 
-        ''' <summary>Các lớp tín chỉ của một kỳ đăng ký, mỗi dòng một lớp.</summary>
+        ''' <summary>
+        ''' Các lớp tín chỉ của một kỳ đăng ký, mỗi dòng một lớp theo một phạm vi đăng ký của học phần (ID_he, Khoa_hoc,
+        ''' ID_khoa, ID_nganh, ID_chuyen_nganh; 0 = mọi). idx_mon là thứ tự học phần theo ID_mon_tc (từ 0); Lop_dang_ky là
+        ''' các lớp hành chính được đăng ký lớp đó.
+        ''' </summary>
         Public Function DanhSachLopHocPhanTinChi(ByVal Ky_dang_ky As Integer) As DataTable
-            Dim dt As DataTable = Connect.Query("SELECT CAST(0 AS UNSIGNED) AS Chon, mtc.ID_mon_tc, ltc.ID_lop_tc, mtc.ID_mon, mtc.idx_mon, mtc.Locked," &
-                " mh.Ky_hieu, mh.Ten_mon, mtc.Ky_hieu_lop_tc, " & TEN_LOP_TC & " AS Ten_lop_tc, mtc.So_hoc_trinh AS So_tin_chi, ltc.STT_lop," &
-                " mtc.He_so, ltc.So_sv_min, ltc.So_sv_max, ca.Ten_ca, ph.Ten_phong, IFNULL(dk.So_sv,0) AS Lop_dang_ky" &
+            Dim dt As DataTable = Connect.Query("SELECT CAST(0 AS UNSIGNED) AS Chon, mtc.ID_mon_tc, ltc.ID_lop_tc, mtc.ID_mon," &
+                " DENSE_RANK() OVER (ORDER BY mtc.ID_mon_tc) - 1 AS idx_mon, mtc.Locked, mh.Ky_hieu, mh.Ten_mon, mtc.Ky_hieu_lop_tc," &
+                " " & TEN_LOP_TC & " AS Ten_lop_tc, mtc.So_hoc_trinh AS So_tin_chi, ltc.STT_lop, mtc.He_so, ltc.So_sv_min, ltc.So_sv_max," &
+                " ca.Ten_ca, ph.Ten_phong, (SELECT GROUP_CONCAT(l.Ten_lop ORDER BY l.Ten_lop SEPARATOR ', ') FROM PLAN_PhamViDangKyLop_TC pl" &
+                " INNER JOIN STU_Lop l ON pl.ID_lop=l.ID_lop WHERE pl.ID_lop_tc=ltc.ID_lop_tc) AS Lop_dang_ky," &
+                " IFNULL(pv.ID_he,0) AS ID_he, IFNULL(pv.Khoa_hoc,0) AS Khoa_hoc, IFNULL(pv.ID_khoa,0) AS ID_khoa," &
+                " IFNULL(pv.ID_nganh,0) AS ID_nganh, IFNULL(pv.ID_chuyen_nganh,0) AS ID_chuyen_nganh" &
                 TU_LOP_TC & " LEFT JOIN PLAN_CaHoc ca ON ltc.Ca_hoc=ca.Ca LEFT JOIN PLAN_PhongHoc ph ON ltc.ID_phong=ph.ID_phong" &
-                " WHERE mtc.Ky_dang_ky=? ORDER BY mh.Ten_mon, ltc.ID_lop_lt, ltc.STT_lop", Ky_dang_ky)
+                " LEFT JOIN PLAN_PhamViDangKy_TC pv ON pv.ID_mon_tc=mtc.ID_mon_tc" &
+                " WHERE mtc.Ky_dang_ky=? ORDER BY mh.Ten_mon, mtc.ID_mon_tc, ltc.ID_lop_lt, ltc.STT_lop", Ky_dang_ky)
             Return DanhSachLopTinChi_Bussines.CotChon(dt)
         End Function
 
         ''' <summary>
-        ''' Số sinh viên đăng ký từng lớp tín chỉ trong học kỳ, năm học; khi chọn lớp hành chính (ID_lops) chỉ các lớp
-        ''' tín chỉ có sinh viên của các lớp đó đăng ký.
+        ''' Số sinh viên đăng ký từng lớp tín chỉ trong học kỳ, năm học; khi đã chọn hệ (trên cây lớp) chỉ các lớp có
+        ''' phạm vi đăng ký phủ hệ, khoa, khoá, chuyên ngành đã chọn.
         ''' </summary>
         Public Function HienThi_ESSLopSVDangKyTinChi(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal ID_he As Integer, ByVal ID_khoa As Integer,
                                                      ByVal Khoa_hoc As Integer, ByVal ID_chuyen_nganh As Integer, ByVal ID_lops As String) As DataTable
-            If ID_lops Is Nothing OrElse ID_lops.Trim = "" Then ID_lops = "0"
             Dim dt As DataTable = Connect.Query("SELECT CAST(0 AS UNSIGNED) AS Chon, ltc.ID_lop_tc, mtc.ID_mon_tc, hk.Dot, mh.Ky_hieu, mh.Ten_mon," &
                 " " & TEN_LOP_TC & " AS Ten_lop, mtc.So_hoc_trinh AS So_tin_chi, ltc.So_sv_min, ltc.So_sv_max, IFNULL(dk.So_sv,0) AS So_sv_dang_ky," &
-                " IFNULL(ltc.Huy_lop,0) AS Huy_lop, IFNULL(ltc.Ly_do,'') AS Ly_do, gv.Ma_cb, gv.Ho_ten" &
+                " CAST(ltc.Huy_lop AS SIGNED) AS Huy_lop, IFNULL(ltc.Ly_do,'') AS Ly_do, gv.Ma_cb, gv.Ho_ten" &
                 TU_LOP_TC & " LEFT JOIN PLAN_GiaoVien gv ON ltc.ID_cb=gv.ID_cb" &
-                " WHERE hk.Hoc_ky=? AND hk.Nam_hoc=? AND (?='0' OR EXISTS (SELECT 1 FROM STU_DanhSachLopTinChi d INNER JOIN STU_DanhSach s ON d.ID_sv=s.ID_sv" &
-                " WHERE d.ID_lop_tc=ltc.ID_lop_tc AND FIND_IN_SET(s.ID_lop, ?)))", Hoc_ky, Nam_hoc, ID_lops, ID_lops)
+                " WHERE hk.Hoc_ky=? AND hk.Nam_hoc=? AND (?=0 OR EXISTS (SELECT 1 FROM PLAN_PhamViDangKy_TC pv WHERE pv.ID_mon_tc=mtc.ID_mon_tc AND pv.ID_he IN (0, ?)" &
+                " AND (?=0 OR pv.ID_khoa IN (0, ?)) AND (?=0 OR pv.Khoa_hoc IN (0, ?)) AND (?=0 OR pv.ID_chuyen_nganh IN (0, ?))))" &
+                " ORDER BY mh.Ten_mon, ltc.ID_lop_lt, ltc.STT_lop",
+                Hoc_ky, Nam_hoc, ID_he, ID_he, ID_khoa, ID_khoa, Khoa_hoc, Khoa_hoc, ID_chuyen_nganh, ID_chuyen_nganh)
             Return DanhSachLopTinChi_Bussines.CotChon(dt)
         End Function
 

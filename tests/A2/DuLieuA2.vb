@@ -5,12 +5,13 @@ Namespace A2
     Friend Class DuLieuA2
         Public ReadOnly ID_he, ID_khoa, ID_chuyen_nganh, ID_lop As Integer
         Public ReadOnly Ma As String = "A2" & New Random().Next(100000, 999999)
-        ''' <summary>The oldest school year the combos offer; the A2 tests own its rows.</summary>
-        Public ReadOnly Nam_hoc As String = (Today.Year - 10) & "-" & (Today.Year - 9)
+        ''' <summary>The second oldest school year the combos offer; the A2 tests own its rows.</summary>
+        Public ReadOnly Nam_hoc As String = (Today.Year - 9) & "-" & (Today.Year - 8)
 
         Public Sub New()
             CalviNo.Start.KhoiTao()
             CalviNo.mdlMsg.TuDongTraLoi = MsgBoxResult.Yes
+            Connect.ExecuteSql("DELETE FROM PLAN_HocKyDangKy_TC WHERE Nam_hoc=?", Nam_hoc)
             ID_he = Connect.Insert("INSERT INTO STU_He (Ma_he, Ten_he) VALUES (?, ?)", Ma, "Hệ " & Ma)
             ID_khoa = Connect.Insert("INSERT INTO STU_Khoa (Ma_khoa, Ten_khoa) VALUES (?, ?)", Ma, "Khoa " & Ma)
             ID_chuyen_nganh = Connect.Insert("INSERT INTO STU_ChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (?, ?)", Ma, "CN " & Ma)
@@ -28,6 +29,22 @@ Namespace A2
         Public Function KyDangKy(ByVal Dot As Integer, ByVal Hoc_ky As Integer) As Integer
             Return Connect.Insert("INSERT INTO PLAN_HocKyDangKy_TC (Dot, Hoc_ky, Nam_hoc) VALUES (?, ?, ?)", Dot, Hoc_ky, Nam_hoc)
         End Function
+
+        ''' <summary>A course of a round, open to this programme, with its sections (So_sv_min 2, So_sv_max 40); returns ID_mon_tc.</summary>
+        Public Function HocPhan(ByVal Ky_dang_ky As Integer, ByVal Ky_hieu As String, ByVal So_lop As Integer, ByRef ID_lop_tc() As Integer) As Integer
+            Dim ID_mon As Integer = Connect.Insert("INSERT INTO MARK_MonHoc (Ky_hieu, Ten_mon, ID_khoa_nhap_diem) VALUES (?, ?, ?)", Ma & Ky_hieu, "Môn " & Ky_hieu, ID_khoa)
+            Dim ID_mon_tc As Integer = Connect.Insert("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, Ky_hieu_lop_tc, So_hoc_trinh) VALUES (?, ?, ?, 3)", Ky_dang_ky, ID_mon, Ky_hieu & "-" & Ma)
+            Connect.ExecuteSql("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc) VALUES (?, ?, 61)", ID_mon_tc, ID_he)
+            ReDim ID_lop_tc(So_lop - 1)
+            For i As Integer = 0 To So_lop - 1
+                ID_lop_tc(i) = Connect.Insert("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, STT_lop, So_sv_min, So_sv_max) VALUES (?, ?, 2, 40)", ID_mon_tc, i + 1)
+            Next
+            Return ID_mon_tc
+        End Function
+
+        Public Sub DangKy(ByVal ID_sv As Integer, ByVal ID_lop_tc As Integer)
+            Connect.ExecuteSql("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, ID_bien_lai, So_tien) VALUES (?, ?, 1, 500000)", ID_sv, ID_lop_tc)
+        End Sub
 
         ''' <summary>Opens a screen as the list of screens does.</summary>
         Public Shared Function MoManHinh(Of T As Form)() As T

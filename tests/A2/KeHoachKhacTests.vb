@@ -18,7 +18,7 @@ Namespace A2
 
         Private Function MoManHinh() As lorlaVia_KeHoachKhacList
             Dim f = DuLieuA2.MoManHinh(Of lorlaVia_KeHoachKhacList)()
-            f.cmbNam_hoc.SelectedValue = d.Nam_hoc
+            f.cmbNam_hoc.SelectedValue = Today.Year - 9
             Return f
         End Function
 
