@@ -607,6 +607,9 @@ Public Class lorlaVia_InThoiKhoaBieuSinhVien
                 ' Works on a copy, so writing the student details into every row leaves the bound
                 ' table unchanged.
                 dt = dv.ToTable.Copy
+                For Each c As String In New String() {"Ho_ten_sv", "Ma_sv", "Chuyen_nganh", "Ten_khoa", "So_HP", "So_TC", "Hoc_phi"}
+                    If Not dt.Columns.Contains(c) Then dt.Columns.Add(c)
+                Next
                 For i As Integer = 0 To dt.Rows.Count - 1
                     dt.Rows(i).Item("Ho_ten_sv") = mHo_ten
                     dt.Rows(i).Item("Ma_sv") = txtMa_sv.Text

@@ -22,6 +22,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChiSom_DanhSach
             SetUpDataGridView(dgvDanhSach)
             ' Load combo
             FillComboBox()
+            Reload()
             ' Set trạng thái loader = true
             Loader = True
             ' Phân quyền truy cập trong biểu mẫu

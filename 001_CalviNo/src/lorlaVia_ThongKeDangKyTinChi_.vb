@@ -199,7 +199,7 @@ Public Class lorlaVia_ThongKeDangKyTinChi_
                 Dim So_sv_dang_ky As Integer = CInt(view(i)("So_sv_dang_ky"))
 
                 Dim TKB As String = String.Empty, ID_GiaoVien_tu As Integer
-                obj.TKB_Lop_tin_chi(0, TKB, ID_GiaoVien_tu)
+                obj.TKB_Lop_tin_chi(ID_lop_tc_tu, TKB, ID_GiaoVien_tu)
                 ' The round and term are taken from their list positions, not their selected
                 ' values, so the second item becomes 2. The combo order must match the numbering.
                 Dim ky_dang_ky_tu As Integer = obj.Ky_dang_ky(cmbKy_dang_ky.SelectedIndex + 1, cmbHoc_ky.SelectedIndex + 1, cmbNam_hoc.Text)
@@ -232,9 +232,9 @@ Public Class lorlaVia_ThongKeDangKyTinChi_
     End Sub
 
     ''' <summary>
-    ''' Changing the term reloads the rounds that belong to it.
+    ''' Changing the term or the school year reloads the rounds that belong to it.
     ''' </summary>
-    Private Sub cmbHoc_ky_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbHoc_ky.SelectedIndexChanged
+    Private Sub cmbHoc_ky_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbHoc_ky.SelectedIndexChanged, cmbNam_hoc.SelectedIndexChanged
         Fill_Dot()
     End Sub
 
