@@ -7,6 +7,7 @@ DROP TABLE IF EXISTS MARK_ThanhPhanDiem;
 DROP TABLE IF EXISTS MARK_XetLenLop;
 DROP TABLE IF EXISTS STU_DiemRenLuyen;
 DROP TABLE IF EXISTS SYS_ThamSoHeThong;
+DROP TABLE IF EXISTS PLAN_MonHocNhomHocPhan;
 DROP TABLE IF EXISTS tinchi.udeKetQua;
 DROP TABLE IF EXISTS tinchi.udeHoSoSv;
 
@@ -109,6 +110,12 @@ CREATE TABLE SYS_ThamSoHeThong (
   Ten_tham_so VARCHAR(50) NOT NULL PRIMARY KEY,
   Gia_tri VARCHAR(200) NULL,
   Active TINYINT(1) NOT NULL DEFAULT 0
+);
+
+-- Subject groups (nhóm học phần) a subject belongs to (MARK_MonHoc.ID_nhom_hp).
+CREATE TABLE PLAN_MonHocNhomHocPhan (
+  ID_nhom_hp INT AUTO_INCREMENT PRIMARY KEY,
+  Ten_nhom VARCHAR(200) NOT NULL DEFAULT ''
 );
 
 -- The older credit system's review results, read by the import of XetLenLop.
