@@ -3,7 +3,7 @@ Imports ESS.Bussines
 Imports ESSConnect
 
 Namespace A2
-    ''' <summary>Section students (jobs A34–A36, A45–A48): the section tree, the transfer dialog and the registration classes.</summary>
+    ''' <summary>Section students (jobs A45, A48) through the registration classes.</summary>
     <Collection("GiaoDien")>
     Public Class DanhSachLopTinChiTests
         Private ReadOnly d As New DuLieuA2
@@ -19,65 +19,6 @@ Namespace A2
             d.DangKy(mSv(0), mLop(0))
             d.DangKy(mSv(1), mLop(0))
             Connect.ExecuteSql("UPDATE STU_DanhSachLopTinChi SET ID_bien_lai=0 WHERE ID_sv=?", mSv(1))
-        End Sub
-
-        ''' <summary>The section tree on a form, showing the test's round, with the node of section ID_lop_tc selected.</summary>
-        Private Function Cay(ByVal ID_lop_tc As Integer) As TreeViewLopTinChi
-            Dim f As New Form
-            Dim trv As New TreeViewLopTinChi
-            f.Controls.Add(trv)
-            f.Show()
-            trv.cmbHoc_ky.SelectedValue = 1
-            trv.cmbNam_hoc.SelectedValue = d.Nam_hoc
-            trv.cmbKy_dang_ky.SelectedValue = mKy
-            For Each n As TreeNode In trv.trvLop.Nodes
-                For Each c As TreeNode In n.Nodes
-                    If CInt(CType(c.Tag, DataRow)("ID_lop_tc")) = ID_lop_tc Then trv.trvLop.SelectedNode = c
-                Next
-            Next
-            Return trv
-        End Function
-
-        <Fact>
-        Public Sub A34_CayLopTinChi_DanhSachSinhVien()
-            Dim trv = Cay(mLop(0))
-            Assert.Equal(mID_mon_tc, trv.ID_mon_tc)
-            Assert.Equal("Môn DS|" & d.Ma & "DS|3", trv.Ten_mon)
-            Assert.Equal("DS-" & d.Ma & " (N01)", trv.Ten_lop_tc)
-            Assert.Equal(61, trv.Khoa_hoc)
-            Dim dt As DataTable = New DanhSachLopTinChi_Bussines(trv.ID_mon_tc, trv.ID_lop_tc, "admin", 0).Danh_sach_sinh_vien()
-            Assert.Equal(2, dt.Rows.Count)
-            dt.DefaultView.RowFilter = "ID_bien_lai>0"
-            Assert.Equal(1, dt.DefaultView.Count)
-            Assert.Equal(d.Ma & "An", dt.DefaultView(0)("Ma_sv").ToString)
-            ' The other section of the course is offered as the transfer target.
-            Assert.Equal(1, trv.dtLopTC_Chon.Rows.Count)
-            Assert.Equal(mLop(1), CInt(trv.dtLopTC_Chon.Rows(0)("ID_lop_tc")))
-            trv.FindForm.Close()
-        End Sub
-
-        <Fact>
-        Public Sub A35_XoaDangKy()
-            Dim cls As New DanhSachLopTinChi_Bussines(mID_mon_tc, mLop(0), "admin", 0)
-            cls.Xoa_ESSDanhSachLopTinChi_Mon(mSv(1).ToString, mLop(0))
-            Assert.Equal(1, cls.Danh_sach_sinh_vien().Rows.Count)
-        End Sub
-
-        <Fact>
-        Public Sub A36_ChuyenLop_QuaHopThoaiLopDich()
-            Dim trv = Cay(mLop(0))
-            Dim frm As New lorlaVia_DanhSachLopTinChi_New(mSv(0) & "," & mSv(1), trv.dtLopTC_Chon)
-            frm.Show()
-            CType(frm.grvHocPhan.DataSource, DataView)(0)("Chon") = True
-            frm.cmdAdd.PerformClick()
-            Assert.Equal(1, CInt(frm.Tag))
-            Dim cls As New DanhSachLopTinChi_Bussines(mID_mon_tc, mLop(0), "admin", 0)
-            For Each id As Integer In mSv
-                cls.CapNhat_HuyDangKyHocPhan(id, mLop(0), True)
-            Next
-            Assert.Equal(0, cls.Danh_sach_sinh_vien().Rows.Count)
-            Assert.Equal(2, New DanhSachLopTinChi_Bussines(mID_mon_tc, mLop(1), "admin", 0).Danh_sach_sinh_vien().Rows.Count)
-            trv.FindForm.Close()
         End Sub
 
         <Fact>

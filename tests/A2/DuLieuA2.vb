@@ -72,6 +72,31 @@ Namespace A2
             End Try
         End Sub
 
+        ''' <summary>Shows the round in the section tree and selects the node of the section (0: the course's node).</summary>
+        Public Shared Sub ChonLopTinChi(ByVal trv As CalviNo.TreeViewLopTinChi, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Ky_dang_ky As Integer,
+                                        ByVal ID_mon_tc As Integer, ByVal ID_lop_tc As Integer)
+            trv.cmbHoc_ky.SelectedValue = Hoc_ky
+            trv.cmbNam_hoc.SelectedValue = Nam_hoc
+            trv.cmbKy_dang_ky.SelectedValue = Ky_dang_ky
+            For Each n As TreeNode In trv.trvLop.Nodes
+                If CInt(CType(n.Tag, DataRow)("ID_mon_tc")) <> ID_mon_tc Then Continue For
+                If ID_lop_tc = 0 Then trv.trvLop.SelectedNode = n
+                For Each c As TreeNode In n.Nodes
+                    If CInt(CType(c.Tag, DataRow)("ID_lop_tc")) = ID_lop_tc Then trv.trvLop.SelectedNode = c
+                Next
+            Next
+        End Sub
+
+        ''' <summary>The newest workbook the exports wrote to the temp folder, as text (cells by ";", rows by "|").</summary>
+        Public Shared Function TepXuatMoiNhat(ByVal Sau As Date) As String
+            Dim tep As IO.FileInfo = New IO.DirectoryInfo(IO.Path.GetTempPath).GetFiles("Export_*.xls").OrderBy(Function(x) x.LastWriteTime).LastOrDefault
+            If tep Is Nothing OrElse tep.LastWriteTime < Sau Then Return ""
+            Using fs As New IO.FileStream(tep.FullName, IO.FileMode.Open, IO.FileAccess.Read)
+                Dim sh = NPOI.SS.UserModel.WorkbookFactory.Create(fs).GetSheetAt(0)
+                Return String.Join("|", Enumerable.Range(0, sh.LastRowNum + 1).Select(Function(i) If(sh.GetRow(i) Is Nothing, "", String.Join(";", sh.GetRow(i).Cells.Select(Function(c) c.ToString)))))
+            End Using
+        End Function
+
         ''' <summary>Makes the grid row whose column has the value the current row.</summary>
         Public Shared Sub ChonDong(ByVal grd As DataGridView, ByVal cot As String, ByVal gia_tri As Object)
             For Each r As DataGridViewRow In grd.Rows

@@ -16,6 +16,7 @@ Public Class TreeViewLopTinChi
     Friend WithEvents trvLop As New TreeView With {.Dock = DockStyle.Fill, .CheckBoxes = True, .HideSelection = False}
     Private Loader As Boolean = False
     Private dtLop As DataTable
+    Private mDangDanhDau As Boolean = False
 
 #Region "Property"
     Public Property Hoc_ky As Integer
@@ -112,11 +113,14 @@ Public Class TreeViewLopTinChi
         RaiseEvent TreeNodeSelected_()
     End Sub
 
+    ''' <summary>Đánh dấu học phần là đánh dấu mọi lớp của nó.</summary>
     Private Sub trvLop_AfterCheck(sender As Object, e As TreeViewEventArgs) Handles trvLop.AfterCheck
-        If e.Action = TreeViewAction.Unknown Then Exit Sub
+        If mDangDanhDau Then Exit Sub
+        mDangDanhDau = True
         For Each n As TreeNode In e.Node.Nodes
             n.Checked = e.Node.Checked
         Next
+        mDangDanhDau = False
         Dim lop As New List(Of String), mon_tc As New List(Of String), mon As New List(Of String), ten_lop As New List(Of String), ten_mon As New List(Of String)
         For Each nMon As TreeNode In trvLop.Nodes
             For Each n As TreeNode In nMon.Nodes
