@@ -96,6 +96,12 @@ Namespace ESS.Bussines
                 " WHERE mtc.Ky_dang_ky=? AND IFNULL(ltc.Huy_lop,0)=0 ORDER BY mh.Ten_mon, mtc.ID_mon_tc, ltc.ID_lop_lt, ltc.STT_lop", Ky_dang_ky)
         End Function
 
+        ''' <summary>Sinh viên có đăng ký xét tốt nghiệp đã được cố vấn và sinh viên duyệt (làm luận văn, thi tốt nghiệp).</summary>
+        Public Function DanhSachSinhVien_DangKyTotNghiep() As DataTable
+            Return Connect.Query("SELECT hs.ID_sv, hs.Ma_sv, hs.Ho_ten FROM MARK_XetTotNghiep_DangKy dk INNER JOIN STU_HoSoSinhVien hs ON dk.ID_sv=hs.ID_sv" &
+                                 " WHERE dk.CoVan_duyet=1 AND dk.SinhVien_duyet=1 ORDER BY hs.Ten, hs.Ho_ten")
+        End Function
+
         ''' <summary>Đăng ký (kể cả đã huỷ) của sinh viên trong lớp tín chỉ.</summary>
         Public Function DanhSachLopTinChi_TonTai(ByVal ID_lop_tc As Integer, ByVal ID_sv As Integer) As DataTable
             Return Connect.Query("SELECT * FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=? AND ID_sv=?", ID_lop_tc, ID_sv)

@@ -60,6 +60,12 @@ Namespace ESS.Bussines
             Return DanhSachLopTinChi_Bussines.CotChon(dt)
         End Function
 
+        ''' <summary>Kỳ đăng ký đang mở cho sinh viên đăng ký (Cho đăng ký ở quy định đăng ký), 0 khi chưa mở.</summary>
+        Public Function Ky_dang_ky_dang_mo() As Integer
+            Dim o As Object = Connect.Scalar("SELECT MAX(Ky_dang_ky) FROM PLAN_HocKyDangKy_TC WHERE Chon_dang_ky=1")
+            Return If(o Is Nothing OrElse IsDBNull(o), 0, CInt(o))
+        End Function
+
         ''' <summary>Kỳ đăng ký của một đợt trong học kỳ, năm học (0 khi không có).</summary>
         Public Function Ky_dang_ky(ByVal Dot As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String) As Integer
             Dim o As Object = Connect.Scalar("SELECT Ky_dang_ky FROM PLAN_HocKyDangKy_TC WHERE Dot=? AND Hoc_ky=? AND Nam_hoc=?", Dot, Hoc_ky, Nam_hoc)

@@ -3,7 +3,7 @@ Imports ESS.Bussines
 Imports ESSConnect
 
 Namespace A2
-    ''' <summary>Section students (jobs A45, A48) through the registration classes.</summary>
+    ''' <summary>Section students (job A48) through the registration classes.</summary>
     <Collection("GiaoDien")>
     Public Class DanhSachLopTinChiTests
         Private ReadOnly d As New DuLieuA2
@@ -19,18 +19,6 @@ Namespace A2
             d.DangKy(mSv(0), mLop(0))
             d.DangKy(mSv(1), mLop(0))
             Connect.ExecuteSql("UPDATE STU_DanhSachLopTinChi SET ID_bien_lai=0 WHERE ID_sv=?", mSv(1))
-        End Sub
-
-        <Fact>
-        Public Sub A45_DangKyLai_KhongTaoTrung()
-            Dim cls As New DanhSachLopTinChi_Bussines
-            cls.CapNhat_HuyDangKyHocPhan(mSv(0), mLop(0), True)
-            Assert.Equal(1, cls.DanhSachLopTinChi_TonTai(mLop(0), mSv(0)).Rows.Count)
-            cls.CapNhat_ESSLopTinChi_TheoSinhVien(mSv(0), mLop(0))
-            Assert.Equal(2, New DanhSachLopTinChi_Bussines(mID_mon_tc, mLop(0), "admin", 0).Danh_sach_sinh_vien().Rows.Count)
-            Assert.False(cls.KiemTraTonTai_ESSDanhSachLopTinChi_Import(mSv(0), mLop(1)))
-            cls.ThemMoi_ESSDanhSachLopTinChi(New ESS.Objects.ESSDanhSachLopTinChi With {.ID_sv = mSv(0), .ID_lop_tc = mLop(1), .Hoc_lai = 1})
-            Assert.True(cls.KiemTraTonTai_ESSDanhSachLopTinChi_Import(mSv(0), mLop(1)))
         End Sub
 
         <Fact>

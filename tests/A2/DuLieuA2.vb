@@ -15,7 +15,8 @@ Namespace A2
             ID_he = Connect.Insert("INSERT INTO STU_He (Ma_he, Ten_he) VALUES (?, ?)", Ma, "Hệ " & Ma)
             ID_khoa = Connect.Insert("INSERT INTO STU_Khoa (Ma_khoa, Ten_khoa) VALUES (?, ?)", Ma, "Khoa " & Ma)
             ID_chuyen_nganh = Connect.Insert("INSERT INTO STU_ChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (?, ?)", Ma, "CN " & Ma)
-            ID_lop = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh) VALUES (?, ?, ?, 61, ?)", "Lớp " & Ma, ID_he, ID_khoa, ID_chuyen_nganh)
+            Dim ID_dt As Integer = Connect.Insert("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, So_ky_hoc) VALUES (?, ?, 61, ?, 8)", ID_he, ID_khoa, ID_chuyen_nganh)
+            ID_lop = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt) VALUES (?, ?, ?, 61, ?, ?)", "Lớp " & Ma, ID_he, ID_khoa, ID_chuyen_nganh, ID_dt)
         End Sub
 
         Public Function SinhVien(ByVal Ten As String) As Integer
