@@ -39,7 +39,7 @@ Public Class frmEDU_DangKyTinChiChoLop
     End Sub
     Private Sub lorlaVia_DangKyLopTinChi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            SetQuyenTruyCap(Nothing, cmdRemove)
+            SetQuyenTruyCap(Nothing, cmdRemove, Nothing, Nothing)
             FillComBoBox()
             lblHocPhan.Text = mdr("Ten_mon").ToString() + "- Mã môn: " + mdr("Ky_hieu").ToString()
             lblSo_tin_chi.Text = mdr("So_tin_chi").ToString()

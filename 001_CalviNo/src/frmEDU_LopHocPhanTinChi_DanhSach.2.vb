@@ -1,4 +1,4 @@
-Imports TELVILIO.Bussines
+Imports ESS.Bussines
 Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
     Inherits System.Windows.Forms.Form
 

@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
-Imports TELVILIO
+Imports ESS
 Imports TELVILIO.Utility.FontUtils
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Views.Grid
@@ -106,11 +106,11 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
             clsMonTC = New Bussines.MonTinChi_Bussines(mKy_dang_ky)
             plan = New Bussines.Scheduling_Bussines(mKy_dang_ky)
             grcHocPhanTC.DataSource = clsMonTC.DanhSachMonTinChi().DefaultView
-            HienThi_TELVILIOMon_Tin_chi()
+            HienThi_ESSMon_Tin_chi()
         End If
     End Sub
 
-    Private Sub HienThi_TELVILIOData_MonTinChi()
+    Private Sub HienThi_ESSData_MonTinChi()
         Try
             If Not Loader Then Return
             Dim objview As DataView = grvHocPhanTC.DataSource
@@ -129,7 +129,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
             Dim objMonHoc As New Bussines.MonHoc_Bussines
             ' Only lecturers of the course's department are offered in the lecturer lookup.
             mBoMon = objMonHoc.GetMonHoc(mID_mon).ID_bm
-            dtGiangVien = clsGangVien.HienThi_TELVILIOGiangVien_list(0, mBoMon)
+            dtGiangVien = clsGangVien.HienThi_ESSGiangVien_list(0, mBoMon)
 
             ' A new plan object is made for each focused course, so it always works on the current
             ' term.
@@ -149,7 +149,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
         End Try
     End Sub
 
-    Private Sub grvLopTinChiLT_DanhSach_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grvLopTinChiLT_List.CellValueChanged
+    Private Sub grvLopTinChiLT_DanhSach_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         If Not Loader Then Exit Sub
         Dim objview As DataView = grcLopTinChiLT_List.DataSource
         Dim sTB As String = ""
@@ -280,7 +280,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
                 If gobjUser.ID_khoa > 0 Then
                     Me.cmbID_khoa.SelectedValue = gobjUser.ID_khoa
                 End If
-                HienThi_TELVILIOMon_Tin_chi()
+                HienThi_ESSMon_Tin_chi()
             End If
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

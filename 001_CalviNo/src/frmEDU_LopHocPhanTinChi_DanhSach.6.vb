@@ -67,12 +67,31 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
         Try
             If mKy_dang_ky > 0 Then
                 Dim frm As lorlaVia_LopHocPhanTinChi_TaoLop = New lorlaVia_LopHocPhanTinChi_TaoLop()
-                frm.ShowDialog(clsMonTC)
+                frm.ShowDialog_HienThiHocPhan(clsMonTC, cmbID_he.SelectedValue, cmbKhoa_hoc.SelectedValue, cmbID_chuyen_nganh.SelectedValue)
                 If frm.Tag = "1" Then
                     ' Rerunning the term selection handler reloads everything for the term, so the
                     ' new section shows up.
                     cmbKy_dang_ky_SelectedIndexChanged(sender, e)
                 End If
+            Else
+                Thongbao("Bạn chọn kỳ đăng ký !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            End If
+        Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' "Cập nhật phạm vi": opens the focused course in the one-course dialog's edit mode, which saves its class code,
+    ''' coefficient and registration scope, then reloads the term.
+    ''' </summary>
+    Private Sub cmdEdit_HPTC_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles cmdEdit_HPTC.ItemClick
+        Try
+            If mKy_dang_ky > 0 Then
+                If grvHocPhanTC.FocusedRowHandle < 0 Then Exit Sub
+                Dim dv As DataView = New DataView(CType(grvHocPhanTC.DataSource, DataView).Table, "ID_mon_tc=" & grvHocPhanTC.GetFocusedDataRow.Item("ID_mon_tc"), "", DataViewRowState.CurrentRows)
+                Dim frm As New lorlaVia_LopHocPhanTinChi_TaoLop
+                frm.ShowDialog(dv.ToTable, True, clsMonTC, dv.ToTable)
+                cmbKy_dang_ky_SelectedIndexChanged(sender, e)
             Else
                 Thongbao("Bạn chọn kỳ đăng ký !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If

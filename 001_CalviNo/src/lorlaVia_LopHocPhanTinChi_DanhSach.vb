@@ -563,10 +563,25 @@ Public Class lorlaVia_LopHocPhanTinChi_DanhSach
         Try
             If mKy_dang_ky > 0 Then
                 Dim f As lorlaVia_LopHocPhanTinChi_TaoLop = New lorlaVia_LopHocPhanTinChi_TaoLop
-                f.ShowDialog(clsMonTC)
+                f.ShowDialog_HienThiHocPhan(clsMonTC, cmbID_he.SelectedValue, cmbKhoa_hoc.SelectedValue, cmbID_chuyen_nganh.SelectedValue)
                 If f.Tag = "1" Then
                     cmbKy_dang_ky_SelectedIndexChanged(sender, e)
                 End If
+            Else
+                Thongbao("Bạn chọn kỳ đăng ký !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            End If
+        Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        End Try
+    End Sub
+    Private Sub cmdEdit_HPTC_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
+        Try
+            If mKy_dang_ky > 0 Then
+                If grvHocPhanTC.FocusedRowHandle < 0 Then Exit Sub
+                Dim dv As DataView = New DataView(CType(grvHocPhanTC.DataSource, DataView).Table, "ID_mon_tc=" & grvHocPhanTC.GetFocusedDataRow()("ID_mon_tc"), "", DataViewRowState.CurrentRows)
+                Dim f As lorlaVia_LopHocPhanTinChi_TaoLop = New lorlaVia_LopHocPhanTinChi_TaoLop
+                f.ShowDialog(dv.ToTable, True, clsMonTC, dv.ToTable)
+                cmbKy_dang_ky_SelectedIndexChanged(sender, e)
             Else
                 Thongbao("Bạn chọn kỳ đăng ký !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If

@@ -217,6 +217,9 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_TaoLop
         mdtMonTCInfor = dtMonTCInfor
         mclsMonTC = clsMonTC
         mdtPhamVi = dtPhamVi
+        If dtPhamVi.Rows.Count > 0 Then
+            mID_he = dtPhamVi.Rows(0)("ID_he") : mKhoa_hoc = dtPhamVi.Rows(0)("Khoa_hoc") : mID_chuyen_nganh = dtPhamVi.Rows(0)("ID_chuyen_nganh")
+        End If
         Me.ShowDialog()
     End Sub
 
@@ -516,6 +519,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_TaoLop
             Next
 
             Thongbao("Đã tạo lớp thành công ", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Me.Tag = "1"
         Else
 
             Thongbao("Lớp sinh hoạt này đã được đặt cho học kỳ này rồi, hãy đặt tên khác", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

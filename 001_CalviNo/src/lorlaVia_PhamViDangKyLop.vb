@@ -20,7 +20,7 @@ Public Class lorlaVia_PhamViDangKyLop
         Loader = True
     End Sub
     Private Sub lorlaVia_PhamViDangKyLop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim mBrushBg As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0)
+        Dim mBrushBg As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(mBrushBg, 0, 0, Me.Width, Me.Height)
     End Sub
     Private Sub trvLop_Select() Handles trvLop.TreeNodeSelected_

@@ -1,5 +1,6 @@
 Imports QuaroRex
 Imports MidaNo
+Imports ESS.Bussines
 Imports CalviNo.mdlCommon
 Imports CalviNo.mdlMsg
 Public Class lorlaVia_SuKienThayDoi
