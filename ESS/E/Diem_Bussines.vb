@@ -114,7 +114,7 @@ Namespace ESS.Bussines
                 Next
                 r("ID_chung_chi") = ID_chung_chi
                 r("TBCHT") = If(Tong_tc > 0, Math.Round(Tong_diem / Tong_tc, 2), 0)
-                r("ID_xep_loai") = XepLoai(CDbl(r("TBCHT")))
+                r("ID_xep_loai") = XepLoai_He10(CDbl(r("TBCHT")))
                 r("Xep_hang") = TenXepLoai(CInt(r("ID_xep_loai")))
                 If dtMon.Rows.Count > 0 AndAlso So_mien = dtMon.Rows.Count Then
                     r("Ly_do") = "M"

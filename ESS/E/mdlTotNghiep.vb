@@ -10,7 +10,7 @@ Namespace ESS.Bussines
             Return dt
         End Function
 
-        Friend Function XepLoai(ByVal TBCHT As Double) As Integer
+        Friend Function XepLoai_He10(ByVal TBCHT As Double) As Integer
             If TBCHT >= 9 Then Return 1
             If TBCHT >= 8 Then Return 2
             If TBCHT >= 7 Then Return 3

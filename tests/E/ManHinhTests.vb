@@ -1,0 +1,322 @@
+Imports CalviNo
+Imports ESSConnect
+Imports NPOI.HSSF.UserModel
+
+Namespace E
+    ''' <summary>The graduation and certificate screens as the start opens them, on rows the tests add.</summary>
+    <Collection("GiaoDien")>
+    Public Class ManHinhTests
+        Private ReadOnly d As New DuLieuE
+
+        Private Function GiaTri(ByVal sql As String, ByVal ParamArray args() As Object) As Object
+            Return Connect.Scalar(sql, args)
+        End Function
+
+        <Fact>
+        Public Sub E2_E5_E6_E9_Nganh2_DotXet_SoHieu_SoVaoSo_Khoa()
+            Dim sv As Integer = d.SinhVien("N2")
+            Connect.ExecuteSql("INSERT INTO STU_DanhSachNganh2 (ID_sv, ID_dt) VALUES (?, ?)", sv, d.ID_dt)
+            d.TotNghiep(sv, "2023-2024", 3)
+            Dim f As frmEDU_XetTotNghiep_Nganh2 = CType(d.MoManHinh("frmEDU_XetTotNghiep_Nganh2"), frmEDU_XetTotNghiep_Nganh2)
+            DuLieuE.ChonNut(f.trvLop1.trvChuyenNganh, d.ID_he & "#60#" & d.ID_chuyen_nganh & "#" & d.ID_dt)
+            Dim dv As DataView = CType(f.grcTotNghiep.DataSource, DataView)
+            Assert.Equal(1, dv.Count)
+            dv(0).Row("Chon") = True
+            f.SimpleButton2.PerformClick()
+            Assert.Equal(2, CInt(GiaTri("SELECT Lan_thu FROM MARK_DanhSachTotNghiep WHERE ID_sv = ?", sv)))
+
+            dv = CType(f.grcTotNghiep.DataSource, DataView)
+            dv(0).Row("Chon") = True
+            f.txtTienTo_SoHieu.Text = "A" : f.txtDo_dai_So_hieu.Text = "6" : f.txtTu_so_so_hieu.Text = "15"
+            f.btnLap_so_vb.PerformClick()
+            f.txtTien_to_SoVaoSo.Text = "VS" : f.txtDo_dai_So_van_bang.Text = "5" : f.txtTu_So_SoVaoSo.Text = "7"
+            f.btnSave_SoVaoSo.PerformClick()
+            dv(0).Row("Lock") = True
+            f.SimpleButton3.PerformClick()
+            Dim r As DataRow = Connect.Query("SELECT So_hieu, So_vao_so, `Lock` FROM MARK_DanhSachTotNghiep WHERE ID_sv = ?", sv).Rows(0)
+            Assert.Equal("A000015", r("So_hieu"))
+            Assert.Equal("VS00007", r("So_vao_so"))
+            Assert.True(CBool(r("Lock")))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub E22_E23_E26_MienHoc_Luu_Khoa()
+            Dim mon As Integer = d.Mon("QP1", 2)
+            Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (2, ?, ?)", d.ID_dt, mon)
+            Dim sv As Integer = d.SinhVien("MH")
+            d.TotNghiep(sv, "2023-2024", 3)
+            Dim f As frmEDU_DanhSachHocPhanMienChungChi = CType(d.MoManHinh("frmEDU_DanhSachHocPhanMienChungChi"), frmEDU_DanhSachHocPhanMienChungChi)
+            DuLieuE.ChonNut(f.trvLop1.trvLop, d.ID_he & "#60#" & d.ID_chuyen_nganh)
+            f.cmbLoaiChungChi.SelectedValue = 2
+            Dim dv As DataView = CType(f.grvDanhSach.DataSource, DataView)
+            Assert.Equal(1, dv.Count)
+            dv(0).Row("Mien_2_" & mon) = True
+            dv(0).Row("Ghi_chu_xet") = "Có chứng chỉ"
+            f.cmdSave.PerformClick()
+            Assert.Equal("Có chứng chỉ", GiaTri("SELECT Ghi_chu_xet FROM MARK_HocPhanMien WHERE ID_sv = ? AND ID_mon = ? AND Mien = 1", sv, mon))
+
+            dv = CType(f.grvDanhSach.DataSource, DataView)
+            Assert.True(CBool(dv(0)("Mien_2_" & mon)))
+            dv(0).Row("Chon") = True
+            f.cmdLock.PerformClick()
+            Assert.True(CBool(GiaTri("SELECT `Lock` FROM MARK_DanhSachTotNghiep WHERE ID_sv = ?", sv)))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub E14_E15_E16_VanBang_ThongKe_Them()
+            Dim mon As Integer = d.Mon("TC1", 1)
+            Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (1, ?, ?)", d.ID_dt, mon)
+            Dim svDat As Integer = d.SinhVien("VB1"), svTruot As Integer = d.SinhVien("VB2")
+            d.Diem(svDat, mon, 7) : d.Diem(svTruot, mon, 2)
+            Dim f As frmEDU_VanBangChungChi = CType(d.MoManHinh("frmEDU_VanBangChungChi"), frmEDU_VanBangChungChi)
+            DuLieuE.ChonNut(f.trvLop1.trvLop, d.ID_he & "#60#" & d.ID_chuyen_nganh)
+            f.cmbLoaiChungChi.SelectedValue = 1
+            f.cmbLan_xet1.Text = "1"
+            f.cmdTongHop.PerformClick()
+            Dim dv As DataView = CType(f.grvDanhSach.DataSource, DataView)
+            Assert.Equal(1, dv.Count)
+            Assert.Equal(svDat, CInt(dv(0)("ID_sv")))
+            dv(0).Row("Chon") = True
+            f.cmdAdd.PerformClick()
+            Dim dvChon As DataView = CType(f.grcDanhSachChon.DataSource, DataView)
+            Assert.Equal(1, dvChon.Count)
+            Assert.Equal(1, CInt(GiaTri("SELECT COUNT(*) FROM MARK_ChungChiTheoSinhVien_TC WHERE ID_sv = ? AND ID_chung_chi = 1 AND Lan_xet = '1'", svDat)))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub E29_NhapDangKyTotNghiep_TuExcel()
+            Dim sv As Integer = d.SinhVien("NK")
+            Dim tep As String = IO.Path.Combine(IO.Path.GetTempPath, d.Ma & ".xls")
+            Dim wb As New HSSFWorkbook
+            Dim sh = wb.CreateSheet("DangKy")
+            sh.CreateRow(0).CreateCell(0).SetCellValue("Ma_sv")
+            sh.CreateRow(1).CreateCell(0).SetCellValue(d.Ma & "NK")
+            sh.CreateRow(2).CreateCell(0).SetCellValue("KHONGCO")
+            Using fs As New IO.FileStream(tep, IO.FileMode.Create)
+                wb.Write(fs)
+            End Using
+            Dim f As New lorlaVia_NhapDanhSachDangKyTotNghiep_NhapExcel
+            f.Show()
+            DuLieuE.ChonTep(tep)
+            f.cmdOpen.PerformClick()
+            Assert.Equal(2, CType(f.grdViewDanhSach.DataSource, DataTable).Rows.Count)
+            f.cmbCot_ma.Text = "Ma_sv"
+            f.cmdSave.PerformClick()
+            Assert.Equal(1, CInt(f.Tag))
+            Assert.True(CBool(GiaTri("SELECT CoVan_duyet FROM MARK_XetTotNghiep_DangKy WHERE ID_sv = ?", sv)))
+        End Sub
+        Private Function TepExcel(ByVal ten As String, ByVal cot() As String, ByVal ParamArray dong()() As Object) As String
+            Dim tep As String = IO.Path.Combine(IO.Path.GetTempPath, d.Ma & ten)
+            Dim wb As NPOI.SS.UserModel.IWorkbook = If(ten.EndsWith(".xlsx"), CType(New NPOI.XSSF.UserModel.XSSFWorkbook, NPOI.SS.UserModel.IWorkbook), New HSSFWorkbook)
+            Dim sh = wb.CreateSheet("Sheet1")
+            Dim r0 = sh.CreateRow(0)
+            For c As Integer = 0 To cot.Length - 1
+                r0.CreateCell(c).SetCellValue(cot(c))
+            Next
+            For i As Integer = 0 To dong.Length - 1
+                Dim r = sh.CreateRow(i + 1)
+                For c As Integer = 0 To dong(i).Length - 1
+                    r.CreateCell(c).SetCellValue(CStr(dong(i)(c)))
+                Next
+            Next
+            Using fs As New IO.FileStream(tep, IO.FileMode.Create)
+                wb.Write(fs)
+            End Using
+            Return tep
+        End Function
+
+        <Fact>
+        Public Sub E10_InBang_MoBangTinh_BangRoiChungNhan()
+            Dim tepBang As String = TepExcel("bang.xlsx", {"f_hotenvn", "f_hotenta", "f_phaita", "f_ngaysinh", "f_ngaysinhta"},
+                                             New Object() {"Nguyễn Văn An", "", "Mr", "05/03/2001", ""}, New Object() {"Trần Thị Bình", "", "Ms", "", ""})
+            Dim tepGCN As String = TepExcel("gcn.xlsx", {"Ho_ten", "So_hieu"}, New Object() {"Lê Văn Cường", "GCN01"})
+            Dim f As New frmEDU_InBangChungChi
+            f.Show()
+            DuLieuE.ChonTep(tepBang)
+            f.cmdOpen.PerformClick()
+            Dim dv As DataView = CType(f.grvSinhVienTN.DataSource, DataView)
+            Assert.Equal(2, dv.Count)
+            Assert.Equal("Nguyen Van An", dv(0)("f_hotenta"))
+            f.chkAll.Checked = True
+            Assert.True(CBool(dv(1)("f_chon")))
+            ' The certificate sheet after a diploma sheet: its own sheet list fills and its rows show.
+            DuLieuE.ChonTep(tepGCN)
+            f.cmdOpen1.PerformClick()
+            Assert.True(f.cmbChonFile1.Items.Count > 0)
+            Assert.Equal("GCN01", CType(f.grvSinhVienTN.DataSource, DataView)(0)("So_hieu"))
+            f.Close()
+        End Sub
+        <Fact>
+        Public Sub E17_E18_E21_VanBang_ThongTin_SoVaoSo_Xuat()
+            Dim sv As Integer = d.SinhVien("VB3")
+            Connect.ExecuteSql("INSERT INTO MARK_ChungChiTheoSinhVien_TC (ID_sv, ID_dt, ID_chung_chi, Lan_xet, ID_xep_loai, TBCHT) VALUES (?, ?, 1, '1', 3, 7.5)", sv, d.ID_dt)
+            Dim f As frmEDU_VanBangChungChi = CType(d.MoManHinh("frmEDU_VanBangChungChi"), frmEDU_VanBangChungChi)
+            DuLieuE.ChonNut(f.trvLop1.trvLop, d.ID_he & "#60#" & d.ID_chuyen_nganh)
+            f.cmbLoaiChungChi.SelectedValue = 1
+            f.cmbLan_xet1.Text = "1"
+            CType(f.grcDanhSachChon.DataSource, DataView)(0).Row("Chon") = True
+            f.txtHoi_dong_thi.Text = "Hội đồng GDTC"
+            f.dtmTu_ngay.Checked = True : f.dtmTu_ngay.Value = #9/1/2023#
+            f.dtmDen_ngay.Checked = True : f.dtmDen_ngay.Value = #12/1/2023#
+            f.cmdUpdate_TT.PerformClick()
+            CType(f.grcDanhSachChon.DataSource, DataView)(0).Row("Chon") = True
+            f.txtTien_to_SoVaoSo.Text = "GD" : f.txtDo_dai_So_van_bang.Text = "4" : f.txtTu_So_SoVaoSo.Text = "9"
+            f.btnSave_SoVaoSo.PerformClick()
+            Dim r As DataRow = Connect.Query("SELECT Hoi_dong_thi, Tu_ngay, So_vao_so FROM MARK_ChungChiTheoSinhVien_TC WHERE ID_sv = ?", sv).Rows(0)
+            Assert.Equal("Hội đồng GDTC", r("Hoi_dong_thi"))
+            Assert.Equal(#9/1/2023#, CDate(r("Tu_ngay")).Date)
+            Assert.Equal("GD0009", r("So_vao_so"))
+            Dim truoc As Date = Now
+            f.cmdExport2.PerformClick()
+            Dim tep As IO.FileInfo = New IO.DirectoryInfo(IO.Path.GetTempPath).GetFiles("Export_*.xls").OrderByDescending(Function(x) x.LastWriteTime).First
+            Assert.True(tep.LastWriteTime >= truoc.AddSeconds(-1))
+            Using fs As New IO.FileStream(tep.FullName, IO.FileMode.Open, IO.FileAccess.Read)
+                Dim sh = New HSSFWorkbook(fs).GetSheetAt(0)
+                Assert.Contains(d.Ma & "VB3", Enumerable.Range(0, sh.LastRowNum + 1).Select(Function(i) String.Join("|", sh.GetRow(i).Cells.Select(Function(c) c.ToString))).ToArray.First(Function(x) x.Contains(d.Ma)))
+            End Using
+            f.Close()
+        End Sub
+        <Fact>
+        Public Sub E31_E32_E33_KhaoSat_Lop_Khoa_Xuat()
+            Dim Nam_hoc As String = (Today.Year - 3) & "-" & (Today.Year - 2)
+            Dim sv As Integer = d.SinhVien("KS")
+            Dim mon As Integer = d.Mon("KS1", 3)
+            Dim ky As Integer = Connect.Insert("INSERT INTO PLAN_HocKyDangKy_TC (Dot, Hoc_ky, Nam_hoc) VALUES (1, 2, ?)", Nam_hoc)
+            Dim mtc As Integer = Connect.Insert("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, So_hoc_trinh) VALUES (?, ?, 3)", ky, mon)
+            Connect.ExecuteSql("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he) VALUES (?, ?)", mtc, d.ID_he)
+            Dim ltc As Integer = Connect.Insert("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, STT_lop) VALUES (?, 1)", mtc)
+            Connect.ExecuteSql("INSERT INTO PLAN_KetQuaDanhGia_TC (ID_sv, ID_lop_tc, Cau_hoi, Diem, Ngay_danh_gia) VALUES (?, ?, 1, 4, NOW()), (?, ?, 2, 5, NOW())", sv, ltc, sv, ltc)
+            Dim f As lorlaVia_ThongKeKhaoSat = CType(d.MoManHinh("lorlaVia_ThongKeKhaoSat"), lorlaVia_ThongKeKhaoSat)
+            f.cmbHoc_ky.SelectedItem = 2
+            f.cmbNam_hoc.Text = Nam_hoc
+            f.cmbID_he.SelectedValue = d.ID_he
+            f.cmbKy_dang_ky.SelectedValue = ky
+            f.cmbLopTinChi.SelectedValue = ltc
+            Assert.Equal("Môn KS1 (Lớp 1)", f.cmbLopTinChi.Text)
+            f.cmdThongKeLop.PerformClick()
+            Dim dt As DataTable = CType(f.DataGridView1.DataSource, DataTable)
+            Assert.Equal(1, dt.Rows.Count)
+            Assert.Equal(4.5, CDbl(dt.Rows(0)("Diem_trung_binh")))
+            f.TabControl1.SelectedIndex = 1
+            f.cmbKhoa.SelectedValue = d.ID_khoa
+            f.cmbNamKhoa.Text = Nam_hoc
+            f.cmdThongKeKhoa.PerformClick()
+            Assert.Equal(2, CInt(CType(f.DataGridView2.DataSource, DataTable).Rows(0)("So_cau_tra_loi")))
+            Dim tep As String = "D:DanhSachSinhVienDanhGia_Khoa_" & f.cmbKhoa.Text & Today.Day & Today.Month & Today.Year & ".xls"
+            IO.File.Delete(tep)
+            f.cmdExportK.PerformClick()
+            Assert.True(IO.File.Exists(tep))
+            IO.File.Delete(tep)
+            f.Close()
+        End Sub
+        ''' <summary>Opens the second-major screen on one graduate of the test's programme, ticked.</summary>
+        Private Function Nganh2_MotSinhVien(ByVal sv As Integer) As frmEDU_XetTotNghiep_Nganh2
+            Connect.ExecuteSql("INSERT INTO STU_DanhSachNganh2 (ID_sv, ID_dt) VALUES (?, ?)", sv, d.ID_dt)
+            d.TotNghiep(sv, "2023-2024", 3)
+            Dim f As frmEDU_XetTotNghiep_Nganh2 = CType(d.MoManHinh("frmEDU_XetTotNghiep_Nganh2"), frmEDU_XetTotNghiep_Nganh2)
+            DuLieuE.ChonNut(f.trvLop1.trvChuyenNganh, d.ID_he & "#60#" & d.ID_chuyen_nganh & "#" & d.ID_dt)
+            CType(f.grcTotNghiep.DataSource, DataView)(0).Row("Chon") = True
+            Return f
+        End Function
+
+        <Fact>
+        Public Sub E1_E3_E4_E7_E8_Nganh2_BangDiem_Bang_BanSao_DanhSach_ThongKe()
+            Dim sv As Integer = d.SinhVien("IN")
+            Dim mon As Integer = d.Mon("KT", 3)
+            d.Diem(sv, mon, 7.5)
+            DevExpress.XtraReports.UI.XtraReport.ShowWindows = False
+            Try
+                Dim f As frmEDU_XetTotNghiep_Nganh2 = Nganh2_MotSinhVien(sv)
+                f.BarButtonItem3.PerformClick()
+                Assert.Contains("Môn KT", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                f.btnInBang_TN.PerformClick()
+                Assert.Contains("Nguyễn IN", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                DevExpress.XtraReports.UI.XtraReport.LastDocumentText = ""
+                f.cmdInBangTN_Sao.PerformClick()
+                Assert.Contains("Nguyễn IN", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                DevExpress.XtraReports.UI.XtraReport.LastDocumentText = ""
+                f.BarButtonItem4.PerformClick()
+                Assert.Contains("Nguyễn IN", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                f.cmdTongHop_XetTN.PerformClick()
+                Assert.Contains("CN " & d.Ma, DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                f.Close()
+            Finally
+                DevExpress.XtraReports.UI.XtraReport.ShowWindows = True
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub E27_E28_TongHop_BangDiemCaoHoc_DanhSach()
+            Dim sv As Integer = d.SinhVien("CH")
+            Dim mon As Integer = d.Mon("LV", 4)
+            d.Diem(sv, mon, 8.6)
+            Dim Nam_hoc As String = (Today.Year - 4) & "-" & (Today.Year - 3)
+            Connect.ExecuteSql("INSERT INTO MARK_DanhSachTotNghiep (ID_sv, ID_dt, Lan_thu, Nam_hoc, TBCHT, ID_xep_hang, XEP_hang) VALUES (?, ?, 1, ?, 8.6, 2, 'Giỏi')", sv, d.ID_dt, Nam_hoc)
+            Connect.ExecuteSql("INSERT INTO MARK_ThongTinLuanVan (ID_sv, ID_dt, Ten_luan_van, Ngay_bao_ve, Diem_bao_ve) VALUES (?, ?, ?, '2024-06-15', 9)", sv, d.ID_dt, "Luận văn " & d.Ma)
+            DevExpress.XtraReports.UI.XtraReport.ShowWindows = False
+            Try
+                Dim f As lorlaVia_XetTotNghiep_TongHop = CType(d.MoManHinh("lorlaVia_XetTotNghiep_TongHop"), lorlaVia_XetTotNghiep_TongHop)
+                f.cmbNam_hoc.Text = Nam_hoc
+                f.cmbLan_thu.Text = "1"
+                Dim dv As DataView = CType(f.grcTotNghiep.DataSource, DataView)
+                For Each r As DataRowView In dv
+                    r.Row("Chon") = CInt(r("ID_SV")) = sv
+                Next
+                f.cmdPrint_BDCH_1Page.PerformClick()
+                Assert.Contains("Luận văn " & d.Ma, DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                Assert.Contains("Môn LV", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                f.cmdPrint_THDSTN.PerformClick()
+                Assert.Contains(d.Ma & "CH", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                f.Close()
+            Finally
+                DevExpress.XtraReports.UI.XtraReport.ShowWindows = True
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub E30_ThongKePhanLoai_MotDotXet_TheoKhoa()
+            Dim x1 As Integer = Connect.Insert("INSERT INTO MARK_XetTotNghiep_LanXet (ID_he, Lan_xet, Nam_xet_tot_nghiep, Mo_ta) VALUES (?, 1, '2023-2024', ?)", d.ID_he, d.Ma)
+            Dim x2 As Integer = Connect.Insert("INSERT INTO MARK_XetTotNghiep_LanXet (ID_he, Lan_xet, Nam_xet_tot_nghiep, Mo_ta) VALUES (?, 2, '2023-2024', ?)", d.ID_he, d.Ma)
+            For Each p In {New With {.sv = d.SinhVien("T1"), .x = x1, .xl = 2}, New With {.sv = d.SinhVien("T2"), .x = x2, .xl = 3}}
+                Connect.ExecuteSql("INSERT INTO MARK_DanhSachTotNghiep_TC (ID_sv, ID_dt, ID_xep_loai) VALUES (?, ?, ?)", p.sv, d.ID_dt, p.xl)
+                Connect.ExecuteSql("INSERT INTO MARK_XetTotNghiep_PhamViSinhVien (ID_xet_tot_nghiep, ID_sv, ID_dt) VALUES (?, ?, ?)", p.x, p.sv, d.ID_dt)
+            Next
+            DevExpress.XtraReports.UI.XtraReport.ShowWindows = False
+            Try
+                Dim f As lorlaVia_ThongKeBaoCaoTotNghiep = CType(d.MoManHinh("lorlaVia_ThongKeBaoCaoTotNghiep"), lorlaVia_ThongKeBaoCaoTotNghiep)
+                For Each r As DataRowView In CType(f.grvDanhSach.DataSource, DataView)
+                    r.Row("Chon") = CInt(r("ID_xet_tot_nghiep")) = x1
+                Next
+                Dim so_truong As Integer = 0
+                Dim t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       Dim g As lorlaVia_LuaChonGroup = Application.OpenForms.OfType(Of lorlaVia_LuaChonGroup).FirstOrDefault
+                                       If g Is Nothing OrElse Not g.Visible Then Exit Sub
+                                       t.Stop()
+                                       Dim dvTruong As DataView = CType(g.grvDanhSach.DataSource, DataView)
+                                       so_truong = dvTruong.Count
+                                       For Each r As DataRowView In dvTruong
+                                           r.Row("Chon") = r("Ten_truong").ToString = "Ten_khoa"
+                                       Next
+                                       g.cmdAdd.PerformClick()
+                                       g.btnLuu.PerformClick()
+                                       g.Close()
+                                   End Sub
+                t.Start()
+                f.btnPrint.PerformClick()
+                Assert.Equal(5, so_truong)
+                Dim van_ban As String = DevExpress.XtraReports.UI.XtraReport.LastDocumentText
+                Dim dong As String = van_ban.Split({vbCrLf, vbLf}, StringSplitOptions.None).First(Function(x) x.Contains("Khoa " & d.Ma))
+                ' Only the first round's graduate is counted.
+                Assert.Matches("(^|\D)1(\D|$)", dong)
+                Assert.DoesNotMatch("(^|\D)2(\D|$)", dong)
+                f.Close()
+            Finally
+                DevExpress.XtraReports.UI.XtraReport.ShowWindows = True
+            End Try
+        End Sub
+    End Class
+End Namespace
