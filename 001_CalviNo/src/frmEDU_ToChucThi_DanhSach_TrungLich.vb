@@ -73,7 +73,7 @@ Public Class frmEDU_ToChucThi_DanhSach_TrungLich
         End Try
     End Sub
 
-    Private Sub cmdPhucKhao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPhucKhao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPhucKhao.Click
         Try
             If mID_thi > 0 Then
                 If grvDanhSachThi.RowCount > 0 Then

@@ -722,7 +722,7 @@ Partial Class frmEDU_ToChucThi_DongTuiTuDong_TheoPhong
         Me.cmdUpdate.Size = New System.Drawing.Size(145, 30)
         Me.cmdUpdate.TabIndex = 204
         Me.cmdUpdate.Text = "Cập nhật Số phách"
-        Me.cmdUpdate.Visible = False
+        Me.cmdUpdate.Visible = True
         '
         'cmdSave_Phong
         '

@@ -46,7 +46,7 @@ Public Class frmEDU_ToChucThi_DongTuiTuDong_TheoPhong
     Private Sub lorlaVia_ToChucThiDongTui_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ' Fills the whole form with a vertical gradient (90 degrees), from gBgColor1 at the top to
         ' gBgColor2 at the bottom, on every Paint.
-        Dim mGrBrush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0)
+        Dim mGrBrush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(mGrBrush, 0, 0, Me.Width, Me.Height)
     End Sub
 

@@ -1,6 +1,6 @@
 Imports TELVILIO
-Imports TELVILIO.Bussines
-Imports TELVILIO.Objects
+Imports ESS.Bussines
+Imports ESS.Objects
 Imports TELVILIO.Common.Utility
 Imports TELVILIOUtility
 Imports System.Windows.Forms

@@ -308,6 +308,8 @@ Public Class lorlaVia_PhanLoaiHocBong
 
         Try
             If Me.grdViewPhanLoaiHB.CurrentRow Is Nothing Then Exit Sub
+            ' The combos' change handlers must not reload the grid this row is read from.
+            Loader = False
             cmbID_he.SelectedValue = Me.grdViewPhanLoaiHB.CurrentRow.Cells("ID_he").Value
             cmbLoai_HB.SelectedValue = Me.grdViewPhanLoaiHB.CurrentRow.Cells("ID_xep_loai_hb").Value
             ' Term values 1 to 3 map to list positions 0 to 2, so term 2 selects index 1. This
@@ -318,6 +320,7 @@ Public Class lorlaVia_PhanLoaiHocBong
             txtSo_tien.Text = Me.grdViewPhanLoaiHB.CurrentRow.Cells("HB_HT").Value
         Catch ex As Exception
         End Try
+        Loader = True
     End Sub
 #End Region
 

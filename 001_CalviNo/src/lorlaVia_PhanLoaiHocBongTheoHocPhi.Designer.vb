@@ -120,7 +120,7 @@ Partial Class lorlaVia_PhanLoaiHocBongTheoHocPhi
         '
         'txtSo_tien
         '
-        Me.txtSo_tien.Enabled = False
+        Me.txtSo_tien.Enabled = True
         Me.txtSo_tien.Font = New System.Drawing.Font("Arial", 10.0!)
         Me.txtSo_tien.Location = New System.Drawing.Point(559, 19)
         Me.txtSo_tien.MaxLength = 11
@@ -215,7 +215,7 @@ Partial Class lorlaVia_PhanLoaiHocBongTheoHocPhi
         Me.cmdSave.Size = New System.Drawing.Size(89, 30)
         Me.cmdSave.TabIndex = 272
         Me.cmdSave.Text = "Lưu"
-        Me.cmdSave.Visible = False
+        Me.cmdSave.Visible = True
         '
         'cmdEdit
         '

@@ -476,6 +476,8 @@ Public Class lorlaVia_PhanLoaiHocBongTheoHocPhi
             ' Any exception here, such as having no current row, is swallowed so moving through
             ' the grid never raises.
             Sel = grdViewLoaiHB.CurrentRow.Index
+            ' The combos' change handlers must not reload the grid this row is read from.
+            Loader = False
             cmbID_he.SelectedValue = dv(Sel)(FieldOption2)
             cmbLoai_HB.SelectedValue = dv(Sel)("ID_xep_loai_hb")
             txtSo_tien.Text = dv(Sel)("HB_HT")
@@ -483,6 +485,7 @@ Public Class lorlaVia_PhanLoaiHocBongTheoHocPhi
 
         Catch ex As Exception
         End Try
+        Loader = True
     End Sub
 
     Private Sub HienThi_ESSData()

@@ -212,7 +212,7 @@ Namespace ESS.Bussines
             Dim dv As New DataView(dt, "Dat_hb = True", "ID_xep_loai_hb ASC, " & If(Thang4, "TBCHT_HB", "TBCHT10_HB") & " DESC, Tong_diem_rl DESC", DataViewRowState.CurrentRows)
             For Each sv As DataRowView In dv.Cast(Of DataRowView).ToList()
                 Dim pl As DataRow = dtPhanLoai.Select("ID_he = " & ID_he & " AND ID_xep_loai_hb = " & sv("ID_xep_loai_hb")).FirstOrDefault
-                Dim Tien As Double = If(pl Is Nothing, 0, CDbl(pl("HB_HT")) * CDbl(pl("Phan_tram_HB")) / 100)
+                Dim Tien As Double = If(pl Is Nothing, 0, CDbl(pl("HB_HT").ToString.Replace(",", "")) * CDbl(pl("Phan_tram_HB")) / 100)
                 If Tien <= 0 OrElse Not Con_lai(Tien) Then Exit For
                 sv("HB_HT") = Tien
             Next

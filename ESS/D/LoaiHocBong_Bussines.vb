@@ -8,7 +8,7 @@ Namespace ESS.Bussines
 
         ''' <summary>The types; Ma_dt_hb repeats the training code a new type is added under.</summary>
         Public Function HienThi_PhanLoaiHocBong() As DataTable
-            Return Connect.Query("SELECT lh.Ma_dt, lh.Ma_dt AS Ma_dt_hb, lh.ID_he, h.Ten_he, lh.ID_xep_loai_hb, x.Ten_xep_loai, lh.HB_HT, lh.Phan_tram" &
+            Return Connect.Query("SELECT lh.Ma_dt, lh.Ma_dt AS Ma_dt_hb, lh.ID_he, h.Ten_he, lh.ID_xep_loai_hb, x.Ten_xep_loai, FORMAT(lh.HB_HT, 0) AS HB_HT, lh.Phan_tram" &
                                  " FROM STU_LoaiHocBong lh INNER JOIN STU_He h ON h.ID_he = lh.ID_he" &
                                  " INNER JOIN STU_XepLoaiHocBong x ON x.ID_xep_loai_hb = lh.ID_xep_loai_hb ORDER BY lh.Ma_dt, lh.ID_he, lh.ID_xep_loai_hb")
         End Function

@@ -19,8 +19,9 @@ Namespace ESS.Bussines
         End Sub
 #End Region
 
+        ''' <summary>The term's amounts; HB_HT is shown formatted ("1,000,000"), as the dialog writes it back.</summary>
         Public Function HienThi_PhanLoaiHocBong() As DataTable
-            Return Connect.Query("SELECT p.Hoc_ky, p.Nam_hoc, p.ID_he, h.Ten_he, p.ID_xep_loai_hb, x.Ten_xep_loai, p.Phan_tram_HB, p.HB_HT" &
+            Return Connect.Query("SELECT p.Hoc_ky, p.Nam_hoc, p.ID_he, h.Ten_he, p.ID_xep_loai_hb, x.Ten_xep_loai, p.Phan_tram_HB, FORMAT(p.HB_HT, 0) AS HB_HT" &
                                  " FROM STU_PhanLoaiHocBong p INNER JOIN STU_He h ON h.ID_he = p.ID_he" &
                                  " INNER JOIN STU_XepLoaiHocBong x ON x.ID_xep_loai_hb = p.ID_xep_loai_hb" &
                                  " WHERE p.Hoc_ky = ? AND p.Nam_hoc = ? ORDER BY p.ID_he, p.ID_xep_loai_hb", mHoc_ky, mNam_hoc)

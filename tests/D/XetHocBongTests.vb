@@ -1,0 +1,195 @@
+Imports CalviNo
+Imports ESSConnect
+Imports CalviNo.Tests.B
+
+Namespace D
+    ''' <summary>
+    ''' The scholarship screens (jobs D1–D17) as the start opens them: a fund of a term with one
+    ''' allocation for the tests' class, amounts per grade, and four students whose marks and
+    ''' conduct give the grades 1 (excellent), 2, 3 and none.
+    ''' </summary>
+    <Collection("GiaoDien")>
+    Public Class XetHocBongTests
+        Private ReadOnly d As New DuLieuThi((Today.Year - 8) & "-" & (Today.Year - 7))
+        Private ReadOnly sv(3) As Integer
+        Private ReadOnly ID_quy, ID_hb, ID_phan_bo As Integer
+
+        Public Sub New()
+            Dim mon1 As Integer = d.Mon("H1", 3), mon2 As Integer = d.Mon("H2", 2)
+            Dim diem(,) As Double = {{9.5, 9.0, 95}, {8.6, 8.0, 85}, {7.2, 7.5, 70}, {3.0, 8.0, 90}}
+            For i As Integer = 0 To 3
+                sv(i) = d.SinhVien("S" & i)
+                For m As Integer = 0 To 1
+                    Dim id As Integer = Connect.Insert("INSERT INTO MARK_Diem_TC (ID_sv, ID_mon, ID_dt, Hoc_ky, Nam_hoc) VALUES (?, ?, ?, 1, ?)", sv(i), If(m = 0, mon1, mon2), d.ID_dt, d.Nam_hoc)
+                    Connect.ExecuteSql("INSERT INTO MARK_DiemThi_TC (ID_diem, Hoc_ky_thi, Nam_hoc_thi, Lan_thi, TBCMH) VALUES (?, 1, ?, 1, ?)", id, d.Nam_hoc, diem(i, m))
+                Next
+                Connect.ExecuteSql("INSERT INTO STU_DiemRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Tong_diem) VALUES (?, 1, ?, ?)", sv(i), d.Nam_hoc, diem(i, 2))
+            Next
+            ID_quy = Connect.Insert("INSERT INTO ACC_LoaiQuy (Loai_quy) VALUES (?)", "Quỹ " & d.Ma)
+            ID_hb = Connect.Insert("INSERT INTO STU_QuyHocBong (ID_quy, Hoc_ky, Nam_hoc, ID_he, Ten_quy, So_tien) VALUES (?, 1, ?, 0, ?, 100000000)", ID_quy, d.Nam_hoc, "Quỹ " & d.Ma)
+            ID_phan_bo = Connect.Insert("INSERT INTO STU_QuyHocBongPhanBo (ID_hb, Ten_phan_bo, So_tien, So_xuat) VALUES (?, ?, 9000000, 2)", ID_hb, "Lớp " & d.Ma)
+            Connect.ExecuteSql("INSERT INTO STU_QuyHocBongPhanBoLop (ID_phan_bo, ID_lop) VALUES (?, ?)", ID_phan_bo, d.ID_lop)
+            For g As Integer = 1 To 3
+                Connect.ExecuteSql("INSERT INTO STU_PhanLoaiHocBong (ID_he, Hoc_ky, Nam_hoc, ID_xep_loai_hb, HB_HT, Phan_tram_HB) VALUES (?, 1, ?, ?, ?, 100)", d.ID_he, d.Nam_hoc, g, 1200000 - g * 200000)
+            Next
+        End Sub
+
+        Private Function CotSo(ByVal sql As String, ByVal ParamArray args() As Object) As Integer
+            Return CInt(Connect.Scalar(sql, args))
+        End Function
+
+        ''' <summary>Opens the review screen on the tests' fund, programme, faculty and allocation.</summary>
+        Private Function MoXetHocBong() As frmEDU_XetHocBong
+            Dim main As New lorlaVia_Main
+            main.Show()
+            Dim f = CType(main.MoManHinh("frmEDU_XetHocBong"), frmEDU_XetHocBong)
+            f.cmbHoc_ky.SelectedIndex = 0
+            f.cmbNam_hoc.Text = d.Nam_hoc
+            f.cmbID_quy.SelectedValue = ID_quy
+            f.cmbID_he.SelectedValue = d.ID_he
+            f.cmbID_khoa.SelectedValue = d.ID_khoa
+            f.cmbID_phan_bo.SelectedIndex = -1
+            f.cmbID_phan_bo.SelectedIndex = 0
+            Return f
+        End Function
+
+        Private Function XetXong() As frmEDU_XetHocBong
+            Dim f = MoXetHocBong()
+            f.cmdProcess.PerformClick()
+            Return f
+        End Function
+
+        Private Function Cot(ByVal f As frmEDU_XetHocBong, ByVal ten As String) As List(Of String)
+            Return CType(f.grdView.DataSource, DataView).Cast(Of DataRowView).Select(Function(r) r(ten).ToString).ToList
+        End Function
+
+        <Fact>
+        Public Sub D1_QuyVaPhanBo()
+            Dim f = MoXetHocBong()
+            Assert.Equal(1, f.cmbID_phan_bo.Items.Count)
+            Assert.Equal("2", f.txtTong_soxuat.Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub D4_D3_D2_XetHocBong_CapTienVaDanhSach()
+            Dim f = XetXong()
+            Assert.Equal(4, CotSo("SELECT COUNT(*) FROM ACC_DanhSachHocBong WHERE ID_phan_bo = ?", ID_phan_bo))
+            ' Two awards: the excellent and the very good student; both are paid (D3).
+            Assert.Equal(2, CotSo("SELECT COUNT(*) FROM ACC_DanhSachHocBong WHERE ID_phan_bo = ? AND HB_HT > 0 AND Duoc_nhan_hb = 1", ID_phan_bo))
+            Assert.Equal({d.Ma & "S0", d.Ma & "S1"}, Cot(f, "Ma_sv"))
+            f.opt_DuDK.Checked = True
+            Assert.Equal(3, f.grdView.RowCount)
+            f.optChua_xet.Checked = True
+            Assert.Equal({d.Ma & "S3"}, Cot(f, "Ma_sv"))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub D4_XetTheoTien_HetTien()
+            Connect.ExecuteSql("UPDATE STU_QuyHocBongPhanBo SET So_tien = 5000000, So_xuat = 9 WHERE ID_phan_bo = ?", ID_phan_bo)
+            Dim f = XetXong()
+            ' 5 months of 1,000,000 use the whole allocation, so only the excellent student is paid.
+            Assert.Equal({d.Ma & "S0"}, Cot(f, "Ma_sv"))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub D5_XoaSinhVien()
+            Dim f = XetXong()
+            f.grdView.CurrentCell = f.grdView.Rows(1).Cells("Ma_sv")
+            f.cmdXoa.PerformClick()
+            Assert.Equal(0, CotSo("SELECT COUNT(*) FROM ACC_DanhSachHocBong WHERE ID_phan_bo = ? AND ID_sv = ?", ID_phan_bo, sv(1)))
+            Assert.Equal("1", f.txtSo_sv.Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub D6_D7_HopThoai()
+            Dim f = MoXetHocBong()
+            Dim tm = DuLieuThi.KhiMo(Of lorlaVia_LoaiQuyHocBong)(
+                Sub(dlg)
+                    CType(dlg.grdLoaiQuy.DataSource, DataTable).Rows.Add(DBNull.Value, "Loại " & d.Ma)
+                    dlg.cmdSave.PerformClick()
+                    dlg.Close()
+                End Sub)
+            f.cmdLoaiHB.PerformClick()
+            tm.Dispose()
+            Assert.Equal(1, CotSo("SELECT COUNT(*) FROM ACC_LoaiQuy WHERE Loai_quy = ?", "Loại " & d.Ma))
+            tm = DuLieuThi.KhiMo(Of lorlaVia_PhanLoaiHocBong)(
+                Sub(dlg)
+                    dlg.cmbNam_hoc.Text = d.Nam_hoc
+                    dlg.cmbHoc_ky.Text = "2"
+                    dlg.cmdAdd.PerformClick()
+                    dlg.cmbID_he.SelectedValue = d.ID_he
+                    dlg.cmbLoai_HB.SelectedValue = 1
+                    dlg.txtSo_tien.Text = "700000"
+                    dlg.cmdSave.PerformClick()
+                    dlg.Close()
+                End Sub)
+            f.cmdPhanLoaiHB.PerformClick()
+            tm.Dispose()
+            Assert.Equal(700000, CotSo("SELECT HB_HT FROM STU_PhanLoaiHocBong WHERE ID_he = ? AND Hoc_ky = 2 AND Nam_hoc = ?", d.ID_he, d.Nam_hoc))
+            tm = DuLieuThi.KhiMo(Of frmEDU_PhanBoQuyHocBong)(
+                Sub(dlg)
+                    dlg.cmbNam_hoc.Text = d.Nam_hoc
+                    dlg.cmbHoc_ky.SelectedValue = 1
+                    dlg.cmbID_hb.SelectedValue = ID_hb
+                    CType(dlg.grdPhanBo.DataSource, DataTable).Rows.Add(DBNull.Value, ID_hb, "Thêm " & d.Ma, 1000000, 1)
+                    dlg.cmdSave.PerformClick()
+                    dlg.Close()
+                End Sub)
+            f.cmdPhanBoHB.PerformClick()
+            tm.Dispose()
+            Assert.Equal(2, CotSo("SELECT COUNT(*) FROM STU_QuyHocBongPhanBo WHERE ID_hb = ?", ID_hb))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub D8_D13_InDanhSach()
+            Dim f = XetXong()
+            mdlMsg.ThongbaoCuoi = ""
+            For Each item In {f.cmdPrint_ds2, f.cmdPrint_DanhSach1, f.cmdPrint_ds1, f.cmdPrint_List_HB_Du, f.cmdPrint_DSHB, f.cmdPrint_ds_thidua, f.cmdPrint_THSL}
+                item.PerformClick()
+            Next
+            Assert.Equal("", mdlMsg.ThongbaoCuoi)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub D14_XuatExcel()
+            Dim f = XetXong()
+            Dim luc As Date = Now.AddSeconds(-1)
+            f.cmdExport.PerformClick()
+            Assert.NotNull(DuLieuThi.FileXuat(luc, "Export_*.xls"))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub D15_D16_D17_HocPhiVaLoaiHocBong()
+            Connect.ExecuteSql("INSERT INTO ACC_MucHocPhiTinChi (Nam_hoc, Hoc_ky, ID_he, So_tien, Khoa_hoc) VALUES (?, 1, ?, 350000, 60)", d.Nam_hoc, d.ID_he)
+            ' The types are this test's own rows.
+            Connect.ExecuteSql("DELETE FROM STU_LoaiHocBong")
+            Connect.ExecuteSql("INSERT INTO STU_LoaiHocBong (Ma_dt, ID_he, ID_xep_loai_hb, HB_HT) VALUES (?, ?, 1, 900000)", d.Ma, d.ID_he)
+            Dim main As New lorlaVia_Main
+            main.Show()
+            Dim f = CType(main.MoManHinh("lorlaVia_PhanLoaiHocBongTheoHocPhi"), lorlaVia_PhanLoaiHocBongTheoHocPhi)
+            f.cmbNam_hoc.SelectedValue = Today.Year - 8
+            f.cmbKhoa_hoc.SelectedValue = 60
+            f.cmbID_he.SelectedValue = d.ID_he
+            Assert.Equal(1, f.grdMucHocPhi.Rows.Count)
+            f.cmbLoai_HB.SelectedValue = 2
+            Assert.Equal(1, f.grdViewLoaiHB.Rows.Count)
+            ' The focused type fills the boxes; Edit saves a new amount for it.
+            Assert.Equal("900,000", f.txtSo_tien.Text)
+            f.cmdEdit.PerformClick()
+            f.txtSo_tien.Text = "600000"
+            f.cmdSave.PerformClick()
+            Assert.Equal(600000, CotSo("SELECT HB_HT FROM STU_LoaiHocBong WHERE Ma_dt = ? AND ID_xep_loai_hb = 1", d.Ma))
+            f.grdViewLoaiHB.CurrentCell = f.grdViewLoaiHB.Rows(0).Cells(0)
+            f.cmdDelete.PerformClick()
+            Assert.Equal(0, CotSo("SELECT COUNT(*) FROM STU_LoaiHocBong WHERE Ma_dt = ?", d.Ma))
+            f.Close()
+        End Sub
+    End Class
+End Namespace
