@@ -41,7 +41,7 @@ Namespace E
         End Sub
 
         <Fact>
-        Public Sub E22_E23_E26_MienHoc_Luu_Khoa()
+        Public Sub E22_E23_E24_E26_MienHoc_Luu_Xuat_Khoa()
             Dim mon As Integer = d.Mon("QP1", 2)
             Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (2, ?, ?)", d.ID_dt, mon)
             Dim sv As Integer = d.SinhVien("MH")
@@ -61,6 +61,12 @@ Namespace E
             dv(0).Row("Chon") = True
             f.cmdLock.PerformClick()
             Assert.True(CBool(GiaTri("SELECT `Lock` FROM MARK_DanhSachTotNghiep WHERE ID_sv = ?", sv)))
+            f.cmdExport.PerformClick()
+            Dim tep As IO.FileInfo = New IO.DirectoryInfo(IO.Path.GetTempPath).GetFiles("Export_*.xls").OrderByDescending(Function(x) x.LastWriteTime).First
+            Using fs As New IO.FileStream(tep.FullName, IO.FileMode.Open, IO.FileAccess.Read)
+                Dim sh = New HSSFWorkbook(fs).GetSheetAt(0)
+                Assert.Contains(Enumerable.Range(0, sh.LastRowNum + 1), Function(i) sh.GetRow(i).Cells.Any(Function(c) c.ToString = d.Ma & "MH"))
+            End Using
             f.Close()
         End Sub
 
@@ -129,25 +135,42 @@ Namespace E
         End Function
 
         <Fact>
-        Public Sub E10_InBang_MoBangTinh_BangRoiChungNhan()
+        Public Sub E10_E11_E12_E13_InBang_BangTinh_Font_Bang_ChungNhan()
+            ' The first name is typed in TCVN3 (¸ = á, ¨ = ă).
             Dim tepBang As String = TepExcel("bang.xlsx", {"f_hotenvn", "f_hotenta", "f_phaita", "f_ngaysinh", "f_ngaysinhta"},
-                                             New Object() {"Nguyễn Văn An", "", "Mr", "05/03/2001", ""}, New Object() {"Trần Thị Bình", "", "Ms", "", ""})
-            Dim tepGCN As String = TepExcel("gcn.xlsx", {"Ho_ten", "So_hieu"}, New Object() {"Lê Văn Cường", "GCN01"})
-            Dim f As New frmEDU_InBangChungChi
-            f.Show()
-            DuLieuE.ChonTep(tepBang)
-            f.cmdOpen.PerformClick()
-            Dim dv As DataView = CType(f.grvSinhVienTN.DataSource, DataView)
-            Assert.Equal(2, dv.Count)
-            Assert.Equal("Nguyen Van An", dv(0)("f_hotenta"))
-            f.chkAll.Checked = True
-            Assert.True(CBool(dv(1)("f_chon")))
-            ' The certificate sheet after a diploma sheet: its own sheet list fills and its rows show.
-            DuLieuE.ChonTep(tepGCN)
-            f.cmdOpen1.PerformClick()
-            Assert.True(f.cmbChonFile1.Items.Count > 0)
-            Assert.Equal("GCN01", CType(f.grvSinhVienTN.DataSource, DataView)(0)("So_hieu"))
-            f.Close()
+                                             New Object() {"Tr¸i V¨n An", "", "Mr", "05/03/2001", ""}, New Object() {"Tran Thi Binh", "", "Ms", "", ""})
+            Dim tepGCN As String = TepExcel("gcn.xlsx", {"f_hotenvn", "f_sovaoso"}, New Object() {"Lê Văn Cường", "GCN01"})
+            DevExpress.XtraReports.UI.XtraReport.ShowWindows = False
+            Try
+                Dim f As New frmEDU_InBangChungChi
+                f.Show()
+                DuLieuE.ChonTep(tepBang)
+                f.cmdOpen.PerformClick()
+                Dim dv As DataView = CType(f.grvSinhVienTN.DataSource, DataView)
+                Assert.Equal(2, dv.Count)
+                Assert.Equal("Tran Thi Binh", dv(1)("f_hotenta"))
+                f.cmbFont.Text = "TCVN3"
+                f.cmdFontFile.PerformClick()
+                Assert.Equal("Trái Văn An", dv(0)("f_hotenvn"))
+                f.chkAll.Checked = True
+                ' Mono's grid keeps its current row in edit; leaving the grid for the toolbar ends that edit.
+                f.BindingContext(dv).EndCurrentEdit()
+                f.cmdPhoi_bang.SelectedIndex = 2
+                f.cmdPrint.PerformClick()
+                Assert.Contains("Trái Văn An", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                ' The certificate sheet after a diploma sheet: its own sheet list fills and its rows show.
+                DuLieuE.ChonTep(tepGCN)
+                f.cmdOpen1.PerformClick()
+                Assert.True(f.cmbChonFile1.Items.Count > 0)
+                Assert.Equal("GCN01", CType(f.grvSinhVienTN.DataSource, DataView)(0)("f_sovaoso"))
+                f.chkAll.Checked = False
+                f.BindingContext(f.grvSinhVienTN.DataSource).EndCurrentEdit()
+                f.cmdPrint_GCN.PerformClick()
+                Assert.Contains("Lê Văn Cường", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                f.Close()
+            Finally
+                DevExpress.XtraReports.UI.XtraReport.ShowWindows = True
+            End Try
         End Sub
         <Fact>
         Public Sub E17_E18_E21_VanBang_ThongTin_SoVaoSo_Xuat()
@@ -313,6 +336,28 @@ Namespace E
                 ' Only the first round's graduate is counted.
                 Assert.Matches("(^|\D)1(\D|$)", dong)
                 Assert.DoesNotMatch("(^|\D)2(\D|$)", dong)
+                f.Close()
+            Finally
+                DevExpress.XtraReports.UI.XtraReport.ShowWindows = True
+            End Try
+        End Sub
+        <Fact>
+        Public Sub E19_E20_VanBang_InDanhSach_InChungChi()
+            Dim sv As Integer = d.SinhVien("VB4")
+            Connect.ExecuteSql("INSERT INTO MARK_ChungChiTheoSinhVien_TC (ID_sv, ID_dt, ID_chung_chi, Lan_xet, ID_xep_loai, TBCHT, Hoi_dong_thi, So_vao_so) VALUES (?, ?, 1, '2', 2, 8.1, 'HĐ thể chất', 'TC0001')", sv, d.ID_dt)
+            DevExpress.XtraReports.UI.XtraReport.ShowWindows = False
+            Try
+                Dim f As frmEDU_VanBangChungChi = CType(d.MoManHinh("frmEDU_VanBangChungChi"), frmEDU_VanBangChungChi)
+                DuLieuE.ChonNut(f.trvLop1.trvLop, d.ID_he & "#60#" & d.ID_chuyen_nganh)
+                f.cmbLoaiChungChi.SelectedValue = 1
+                f.cmbLan_xet1.Text = "2"
+                f.cmdPrint2.PerformClick()
+                Assert.Contains(d.Ma & "VB4", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                CType(f.grcDanhSachChon.DataSource, DataView)(0).Row("Chon") = True
+                f.dtpNgayQD.Checked = True
+                f.cmdPrint_ChungChi.PerformClick()
+                Assert.Contains("Nguyễn VB4", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                Assert.Contains("TC0001", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
                 f.Close()
             Finally
                 DevExpress.XtraReports.UI.XtraReport.ShowWindows = True
