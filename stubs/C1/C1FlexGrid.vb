@@ -187,12 +187,12 @@ Namespace C1.Win.C1FlexGrid
             End Set
         End Property
 
-        Default Public Shadows Property Item(ByVal row As Integer, ByVal colName As String) As Object
+        Default Public Shadows Property Item(ByVal row As Object, ByVal colName As String) As Object
             Get
-                Return Item(row, Columns(colName).Index)
+                Return Item(CInt(row), Columns(colName).Index)
             End Get
             Set(ByVal value As Object)
-                Item(row, Columns(colName).Index) = value
+                Item(CInt(row), Columns(colName).Index) = value
             End Set
         End Property
 
