@@ -335,6 +335,7 @@ Namespace C1.Win.C1FlexGrid
             End Get
             Set(ByVal value As Integer)
                 Dim g As DataGridView = mGrid
+                If g.RowCount > 0 Then g.Rows(0).Frozen = False
                 While mGrid.mRowsFixed < value
                     If g.ColumnCount > 0 Then g.Rows.Insert(0, 1)
                     mGrid.mRowsFixed += 1
@@ -419,7 +420,19 @@ Namespace C1.Win.C1FlexGrid
                 Return mFixed
             End Get
             Set(ByVal value As Integer)
+                ' Bound, the data columns stay and fixed columns come or go before them; unbound, the
+                ' first columns become fixed.
                 Dim g As DataGridView = Grid
+                Dim bound As Boolean = Grid.DataSource IsNot Nothing
+                If g.ColumnCount > 0 Then g.Columns(0).Frozen = False
+                While bound AndAlso mFixed < value
+                    g.Columns.Insert(0, New Column With {.Width = DefaultSize})
+                    mFixed += 1
+                End While
+                While bound AndAlso mFixed > value AndAlso g.ColumnCount > 0
+                    g.Columns.RemoveAt(0)
+                    mFixed -= 1
+                End While
                 While g.ColumnCount < value
                     g.Columns.Add(New Column With {.Width = DefaultSize})
                 End While
