@@ -213,7 +213,7 @@ Namespace E
             Dim ltc As Integer = Connect.Insert("INSERT INTO PLAN_LopTinChi_TC (ID_mon_tc, STT_lop) VALUES (?, 1)", mtc)
             Connect.ExecuteSql("INSERT INTO PLAN_KetQuaDanhGia_TC (ID_sv, ID_lop_tc, Cau_hoi, Diem, Ngay_danh_gia) VALUES (?, ?, 1, 4, NOW()), (?, ?, 2, 5, NOW())", sv, ltc, sv, ltc)
             Dim f As lorlaVia_ThongKeKhaoSat = CType(d.MoManHinh("lorlaVia_ThongKeKhaoSat"), lorlaVia_ThongKeKhaoSat)
-            f.cmbHoc_ky.SelectedItem = 2
+            f.cmbHoc_ky.Text = "2"
             f.cmbNam_hoc.Text = Nam_hoc
             f.cmbID_he.SelectedValue = d.ID_he
             f.cmbKy_dang_ky.SelectedValue = ky
