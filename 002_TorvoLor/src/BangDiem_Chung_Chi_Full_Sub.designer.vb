@@ -65,7 +65,7 @@ Partial Class BangDiem_Chung_Chi_Full_Sub
         'So_thu_tu
         '
         Me.So_thu_tu.Name = "So_thu_tu"
-        XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RunningSum
+        XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
         XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
         Me.So_thu_tu.Summary = XrSummary1
         Me.So_thu_tu.Weight = 0.26519671978876047R

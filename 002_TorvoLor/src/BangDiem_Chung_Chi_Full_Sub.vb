@@ -11,8 +11,7 @@ Public Class BangDiem_Chung_Chi_Full_Sub
         Diem10.DataBindings.Add("Text", Me.DataSource, "TBCMH")
         Diem4.DataBindings.Add("Text", Me.DataSource, "Diem4")
         DiemChu.DataBindings.Add("Text", Me.DataSource, "Diem_chu")
-        ' The designer gives this cell a per-page running sum, so it prints STT totalled within
-        ' each page.
+        ' The designer's per-page record number numbers the rows.
         So_thu_tu.DataBindings.Add("Text", Me.DataSource, "STT")
     End Sub
 End Class

@@ -17,14 +17,17 @@ Partial Class rptPLAN_ThongKeSinhVienDangKyTinChi
         tbl10.Rows.Add(row10)
         Me.PageHeader.Controls.Add(tbl10)
         Me.GroupHeader1 = New DevExpress.XtraReports.UI.GroupHeaderBand() With {.Name = "GroupHeader1"}
+        Me.GroupHeader1.GroupFields.Add(New DevExpress.XtraReports.UI.GroupField("Ten_he"))
         Me.GroupHeader1.Level = 3
         Me.Ten_he = New DevExpress.XtraReports.UI.XRLabel() With {.Name = "Ten_he", .LocationFloat = New DevExpress.Utils.PointFloat(350, 0), .SizeF = New SizeF(350, 20)}
         Me.GroupHeader1.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {New DevExpress.XtraReports.UI.XRLabel() With {.Text = "Hệ:", .LocationFloat = New DevExpress.Utils.PointFloat(0, 0), .SizeF = New SizeF(350, 20)}, Me.Ten_he})
         Me.GroupHeader2 = New DevExpress.XtraReports.UI.GroupHeaderBand() With {.Name = "GroupHeader2"}
+        Me.GroupHeader2.GroupFields.Add(New DevExpress.XtraReports.UI.GroupField("Ten_khoa"))
         Me.GroupHeader2.Level = 2
         Me.Ten_khoa = New DevExpress.XtraReports.UI.XRLabel() With {.Name = "Ten_khoa", .LocationFloat = New DevExpress.Utils.PointFloat(350, 0), .SizeF = New SizeF(350, 20)}
         Me.GroupHeader2.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {New DevExpress.XtraReports.UI.XRLabel() With {.Text = "Khoa:", .LocationFloat = New DevExpress.Utils.PointFloat(0, 0), .SizeF = New SizeF(350, 20)}, Me.Ten_khoa})
         Me.GroupHeader3 = New DevExpress.XtraReports.UI.GroupHeaderBand() With {.Name = "GroupHeader3"}
+        Me.GroupHeader3.GroupFields.Add(New DevExpress.XtraReports.UI.GroupField("Khoa_hoc"))
         Me.GroupHeader3.Level = 1
         Me.XrTable5 = New DevExpress.XtraReports.UI.XRTable() With {.Name = "XrTable5", .LocationFloat = New DevExpress.Utils.PointFloat(0, 0), .SizeF = New SizeF(700, 20)}
         Me.XrTableRow5 = New DevExpress.XtraReports.UI.XRTableRow() With {.Name = "XrTableRow5"}
@@ -35,6 +38,7 @@ Partial Class rptPLAN_ThongKeSinhVienDangKyTinChi
         Me.GroupHeader3.Controls.Add(Me.XrTable5)
         Me.XrTableCell11.Text = "Khóa học:"
         Me.GroupHeader4 = New DevExpress.XtraReports.UI.GroupHeaderBand() With {.Name = "GroupHeader4"}
+        Me.GroupHeader4.GroupFields.Add(New DevExpress.XtraReports.UI.GroupField("Ten_lop"))
         Me.XrTable10 = New DevExpress.XtraReports.UI.XRTable() With {.Name = "XrTable10", .LocationFloat = New DevExpress.Utils.PointFloat(0, 0), .SizeF = New SizeF(700, 20)}
         Me.XrTableRow10 = New DevExpress.XtraReports.UI.XRTableRow() With {.Name = "XrTableRow10"}
         Me.XrTableCell14 = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "XrTableCell14"}
@@ -44,7 +48,7 @@ Partial Class rptPLAN_ThongKeSinhVienDangKyTinChi
         Me.GroupHeader4.Controls.Add(Me.XrTable10)
         Me.XrTableCell14.Text = "Lớp:"
         Me.Detail = New DevExpress.XtraReports.UI.DetailBand() With {.Name = "Detail"}
-        Dim tbl42 As DevExpress.XtraReports.UI.XRTable = New DevExpress.XtraReports.UI.XRTable() With {.LocationFloat = New DevExpress.Utils.PointFloat(0, 0), .SizeF = New SizeF(700, 20)}, row42 As DevExpress.XtraReports.UI.XRTableRow = New DevExpress.XtraReports.UI.XRTableRow()
+        Dim tbl46 As DevExpress.XtraReports.UI.XRTable = New DevExpress.XtraReports.UI.XRTable() With {.LocationFloat = New DevExpress.Utils.PointFloat(0, 0), .SizeF = New SizeF(700, 20)}, row46 As DevExpress.XtraReports.UI.XRTableRow = New DevExpress.XtraReports.UI.XRTableRow()
         Me.STT = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "STT"}
         Me.Ma_sv = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "Ma_sv"}
         Me.Ho_ten = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "Ho_ten"}
@@ -54,9 +58,9 @@ Partial Class rptPLAN_ThongKeSinhVienDangKyTinChi
         Me.so_tin_chi_hoc_di = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "so_tin_chi_hoc_di"}
         Me.so_tin_chi_hoc_lai = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "so_tin_chi_hoc_lai"}
         Me.so_tin_chi_chua_duyet = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "so_tin_chi_chua_duyet"}
-        row42.Cells.AddRange(New DevExpress.XtraReports.UI.XRTableCell() {Me.STT, Me.Ma_sv, Me.Ho_ten, Me.Ngay_sinh, Me.So_hoc_phan1, Me.so_tin_chi, Me.so_tin_chi_hoc_di, Me.so_tin_chi_hoc_lai, Me.so_tin_chi_chua_duyet})
-        tbl42.Rows.Add(row42)
-        Me.Detail.Controls.Add(tbl42)
+        row46.Cells.AddRange(New DevExpress.XtraReports.UI.XRTableCell() {Me.STT, Me.Ma_sv, Me.Ho_ten, Me.Ngay_sinh, Me.So_hoc_phan1, Me.so_tin_chi, Me.so_tin_chi_hoc_di, Me.so_tin_chi_hoc_lai, Me.so_tin_chi_chua_duyet})
+        tbl46.Rows.Add(row46)
+        Me.Detail.Controls.Add(tbl46)
         Me.GroupFooter4 = New DevExpress.XtraReports.UI.GroupFooterBand() With {.Name = "GroupFooter4"}
         Me.XrTable11 = New DevExpress.XtraReports.UI.XRTable() With {.Name = "XrTable11", .LocationFloat = New DevExpress.Utils.PointFloat(0, 0), .SizeF = New SizeF(700, 20)}
         Me.XrTableRow11 = New DevExpress.XtraReports.UI.XRTableRow() With {.Name = "XrTableRow11"}
@@ -84,33 +88,33 @@ Partial Class rptPLAN_ThongKeSinhVienDangKyTinChi
         Me.XrTableCell12.Text = "Cộng khóa"
         Me.GroupFooter2 = New DevExpress.XtraReports.UI.GroupFooterBand() With {.Name = "GroupFooter2"}
         Me.GroupFooter2.Level = 2
-        Dim tbl82 As DevExpress.XtraReports.UI.XRTable = New DevExpress.XtraReports.UI.XRTable() With {.LocationFloat = New DevExpress.Utils.PointFloat(0, 0), .SizeF = New SizeF(700, 20)}, row82 As DevExpress.XtraReports.UI.XRTableRow = New DevExpress.XtraReports.UI.XRTableRow()
+        Dim tbl86 As DevExpress.XtraReports.UI.XRTable = New DevExpress.XtraReports.UI.XRTable() With {.LocationFloat = New DevExpress.Utils.PointFloat(0, 0), .SizeF = New SizeF(700, 20)}, row86 As DevExpress.XtraReports.UI.XRTableRow = New DevExpress.XtraReports.UI.XRTableRow()
         Me.zso_tin_chi2 = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "zso_tin_chi2"}
         Me.zso_tin_chi_hoc_di2 = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "zso_tin_chi_hoc_di2"}
         Me.zso_tin_chi_hoc_lai2 = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "zso_tin_chi_hoc_lai2"}
         Me.zso_tin_chi_chua_duyet2 = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "zso_tin_chi_chua_duyet2"}
-        row82.Cells.AddRange(New DevExpress.XtraReports.UI.XRTableCell() {New DevExpress.XtraReports.UI.XRTableCell() With {.Text = "Cộng khoa"}, Me.zso_tin_chi2, Me.zso_tin_chi_hoc_di2, Me.zso_tin_chi_hoc_lai2, Me.zso_tin_chi_chua_duyet2})
-        tbl82.Rows.Add(row82)
-        Me.GroupFooter2.Controls.Add(tbl82)
+        row86.Cells.AddRange(New DevExpress.XtraReports.UI.XRTableCell() {New DevExpress.XtraReports.UI.XRTableCell() With {.Text = "Cộng khoa"}, Me.zso_tin_chi2, Me.zso_tin_chi_hoc_di2, Me.zso_tin_chi_hoc_lai2, Me.zso_tin_chi_chua_duyet2})
+        tbl86.Rows.Add(row86)
+        Me.GroupFooter2.Controls.Add(tbl86)
         Me.GroupFooter1 = New DevExpress.XtraReports.UI.GroupFooterBand() With {.Name = "GroupFooter1"}
         Me.GroupFooter1.Level = 3
-        Dim tbl92 As DevExpress.XtraReports.UI.XRTable = New DevExpress.XtraReports.UI.XRTable() With {.LocationFloat = New DevExpress.Utils.PointFloat(0, 0), .SizeF = New SizeF(700, 20)}, row92 As DevExpress.XtraReports.UI.XRTableRow = New DevExpress.XtraReports.UI.XRTableRow()
+        Dim tbl96 As DevExpress.XtraReports.UI.XRTable = New DevExpress.XtraReports.UI.XRTable() With {.LocationFloat = New DevExpress.Utils.PointFloat(0, 0), .SizeF = New SizeF(700, 20)}, row96 As DevExpress.XtraReports.UI.XRTableRow = New DevExpress.XtraReports.UI.XRTableRow()
         Me.zso_tin_chi1 = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "zso_tin_chi1"}
         Me.zso_tin_chi_hoc_di1 = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "zso_tin_chi_hoc_di1"}
         Me.zso_tin_chi_hoc_lai1 = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "zso_tin_chi_hoc_lai1"}
         Me.zso_tin_chi_chua_duyet1 = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "zso_tin_chi_chua_duyet1"}
-        row92.Cells.AddRange(New DevExpress.XtraReports.UI.XRTableCell() {New DevExpress.XtraReports.UI.XRTableCell() With {.Text = "Cộng hệ"}, Me.zso_tin_chi1, Me.zso_tin_chi_hoc_di1, Me.zso_tin_chi_hoc_lai1, Me.zso_tin_chi_chua_duyet1})
-        tbl92.Rows.Add(row92)
-        Me.GroupFooter1.Controls.Add(tbl92)
+        row96.Cells.AddRange(New DevExpress.XtraReports.UI.XRTableCell() {New DevExpress.XtraReports.UI.XRTableCell() With {.Text = "Cộng hệ"}, Me.zso_tin_chi1, Me.zso_tin_chi_hoc_di1, Me.zso_tin_chi_hoc_lai1, Me.zso_tin_chi_chua_duyet1})
+        tbl96.Rows.Add(row96)
+        Me.GroupFooter1.Controls.Add(tbl96)
         Me.ReportFooter = New DevExpress.XtraReports.UI.ReportFooterBand() With {.Name = "ReportFooter"}
-        Dim tbl101 As DevExpress.XtraReports.UI.XRTable = New DevExpress.XtraReports.UI.XRTable() With {.LocationFloat = New DevExpress.Utils.PointFloat(0, 0), .SizeF = New SizeF(700, 20)}, row101 As DevExpress.XtraReports.UI.XRTableRow = New DevExpress.XtraReports.UI.XRTableRow()
+        Dim tbl105 As DevExpress.XtraReports.UI.XRTable = New DevExpress.XtraReports.UI.XRTable() With {.LocationFloat = New DevExpress.Utils.PointFloat(0, 0), .SizeF = New SizeF(700, 20)}, row105 As DevExpress.XtraReports.UI.XRTableRow = New DevExpress.XtraReports.UI.XRTableRow()
         Me.zso_tin_chi4 = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "zso_tin_chi4"}
         Me.zso_tin_chi_hoc_di4 = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "zso_tin_chi_hoc_di4"}
         Me.zso_tin_chi_hoc_lai4 = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "zso_tin_chi_hoc_lai4"}
         Me.zso_tin_chi_chua_duyet4 = New DevExpress.XtraReports.UI.XRTableCell() With {.Name = "zso_tin_chi_chua_duyet4"}
-        row101.Cells.AddRange(New DevExpress.XtraReports.UI.XRTableCell() {New DevExpress.XtraReports.UI.XRTableCell() With {.Text = "Tổng cộng"}, Me.zso_tin_chi4, Me.zso_tin_chi_hoc_di4, Me.zso_tin_chi_hoc_lai4, Me.zso_tin_chi_chua_duyet4})
-        tbl101.Rows.Add(row101)
-        Me.ReportFooter.Controls.Add(tbl101)
+        row105.Cells.AddRange(New DevExpress.XtraReports.UI.XRTableCell() {New DevExpress.XtraReports.UI.XRTableCell() With {.Text = "Tổng cộng"}, Me.zso_tin_chi4, Me.zso_tin_chi_hoc_di4, Me.zso_tin_chi_hoc_lai4, Me.zso_tin_chi_chua_duyet4})
+        tbl105.Rows.Add(row105)
+        Me.ReportFooter.Controls.Add(tbl105)
         Me.Tieu_de_noi_ky = New DevExpress.XtraReports.UI.XRLabel() With {.Name = "Tieu_de_noi_ky", .LocationFloat = New DevExpress.Utils.PointFloat(0, 20), .SizeF = New SizeF(350, 20)}
         Me.Tieu_de_ngay_ky = New DevExpress.XtraReports.UI.XRLabel() With {.Name = "Tieu_de_ngay_ky", .LocationFloat = New DevExpress.Utils.PointFloat(350, 20), .SizeF = New SizeF(350, 20)}
         Me.ReportFooter.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.Tieu_de_noi_ky, Me.Tieu_de_ngay_ky})

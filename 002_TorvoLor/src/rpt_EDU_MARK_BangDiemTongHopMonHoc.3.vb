@@ -295,8 +295,8 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc
         Tong_so.Text = iTong
         dv.RowFilter = "1=1"
 
-        ' This counts every average below 1, including 0 and negative values.
-        dv.RowFilter = "TBCMH<1"
+        ' Band 0 holds averages of 0 or below; (0,1] is band 1.
+        dv.RowFilter = "TBCMH<=0"
         n0 = dv.Count
         If iTong > 0 And n0 > 0 Then
             ' The percentage is rounded to two decimals, with midpoints going away from zero. For

@@ -113,7 +113,7 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc_ChiTiet
         dvMain.RowFilter = "1=1"
         ' Bands include their upper bound, so 5.0 counts in band 5 and 5.05 in band 6. Rows with a
         ' null TBCMH or a value above 10 fall in no band.
-        dvMain.RowFilter = "TBCMH<1"
+        dvMain.RowFilter = "TBCMH<=0"
         sosv0 = dvMain.Count
         If sosv > 0 And sosv0 > 0 Then
             ' The zero check keeps an empty class from dividing by zero. Example: 3 of 40 students

@@ -126,7 +126,7 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc_LT
         Dim _i0, _i1, _i2, _i3, _i4, _i5, _i6, _i7, _i8, _i9, _i10 As Integer
         dv.RowFilter = "1=1"
         ' Rows with no TBCMH match no band filter but still count in the total.
-        dv.RowFilter = "TBCMH<1"
+        dv.RowFilter = "TBCMH<=0"
         _i0 = dv.Count
         Dim _t0, _t1, _t2, _t3, _t4, _t5, _t6, _t7, _t8, _t9, _t10 As Double
         ' Percentage of all students to two decimals, e.g. 7 of 30 gives 23.33. It stays 0 when

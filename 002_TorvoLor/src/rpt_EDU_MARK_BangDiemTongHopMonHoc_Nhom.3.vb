@@ -188,7 +188,7 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc_Nhom
         dv.RowFilter = "1=1"
         ' Rows with a null TBCMH fail every comparison, so they fall in no band; scores above 10
         ' are counted in none either.
-        dv.RowFilter = "TBCMH<1"
+        dv.RowFilter = "TBCMH<=0"
         Dim sl0 As Integer = dv.Count
         Dim tyle0 As Double
         ' Gives the share of the group rounded to 2 decimals, with midpoints away from zero; for

@@ -73,7 +73,7 @@ Partial Public Class rpt_TORSATRA_BangDiemTotNghiep_Full_NC3Nam
         ' Produces day/month/year with day and month padded to two digits. For example, day 5 of
         ' month 3 gives "05/03/" followed by the four-digit year. The stored value must convert
         ' with CDate.
-        Ngay_sinh.Text = IIf(dtMain.Rows(0).Item("Ngay_sinh").ToString() <> "", IIf(CDate(dtMain.Rows(0).Item("Ngay_sinh")).Day < 10, "0" & CDate(dtMain.Rows(0).Item("Ngay_sinh")).Day.ToString, CDate(dtMain.Rows(0).Item("Ngay_sinh")).Day.ToString).ToString + "/" + IIf(CDate(dtMain.Rows(0).Item("Ngay_sinh")).Month < 10, "0" + CDate(dtMain.Rows(0).Item("Ngay_sinh")).Month.ToString, CDate(dtMain.Rows(0).Item("Ngay_sinh")).Month.ToString).ToString & "/" & CDate(dtMain.Rows(0).Item("Ngay_sinh")).Year.ToString, "")
+        Ngay_sinh.Text = If(dtMain.Rows(0).Item("Ngay_sinh").ToString() <> "", IIf(CDate(dtMain.Rows(0).Item("Ngay_sinh")).Day < 10, "0" & CDate(dtMain.Rows(0).Item("Ngay_sinh")).Day.ToString, CDate(dtMain.Rows(0).Item("Ngay_sinh")).Day.ToString).ToString + "/" + IIf(CDate(dtMain.Rows(0).Item("Ngay_sinh")).Month < 10, "0" + CDate(dtMain.Rows(0).Item("Ngay_sinh")).Month.ToString, CDate(dtMain.Rows(0).Item("Ngay_sinh")).Month.ToString).ToString & "/" & CDate(dtMain.Rows(0).Item("Ngay_sinh")).Year.ToString, "")
         Gioi_tinh.Text = dtMain.Rows(0).Item("Gioi_tinh").ToString
         Khoa_hoc.Text = dtMain.Rows(0).Item("Khoa_hoc").ToString
         Ten_lop.Text = dtMain.Rows(0).Item("Ten_lop").ToString

@@ -4,8 +4,7 @@ Public Class rpt_TORSATRA_BangDiem_Tot_Nghiep_Full_NC_Sub
     ''' Call after DataSource is set; each binding takes its current value.
     ''' </summary>
     Public Sub binding()
-        ' The designer's report-wide running sum makes this cell print STT totalled over rows so
-        ' far.
+        ' The designer's report-wide record number numbers the rows.
         Me.So_thu_tu.DataBindings.Add("Text", Me.DataSource, "STT")
         Me.Ten_mon.DataBindings.Add("Text", Me.DataSource, "Ten_mon")
         ' One decimal, e.g. 3 prints as 3.0.

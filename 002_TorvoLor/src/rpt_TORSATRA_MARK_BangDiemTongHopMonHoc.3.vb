@@ -98,12 +98,12 @@ Partial Public Class rpt_TORSATRA_MARK_BangDiemTongHopMonHoc
         dt = Me.DataSource
         ' The total is read before any band filter, so it counts every row currently in the view.
         tong = dt.Count
-        Me.Tong_SV.Text = tong
+        Me.Tong_so.Text = tong
         ' Each RowFilter assignment replaces the previous one rather than narrowing it, so every
         ' band below is counted against the full set.
         dt.RowFilter = "1=1"
 
-        dt.RowFilter = "TBCMH<1"
+        dt.RowFilter = "TBCMH<=0"
         _0 = dt.Count
         ' The tong > 0 test prevents division by zero on an empty sheet. An empty band shows 0
         ' without dividing.
@@ -229,9 +229,9 @@ Partial Public Class rpt_TORSATRA_MARK_BangDiemTongHopMonHoc
         Me.So_10.Text() = _10
         Me.Ty_le10.Text() = ty_le_10
 
-        dv.RowFilter = "1=1"
-        dv.RowFilter = "Ghi_chu='P' or Ghi_chu='V'"
-        Me.Vang_mat.Text() = dv.Count
+        dt.RowFilter = "1=1"
+        dt.RowFilter = "Ghi_chu='P' or Ghi_chu='V'"
+        Me.Vang_mat.Text() = dt.Count
 
 
         dt.RowFilter = "1=1"

@@ -1,0 +1,189 @@
+Imports CalviNo
+Imports ESSConnect
+Imports DevExpress.XtraReports.UI
+
+Namespace Reports
+    ''' <summary>The reports' own rules, on rows the tests make, read from the preview's text.</summary>
+    <Collection("GiaoDien")>
+    Public Class BaoCaoTests
+        Public Sub New()
+            Start.KhoiTao()
+            mdlMsg.TuDongTraLoi = MsgBoxResult.Ok
+            XtraReport.ShowWindows = False
+        End Sub
+
+        ''' <summary>A table from "Cot[:Type],…" and its rows.</summary>
+        Private Shared Function Bang(ByVal cot As String, ByVal ParamArray dong()() As Object) As DataTable
+            Dim dt As New DataTable
+            For Each c As String In cot.Split(","c)
+                Dim p() As String = c.Split(":"c)
+                dt.Columns.Add(p(0), If(p.Length > 1, Type.GetType("System." & p(1)), GetType(String)))
+            Next
+            For Each d() As Object In dong
+                dt.Rows.Add(d)
+            Next
+            Return dt
+        End Function
+
+        Private Shared Function Dong(ByVal van_ban As String, ByVal bat_dau As String) As String
+            Return van_ban.Split({vbCrLf}, StringSplitOptions.None).First(Function(l) l.StartsWith(bat_dau))
+        End Function
+
+        <Fact>
+        Public Sub BangDiemTongHop_DemTheoKhoangDiem_VaVangMat()
+            Dim dt As DataTable = Bang("Ma_sv,Ho_dem,Ten,Ten_lop,Diem_chu,Diem_thi:Double,TBCMH:Double,TBCMH_Chu,Ghi_chu,CC:Double",
+                                       {"SV1", "Lê", "An", "L1", "F", 0.0, 0.0, "Không", "V", 0.0},
+                                       {"SV2", "Trần", "Bình", "L1", "F", 1.0, 0.5, "Không năm", "", 5.0},
+                                       {"SV3", "Ngô", "Chi", "L1", "C", 5.0, 5.0, "Năm", "P", 6.0},
+                                       {"SV4", "Hồ", "Dũng", "L1", "A", 9.0, 9.5, "Chín năm", "K", 9.0})
+            Dim dvTP As DataView = Bang("Nhom:Int32,Chuyen_can:Boolean,Ky_hieu,Ten_nhom,Ty_le_nhom:Int32", {1, True, "CC", "Chuyên cần", 10}).DefaultView
+            Dim dvThi As DataView = Bang("Nhom:Int32,Chuyen_can:Boolean,Ky_hieu,Ten_nhom,Ty_le_nhom:Int32").DefaultView
+            Dim rpt As New TorvoLor.rpt_EDU_MARK_BangDiemTongHopMonHoc("BỘ", "TRƯỜNG", "PHÒNG ĐÀO TẠO", "", "", "", "", "", "", "", "", "Nơi ký", "BẢNG ĐIỂM TỔNG HỢP",
+                                                                      dvColTP:=dvTP, dvColThi:=dvThi)
+            rpt.DataSource = dt
+            rpt.binding()
+            rpt.CreateDocument()
+            Dim van_ban As String = rpt.DocumentText
+            Assert.Contains("2 | SV2 | Trần | Bình | L1 | 5.0 | 1.0 | 0.5 | Không năm | F", van_ban)
+            ' 0 alone is band 0; 0.5 is in (0,1]; 5 in (4,5]; 9.5 in (9,10].
+            Assert.Equal("Số | 1 | 1 | 0 | 0 | 0 | 1 | 0 | 0 | 0 | 0 | 1", Dong(van_ban, "Số |"))
+            Assert.Equal("% | 25 | 25 | 0 | 0 | 0 | 25 | 0 | 0 | 0 | 0 | 25", Dong(van_ban, "% |"))
+            Assert.Contains("Vắng mặt:  2  Có lý do:  1  Không lý do:  1  Không được thi:  1", van_ban)
+        End Sub
+
+        <Fact>
+        Public Sub Wellerio_HangTieuDeThuHai_ChiKhiCoTieuDe8Den10()
+            TorvoLor.ReportModel.Init()
+            TorvoLor.ReportModel.HeaderTable.Add("STT", New TorvoLor.CellReport("STT", 30, "", "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, "", DevExpress.XtraPrinting.BorderSide.All))
+            TorvoLor.ReportModel.HeaderTable.Add("Ho_ten", New TorvoLor.CellReport("Họ tên", 150, "Ho_ten", "", DevExpress.XtraPrinting.TextAlignment.MiddleLeft, "", DevExpress.XtraPrinting.BorderSide.All))
+            Dim dv As DataView = Bang("Ho_ten", {"Nguyễn A"}, {"Trần B"}).DefaultView
+            Dim rpt As New TorvoLor.Garvilin_Report_WELLERIO(dv, , , , , "DANH SÁCH", "Khoa X", "Lớp Y", "Nơi 4", "Ngày 5", "Chức 6", "Người 7", "", "", "")
+            rpt.CreateDocument()
+            Dim van_ban As String = rpt.DocumentText
+            Assert.Contains("Khoa X  Nơi 4  Chức 6" & vbCrLf & "Lớp Y  Ngày 5  Người 7" & vbCrLf & "STT | Họ tên" & vbCrLf & "1 | Nguyễn A" & vbCrLf & "2 | Trần B", van_ban)
+            Assert.Equal(DevExpress.XtraReports.UI.PrintOnPages.AllPages, rpt.PageHeader.PrintOn)
+
+            dv = Bang("Ho_ten").DefaultView
+            For i As Integer = 1 To 42
+                dv.Table.Rows.Add("SV" & i)
+            Next
+            rpt = New TorvoLor.Garvilin_Report_WELLERIO(dv, , , , , "DANH SÁCH", "Khoa X", "Lớp Y", "", "", "", "", "Nơi 8", "", "Chức 10")
+            rpt.CreateDocument()
+            Assert.Contains("Lớp Y" & vbCrLf & "Nơi 8  Chức 10", rpt.DocumentText)
+            Assert.Equal(DevExpress.XtraReports.UI.PrintOnPages.NotWithReportFooter, rpt.PageHeader.PrintOn)
+        End Sub
+
+        <Fact>
+        Public Sub F1_DynamicReport_TieuDe_VaLuuTieuDe()
+            Dim grc As New DevExpress.XtraGrid.GridControl
+            Dim grv As New DevExpress.XtraGrid.Views.Grid.GridView
+            grc.MainView = grv
+            grc.ViewCollection.Add(grv)
+            grv.Columns.AddRange({New DevExpress.XtraGrid.Columns.GridColumn With {.FieldName = "Ma_sv", .Caption = "Mã SV", .Visible = True},
+                                  New DevExpress.XtraGrid.Columns.GridColumn With {.FieldName = "Ho_ten", .Caption = "Họ và tên", .Visible = True},
+                                  New DevExpress.XtraGrid.Columns.GridColumn With {.FieldName = "An", .Caption = "Ẩn", .Visible = False}})
+            grc.DataSource = Bang("Ma_sv,Ho_ten,An", {"D01", "Đỗ Văn Một", "x"}, {"D02", "Đỗ Văn Hai", "y"}).DefaultView
+            Dim cu As DataTable = Connect.Query("SELECT * FROM SYS_BaoCaoTieuDe WHERE ID_dv = ? AND UserID = ?", gobjUser.ID_dv, gobjUser.UserID)
+            Try
+                Dim rpt As New rpt_DynamicReport(grc, "DANH SÁCH CẢNH BÁO")
+                rpt.pTieu_de_ten_bo.Value = "BỘ THỬ F1"
+                rpt.CreateDocument()
+                Dim van_ban As String = rpt.DocumentText
+                Assert.Contains("DANH SÁCH CẢNH BÁO", van_ban)
+                Assert.Contains("STT | Mã SV | Họ và tên" & vbCrLf & "1 | D01 | Đỗ Văn Một" & vbCrLf & "2 | D02 | Đỗ Văn Hai", van_ban)
+                Assert.DoesNotContain("Ẩn", van_ban)
+                Assert.Contains(gTieu_de_noi_ki & GetReportDate(), van_ban)
+                ' Submitting the parameters saves the edited titles for the user.
+                Assert.Equal("BỘ THỬ F1", Connect.Scalar("SELECT Tieu_de_ten_bo FROM SYS_BaoCaoTieuDe WHERE ID_dv = ? AND UserID = ?", gobjUser.ID_dv, gobjUser.UserID))
+                Assert.Equal("BỘ THỬ F1", TorvoLor.ReportModel.Tieu_de_ten_bo)
+            Finally
+                Connect.ExecuteSql("DELETE FROM SYS_BaoCaoTieuDe WHERE ID_dv = ? AND UserID = ?", gobjUser.ID_dv, gobjUser.UserID)
+                If cu.Rows.Count > 0 Then
+                    Dim r As DataRow = cu.Rows(0)
+                    Call New ESS.Bussines.DanhMuc_Bussines().UpdateTieuDe_BaoCao(gobjUser.ID_dv, gobjUser.UserID, r("Tieu_de_ten_bo").ToString, r("Tieu_de_ten_truong").ToString,
+                        r("Tieu_de_chuc_danh1").ToString, r("Tieu_de_chuc_danh2").ToString, r("Tieu_de_chuc_danh3").ToString, r("Tieu_de_chuc_danh4").ToString,
+                        r("Tieu_de_nguoi_ky1").ToString, r("Tieu_de_nguoi_ky2").ToString, r("Tieu_de_nguoi_ky3").ToString, r("Tieu_de_nguoi_ky4").ToString, r("Tieu_de_noi_ky").ToString)
+                End If
+                TorvoLor.ReportModel.GetReportHeader(gobjUser.ID_dv, gobjUser.UserID)
+            End Try
+        End Sub
+
+        <Fact>
+        Public Sub C29_ThongKeXetLenLop_QuaReportView()
+            Dim cot As String = "Ten_he,Khoa_hoc,Ten_lop,So_sv_lop:Int32"
+            For Each c As String In {"SL", "PT", "KPT", "HPT"}
+                For k As Integer = 1 To 5
+                    cot &= "," & c & k & ":Double,XL" & c & k & ":Double"
+                Next
+            Next
+            For Each p As String In {"HT", "CB", "TH"}
+                For Each c As String In {"SL", "PT", "KPT", "HPT"}
+                    cot &= "," & p & c & ":Double"
+                Next
+            Next
+            Dim dt As DataTable = Bang(cot)
+            For Each lop In {New Object() {"ĐH", "K45", "K45A", 20, 2}, New Object() {"ĐH", "K45", "K45B", 10, 1}}
+                Dim r As DataRow = dt.NewRow
+                r("Ten_he") = lop(0) : r("Khoa_hoc") = lop(1) : r("Ten_lop") = lop(2) : r("So_sv_lop") = lop(3)
+                For Each c As DataColumn In dt.Columns
+                    If c.DataType Is GetType(Double) Then r(c) = 0
+                Next
+                r("SL1") = lop(4) : r("XLSL1") = lop(4) : r("PT1") = lop(4) / lop(3) : r("XLPT1") = lop(4) / lop(3)
+                r("THSL") = 1 : r("THPT") = 1 / lop(3)
+                dt.Rows.Add(r)
+            Next
+            Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptMark_ThongKeXetLenLop_TheoKhoaHoc_Lop", dt.DefaultView, "THỐNG KÊ XẾP LOẠI", "HỌC KỲ 1", "", "", "", "", "", False)
+            frm.ShowDialog(False, Nothing)
+            Assert.IsType(Of TorvoLor.rptMark_ThongKeXetLenLop_TheoKhoaHoc_Lop)(frm.Reports.Single)
+            Dim van_ban As String = XtraReport.LastDocumentText
+            Assert.Contains("THỐNG KÊ XẾP LOẠI" & vbCrLf & "HỌC KỲ 1", van_ban)
+            Assert.StartsWith("K45A | 20 | 2 | 10.00% |", Dong(van_ban, "K45A"))
+            Assert.EndsWith("| 1 | 5.00%", Dong(van_ban, "K45A"))
+            Assert.StartsWith("K45B | 10 | 1 | 10.00% |", Dong(van_ban, "K45B"))
+            Assert.StartsWith("TỔNG SỐ SINH VIÊN | 30 |", Dong(van_ban, "TỔNG SỐ SINH VIÊN"))
+        End Sub
+
+        <Fact>
+        Public Sub C31_DanhSachCanhBao_TheoMucCanhBao()
+            Dim dv As DataView = Bang("Ma_sv,Ho_ten,Ngay_sinh:DateTime,Ten_lop,So_TCTL:Int32,TBCTL:Double,Lan_canh_bao:Int32,Ly_do",
+                                      {"W0", "Không Cảnh", #3/5/2004#, "L1", 30, 2.5, 0, ""},
+                                      {"W1", "Một Lần", #3/6/2004#, "L1", 20, 1.5, 1, "TBC thấp"},
+                                      {"W2", "Hai Lần", #3/7/2004#, "L1", 10, 1.2, 2, "TBC thấp"},
+                                      {"W3", "Ba Lần", #3/8/2004#, "L1", 5, 0.5, 3, "TBC thấp"},
+                                      {"W4", "Bốn Lần", #3/9/2004#, "L2", 4, 0.4, 4, "TBC thấp"}).DefaultView
+            Dim rpt1 As New rptMark_DanhSachCanhBao1(dv)
+            rpt1.CreateDocument()
+            Assert.Contains("1 | W1 | Một Lần | 06/03/2004 | L1 | 20 | 1.50 | 1 | TBC thấp", rpt1.DocumentText)
+            Assert.DoesNotContain("W2", rpt1.DocumentText)
+            Assert.Contains("Tổng số: 1 sinh viên", rpt1.DocumentText)
+            Dim rpt3 As New rptMark_DanhSach_ThoiHoc(dv)
+            rpt3.CreateDocument()
+            Assert.Contains("2 | W4 | Bốn Lần", rpt3.DocumentText)
+            Assert.Contains("Tổng số: 2 sinh viên", rpt3.DocumentText)
+        End Sub
+
+        <Fact>
+        Public Sub C30_TongHopCanhBao_TheoLop_CongTong()
+            Dim dv As DataView = Bang("Ten_he,Khoa_hoc,Ten_lop,So_sv:Int32,So_binh_thuong:Int32,So_canh_bao1:Int32,So_canh_bao2:Int32,So_thoi_hoc:Int32",
+                                      {"ĐH", "K45", "K45A", 20, 15, 3, 1, 1}, {"ĐH", "K45", "K45B", 10, 9, 1, 0, 0}).DefaultView
+            Dim rpt As New rptTongHopKetQuaCanhBao_TheoLop(dv, "TỔNG HỢP CẢNH BÁO", "")
+            rpt.CreateDocument()
+            Assert.Contains("2 | ĐH | K45 | K45B | 10 | 9 | 1 | 0 | 0", rpt.DocumentText)
+            Assert.Contains("Tổng cộng | 30 | 24 | 4 | 1 | 1", rpt.DocumentText)
+        End Sub
+
+        <Fact>
+        Public Sub ThongKeDangKyTinChi_CongTheoLop()
+            Dim dv As DataView = Bang("Ten_he,Ten_khoa,Khoa_hoc,Ten_lop,Ma_sv,Ho_ten,Ngay_sinh:DateTime,So_hoc_phan:Int32,so_tin_chi:Int32,so_tin_chi_hoc_di:Int32,so_tin_chi_hoc_lai:Int32,so_tin_chi_chua_duyet:Int32",
+                                      {"ĐH", "CNTT", "K1", "L2", "P3", "Bình", #1/2/2003#, 2, 6, 6, 0, 0},
+                                      {"ĐH", "CNTT", "K1", "L1", "P1", "An", #1/1/2003#, 3, 9, 6, 3, 0},
+                                      {"ĐH", "CNTT", "K1", "L1", "P2", "Chi", #1/3/2003#, 1, 3, 3, 0, 1}).DefaultView
+            Dim rpt As New TorvoLor.rptPLAN_ThongKeSinhVienDangKyTinChi("BỘ", "TRƯỜNG", "", "", "", "", "", "", "", "", "Nơi", "THỐNG KÊ ĐĂNG KÝ")
+            rpt.DataSource = dv
+            rpt.binding()
+            rpt.CreateDocument()
+            Assert.Contains("Lớp: | L1" & vbCrLf & "1 | P1 | An | 01/01/2003 | 3 | 9 | 6 | 3 | 0" & vbCrLf & "2 | P2 | Chi | 03/01/2003 | 1 | 3 | 3 | 0 | 1" & vbCrLf & "Cộng lớp | 12 | 9 | 3 | 1" & vbCrLf & "Lớp: | L2", rpt.DocumentText)
+            Assert.Contains("Cộng khóa | 18 | 15 | 3 | 1", rpt.DocumentText)
+        End Sub
+    End Class
+End Namespace
