@@ -111,10 +111,10 @@ Namespace ESS.Bussines
             " WHERE q.ID_quy = ? AND q.Hoc_ky = ? AND q.Nam_hoc = ? AND EXISTS (SELECT 1 FROM STU_QuyHocBongPhanBoLop pl INNER JOIN STU_Lop l ON l.ID_lop = pl.ID_lop" &
             " WHERE pl.ID_phan_bo = p.ID_phan_bo AND l.ID_he = ? AND l.ID_khoa = ?)"
 
-        ''' <summary>Money paid (monthly amounts) to the students of the faculty's allocations.</summary>
+        ''' <summary>Money paid (So_thang months of the monthly amounts) to the students of the faculty's allocations.</summary>
         Public Function Tinh_TongDaChi(ByVal ID_quy As Integer, ByVal ID_he As Integer, ByVal ID_khoa As Integer) As Integer
-            Return CInt(Connect.Scalar("SELECT COALESCE(SUM(hb.HB_HT),0) FROM ACC_DanhSachHocBong hb WHERE hb.Duoc_nhan_hb = 1 AND hb.ID_phan_bo IN (SELECT p.ID_phan_bo" &
-                                       PHAN_BO_KHOA & ")", ID_quy, mHoc_ky, mNam_hoc, ID_he, ID_khoa))
+            Return CInt(Connect.Scalar("SELECT COALESCE(SUM(hb.HB_HT),0) * ? FROM ACC_DanhSachHocBong hb WHERE hb.Duoc_nhan_hb = 1 AND hb.ID_phan_bo IN (SELECT p.ID_phan_bo" &
+                                       PHAN_BO_KHOA & ")", So_thang, ID_quy, mHoc_ky, mNam_hoc, ID_he, ID_khoa))
         End Function
 
         ''' <summary>Money allocated to the faculty's allocations.</summary>

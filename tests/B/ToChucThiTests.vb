@@ -1,5 +1,6 @@
 Imports CalviNo
 Imports ESSConnect
+Imports DevExpress.XtraReports.UI
 
 Namespace B
     ''' <summary>The exam screens (jobs B1–B22) as the start opens them, on exams the tests add.</summary>
@@ -19,6 +20,20 @@ Namespace B
             Dim main As New lorlaVia_Main
             main.Show()
             Return CType(main.MoManHinh(GetType(T).Name), T)
+        End Function
+
+        ''' <summary>The text of the preview a click shows.</summary>
+        Public Shared Function InBaoCao(ByVal click As Action) As String
+            XtraReport.ShowWindows = False
+            XtraReport.LastDocumentText = ""
+            mdlMsg.ThongbaoCuoi = ""
+            Try
+                click()
+            Finally
+                XtraReport.ShowWindows = True
+            End Try
+            Assert.Equal("", mdlMsg.ThongbaoCuoi)
+            Return XtraReport.LastDocumentText
         End Function
 
         Private Function CotSo(ByVal sql As String, ByVal ParamArray args() As Object) As Integer
@@ -97,9 +112,8 @@ Namespace B
             Dim f = MoToChucThi()
             f.grvMonThi.FocusedRowHandle = 0
             f.grvPhongThi.FocusedRowHandle = 0
-            mdlMsg.ThongbaoCuoi = ""
-            f.cmdPrint_DSPT_CND.PerformClick()
-            Assert.Equal("", mdlMsg.ThongbaoCuoi)
+            Assert.Contains("DANH SÁCH SINH VIÊN PHÒNG THI", InBaoCao(Sub() f.cmdPrint_DSPT_CND.PerformClick()))
+            Assert.Contains(d.Ma & "C", XtraReport.LastDocumentText)
             f.Close()
         End Sub
 #End Region
@@ -145,15 +159,16 @@ Namespace B
         <Fact>
         Public Sub B8_B9_PK_XuatVaIn()
             Connect.ExecuteSql("UPDATE MARK_ToChucThiChiTiet_TC SET Phuc_khao = 1 WHERE ID_thi = ?", thi1)
+            ' Printing is open to the exams office's accounts only.
+            gobjUser.UserName = "ADMINUSER"
             Dim f = MoManHinh(Of frmEDU_ToChucThi_DanhSach_PhucKhao)()
             TimKiem(f)
             Dim luc As Date = Now.AddSeconds(-1)
             f.cmdExport.PerformClick()
             Assert.NotNull(DuLieuThi.FileXuat(luc, "Export_*.xls"))
             f.grvDanhSachThi.FocusedRowHandle = 0
-            mdlMsg.ThongbaoCuoi = ""
-            f.cmdPrint_DS.PerformClick()
-            Assert.Equal("", mdlMsg.ThongbaoCuoi)
+            Assert.Contains("ĐĂNG KÝ PHÚC KHẢO", InBaoCao(Sub() f.cmdPrint_DS.PerformClick()))
+            Assert.Contains(d.Ma & "B", XtraReport.LastDocumentText)
             f.Close()
         End Sub
 
@@ -275,12 +290,10 @@ Namespace B
         Public Sub B19_B20_DT_InTuiThi()
             Connect.ExecuteSql("UPDATE MARK_ToChucThiChiTiet_TC SET Tui_so = 1, So_phach = CONCAT('X', ID_sv) WHERE ID_thi = ?", thi1)
             Dim f = MoDongTui()
-            mdlMsg.ThongbaoCuoi = ""
-            f.cmdPrint_PTH.PerformClick()
-            f.cmdPrint_KQT_Lan2.PerformClick()
-            f.cmdPrint_BP.PerformClick()
-            f.cmdPrint_HDDT.PerformClick()
-            Assert.Equal("", mdlMsg.ThongbaoCuoi)
+            Assert.Contains("PHIẾU TỔNG HỢP ĐIỂM THI", InBaoCao(Sub() f.cmdPrint_PTH.PerformClick()))
+            Assert.Contains("X" & sv3, InBaoCao(Sub() f.cmdPrint_KQT_Lan2.PerformClick()))
+            Assert.Contains("HƯỚNG DẪN ĐÁNH PHÁCH", InBaoCao(Sub() f.cmdPrint_BP.PerformClick()))
+            Assert.Contains("HƯỚNG DẪN DỒN TÚI", InBaoCao(Sub() f.cmdPrint_HDDT.PerformClick()))
             f.Close()
         End Sub
 

@@ -95,6 +95,18 @@ Namespace D
         End Sub
 
         <Fact>
+        Public Sub D3_BoSung_PhanTienConDu()
+            Connect.ExecuteSql("UPDATE STU_QuyHocBongPhanBo SET So_tien = 6000000, So_xuat = 9 WHERE ID_phan_bo = ?", ID_phan_bo)
+            Dim f = XetXong()
+            ' 1,000,000 of the allocation is left after the excellent student's five months:
+            ' the very good student (800,000) gets a supplement, the good one (600,000) does not.
+            f.optBo_sung.Checked = True
+            Assert.Equal({d.Ma & "S1"}, Cot(f, "Ma_sv"))
+            Assert.Equal(1, CotSo("SELECT SUM(Bo_sung_hb) FROM ACC_DanhSachHocBong WHERE ID_phan_bo = ?", ID_phan_bo))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub D5_XoaSinhVien()
             Dim f = XetXong()
             f.grdView.CurrentCell = f.grdView.Rows(1).Cells("Ma_sv")
@@ -148,11 +160,15 @@ Namespace D
         <Fact>
         Public Sub D8_D13_InDanhSach()
             Dim f = XetXong()
-            mdlMsg.ThongbaoCuoi = ""
-            For Each item In {f.cmdPrint_ds2, f.cmdPrint_DanhSach1, f.cmdPrint_ds1, f.cmdPrint_List_HB_Du, f.cmdPrint_DSHB, f.cmdPrint_ds_thidua, f.cmdPrint_THSL}
-                item.PerformClick()
-            Next
-            Assert.Equal("", mdlMsg.ThongbaoCuoi)
+            Dim ma As String = d.Ma & "S0"
+            f.txtSo_tin_chi_dat.Text = "5"
+            Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_ds2.PerformClick()))
+            Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_DanhSach1.PerformClick()))
+            Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_ds1.PerformClick()))
+            Assert.Contains(d.Ma & "S2", ToChucThiTests.InBaoCao(Sub() f.cmdPrint_List_HB_Du.PerformClick()))
+            Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_DSHB.PerformClick()))
+            Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_ds_thidua.PerformClick()))
+            Assert.Contains("Lớp " & d.Ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_THSL.PerformClick()))
             f.Close()
         End Sub
 
