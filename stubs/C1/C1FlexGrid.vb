@@ -277,7 +277,9 @@ Namespace C1.Win.C1FlexGrid
             For i As Integer = r1 To r2
                 If i <> r AndAlso MyBase.Rows(i - 1).Visible Then o.Height += MyBase.Rows(i - 1).Height : If i < r Then o.Y -= MyBase.Rows(i - 1).Height
             Next
-            e.PaintBackground(e.CellBounds, False)
+            Using b As New SolidBrush(e.CellStyle.BackColor)
+                e.Graphics.FillRectangle(b, e.CellBounds)
+            End Using
             Dim clip As Region = e.Graphics.Clip
             e.Graphics.SetClip(e.CellBounds)
             Dim a As Integer = CInt(e.CellStyle.Alignment)
