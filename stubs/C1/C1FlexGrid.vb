@@ -3,6 +3,7 @@
 ' data; columns 0 .. Cols.Fixed-1 are frozen header columns. Binding a DataTable copies its rows
 ' in, and every cell written (by code or by the user) is written back to its DataRow.
 Imports System.ComponentModel
+Imports System.Text.RegularExpressions
 
 Namespace C1.Win.C1FlexGrid
 
@@ -123,6 +124,10 @@ Namespace C1.Win.C1FlexGrid
                 Columns.Clear()
                 For c As Integer = 0 To Math.Max(value.KhoiTao, value.Fixed) - 1
                     Columns.Add(New Column With {.Width = value.DefaultSize})
+                Next
+                ' The layout gives column widths as "0{Width:25;}", one column a tab.
+                For Each m As Match In Regex.Matches(value.Layout, "(\d+)\{Width:(\d+);")
+                    If CInt(m.Groups(1).Value) < Columns.Count Then mCols(CInt(m.Groups(1).Value)).Width = CInt(m.Groups(2).Value)
                 Next
                 CapNhatFixed()
             End Set
@@ -248,7 +253,12 @@ Namespace C1.Win.C1FlexGrid
 
         Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
             If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then
-                If e.RowIndex < mRowsFixed - 1 OrElse e.ColumnIndex < mCols.Fixed Then mStyles.Fixed.ApDung(e.CellStyle)
+                If e.RowIndex < mRowsFixed - 1 OrElse e.ColumnIndex < mCols.Fixed Then
+                    ' Fixed cells are not shown selected.
+                    mStyles.Fixed.ApDung(e.CellStyle)
+                    e.CellStyle.SelectionBackColor = e.CellStyle.BackColor
+                    e.CellStyle.SelectionForeColor = e.CellStyle.ForeColor
+                End If
                 Dim st As CellStyle = Nothing
                 If mKieuO.TryGetValue(New Point(e.ColumnIndex, e.RowIndex + 1), st) Then st.ApDung(e.CellStyle)
             End If
@@ -409,12 +419,13 @@ Namespace C1.Win.C1FlexGrid
     Public Class ColumnCollection
         Friend Grid As C1FlexGridBase
         Friend ReadOnly KhoiTao As Integer
+        Friend ReadOnly Layout As String
         Private mFixed As Integer
         Public Property DefaultSize As Integer
 
         ''' <summary>As the designer writes it: count, fixed, …, default width, layout.</summary>
         Public Sub New(ByVal count As Integer, ByVal fixedCols As Integer, ByVal frozenCols As Integer, ByVal treeCol As Integer, ByVal dummy As Integer, ByVal defaultSize As Integer, ByVal layout As String)
-            KhoiTao = count : mFixed = fixedCols : Me.DefaultSize = defaultSize
+            KhoiTao = count : mFixed = fixedCols : Me.DefaultSize = defaultSize : Me.Layout = If(layout, "")
         End Sub
 
         Public Property Fixed As Integer
