@@ -210,7 +210,7 @@ Partial Class lorlaVia_PhanLoaiHocBongTheoHocPhi
         Me.cmdSave.Appearance.Options.UseFont = True
         Me.cmdSave.ImageIndex = 18
         Me.cmdSave.ImageList = Me.ImgMain
-        Me.cmdSave.Location = New System.Drawing.Point(501, 448)
+        Me.cmdSave.Location = New System.Drawing.Point(311, 448)
         Me.cmdSave.Name = "cmdSave"
         Me.cmdSave.Size = New System.Drawing.Size(89, 30)
         Me.cmdSave.TabIndex = 272
