@@ -165,6 +165,7 @@ Namespace D
             Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_ds2.PerformClick()))
             Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_DanhSach1.PerformClick()))
             Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_ds1.PerformClick()))
+            Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.BarButtonItem2.PerformClick()))
             Assert.Contains(d.Ma & "S2", ToChucThiTests.InBaoCao(Sub() f.cmdPrint_List_HB_Du.PerformClick()))
             Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_DSHB.PerformClick()))
             Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_ds_thidua.PerformClick()))
