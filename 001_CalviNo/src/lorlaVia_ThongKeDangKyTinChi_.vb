@@ -134,7 +134,7 @@ Public Class lorlaVia_ThongKeDangKyTinChi_
                 ReportModel.HeaderTable.Add("So_sv_max", New CellReport("Số SV Max", 70, "So_sv_max", "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, "", DevExpress.XtraPrinting.BorderSide.All, 0))
                 ReportModel.HeaderTable.Add("So_sv_dang_ky", New CellReport("Số SV đăng ký", 90, "So_sv_dang_ky", "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, "", DevExpress.XtraPrinting.BorderSide.All, 0))
                 ReportModel.HeaderTable.Add("Ma_cb", New CellReport("Mã GV", 60, "Ma_cb", "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, "", DevExpress.XtraPrinting.BorderSide.All, 0))
-                ReportModel.HeaderTable.Add("Ho_ten", New CellReport("Tên giảng viên", 150, "Ly_do", "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, "", DevExpress.XtraPrinting.BorderSide.All, 0))
+                ReportModel.HeaderTable.Add("Ho_ten", New CellReport("Tên giảng viên", 150, "Ho_ten", "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, "", DevExpress.XtraPrinting.BorderSide.All, 0))
                 ReportModel.HeaderTable.Add("Ly_do", New CellReport("Ghi chú", 50, "Ly_do", "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, "", DevExpress.XtraPrinting.BorderSide.All, 0))
 
                 Dim report As New GarviLin_Report_Complex(System.Drawing.Printing.PaperKind.A4, True, New Printing.Margins(45, 30, 30, 30), 40, reportHeader, subReportHeader, footer, True, 10, True, 9, 9, "", "")

@@ -3,7 +3,7 @@ Imports ESSConnect
 Namespace A2
     ''' <summary>Rows the A2 tests add: a programme, faculty, class and students; helpers to open screens and answer dialogs.</summary>
     Friend Class DuLieuA2
-        Public ReadOnly ID_he, ID_khoa, ID_chuyen_nganh, ID_lop As Integer
+        Public ReadOnly ID_he, ID_khoa, ID_chuyen_nganh, ID_dt, ID_lop As Integer
         Public ReadOnly Ma As String = "A2" & New Random().Next(100000, 999999)
         ''' <summary>The second oldest school year the combos offer; the A2 tests own its rows.</summary>
         Public ReadOnly Nam_hoc As String = (Today.Year - 9) & "-" & (Today.Year - 8)
@@ -15,7 +15,7 @@ Namespace A2
             ID_he = Connect.Insert("INSERT INTO STU_He (Ma_he, Ten_he) VALUES (?, ?)", Ma, "Hệ " & Ma)
             ID_khoa = Connect.Insert("INSERT INTO STU_Khoa (Ma_khoa, Ten_khoa) VALUES (?, ?)", Ma, "Khoa " & Ma)
             ID_chuyen_nganh = Connect.Insert("INSERT INTO STU_ChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (?, ?)", Ma, "CN " & Ma)
-            Dim ID_dt As Integer = Connect.Insert("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, So_ky_hoc) VALUES (?, ?, 61, ?, 8)", ID_he, ID_khoa, ID_chuyen_nganh)
+            ID_dt = Connect.Insert("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, So_ky_hoc) VALUES (?, ?, 61, ?, 8)", ID_he, ID_khoa, ID_chuyen_nganh)
             ID_lop = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt) VALUES (?, ?, ?, 61, ?, ?)", "Lớp " & Ma, ID_he, ID_khoa, ID_chuyen_nganh, ID_dt)
         End Sub
 
@@ -97,6 +97,20 @@ Namespace A2
                 Return String.Join("|", Enumerable.Range(0, sh.LastRowNum + 1).Select(Function(i) If(sh.GetRow(i) Is Nothing, "", String.Join(";", sh.GetRow(i).Cells.Select(Function(c) c.ToString)))))
             End Using
         End Function
+
+        ''' <summary>Selects the first node (at any depth) whose Tag is the text given.</summary>
+        Public Shared Sub ChonNut(ByVal trv As TreeView, ByVal Tag As String)
+            Dim tat_ca As New List(Of TreeNode)
+            Dim them As Action(Of TreeNodeCollection) = Nothing
+            them = Sub(nodes)
+                       For Each n As TreeNode In nodes
+                           tat_ca.Add(n)
+                           them(n.Nodes)
+                       Next
+                   End Sub
+            them(trv.Nodes)
+            trv.SelectedNode = tat_ca.First(Function(n) n.Tag IsNot Nothing AndAlso n.Tag.ToString = Tag)
+        End Sub
 
         ''' <summary>Makes the grid row whose column has the value the current row.</summary>
         Public Shared Sub ChonDong(ByVal grd As DataGridView, ByVal cot As String, ByVal gia_tri As Object)

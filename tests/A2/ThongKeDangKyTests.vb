@@ -29,7 +29,7 @@ Namespace A2
             f = DuLieuA2.MoManHinh(Of lorlaVia_ThongKeDangKyTinChi_)()
             f.cmbNam_hoc.SelectedValue = Today.Year - 9
             f.cmbHoc_ky.SelectedValue = 2
-            E.DuLieuE.ChonNut(f.trvLop.trvLop, d.ID_he & "#61")
+            DuLieuA2.ChonNut(f.trvLop.trvLop, d.ID_he & "#61")
             f.cmdThongKe.PerformClick()
             Return CType(f.grvDanhSach.DataSource, DataView)
         End Function
@@ -60,14 +60,14 @@ Namespace A2
             Dong(v, mLop(1))("Chon") = True
             Dong(v, mLop(1))("Ly_do") = "Ít sinh viên"
             f.cmdHuy.PerformClick()
-            Assert.Equal(1, CInt(Connect.Scalar("SELECT Huy_lop FROM PLAN_LopTinChi_TC WHERE ID_lop_tc=?", mLop(1))))
+            Assert.True(CBool(Connect.Scalar("SELECT Huy_lop FROM PLAN_LopTinChi_TC WHERE ID_lop_tc=?", mLop(1))))
             Assert.Equal("Ít sinh viên", Connect.Scalar("SELECT Ly_do FROM PLAN_LopTinChi_TC WHERE ID_lop_tc=?", mLop(1)).ToString)
             v = CType(f.grvDanhSach.DataSource, DataView)
             Assert.Equal(1, v.Count)
             f.optLopHuy.Checked = True
             v(0)("Chon") = True
             f.cmdKhoiPhuc_Huy.PerformClick()
-            Assert.Equal(0, CInt(Connect.Scalar("SELECT Huy_lop FROM PLAN_LopTinChi_TC WHERE ID_lop_tc=?", mLop(1))))
+            Assert.False(CBool(Connect.Scalar("SELECT Huy_lop FROM PLAN_LopTinChi_TC WHERE ID_lop_tc=?", mLop(1))))
             f.Close()
         End Sub
 
