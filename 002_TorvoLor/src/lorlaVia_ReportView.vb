@@ -34,6 +34,7 @@ Public Class lorlaVia_ReportView
         bar.Items.Add("In", Nothing, Sub() Reports.ForEach(Sub(r) r.Print()))
         Controls.Add(txtBaoCao)
         Controls.Add(bar)
+        AddHandler Shown, Sub() txtBaoCao.Select(0, 0)
     End Sub
 
     ''' <summary>The report class named, made with the data and captions; else the data as a table.</summary>

@@ -401,6 +401,7 @@ Namespace DevExpress.XtraReports.UI
                                               End Sub)
             f.Controls.Add(txt)
             f.Controls.Add(bar)
+            AddHandler f.Shown, Sub() txt.Select(0, 0)
             Return f
         End Function
 
