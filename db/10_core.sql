@@ -32,12 +32,12 @@ CREATE TABLE STU_ChuyenNganh (
 CREATE TABLE STU_Lop (
   ID_lop INT AUTO_INCREMENT PRIMARY KEY,
   Ten_lop VARCHAR(100),
-  ID_he INT,
-  ID_khoa INT,
-  Khoa_hoc INT,
+  ID_he INT NOT NULL DEFAULT 0,
+  ID_khoa INT NOT NULL DEFAULT 0,
+  Khoa_hoc INT NOT NULL DEFAULT 0,
   Nien_khoa VARCHAR(20),
-  ID_chuyen_nganh INT,
-  ID_dt INT,
+  ID_chuyen_nganh INT NOT NULL DEFAULT 0,
+  ID_dt INT NOT NULL DEFAULT 0,
   Tinh_chat INT DEFAULT 0,
   Ra_truong TINYINT(1) DEFAULT 0
 );

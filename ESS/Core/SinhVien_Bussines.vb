@@ -10,11 +10,21 @@ Namespace ESS.Bussines
             mID_lop = CStr(ID_lop)
         End Sub
 
+        ''' <summary>The students with their class and programme; Chon (unticked) is the grids' tick column.</summary>
         Private Function DanhSach(ByVal DieuKien As String) As DataTable
-            Return Connect.Query("SELECT hs.*, ds.ID_lop, l.Ten_lop, l.ID_dt, l.Khoa_hoc, l.ID_he, l.ID_khoa, l.ID_chuyen_nganh" &
+            Dim dt As DataTable = Connect.Query("SELECT hs.*, IF(hs.ID_gioi_tinh = 0, 'Nam', 'Nữ') AS Gioi_tinh, hs.Noi_sinh AS Ten_tinh," &
+                " ds.ID_lop, l.Ten_lop, l.ID_dt, l.Khoa_hoc, l.Nien_khoa, l.ID_he, l.ID_khoa, l.ID_chuyen_nganh," &
+                " h.Ten_he, k.Ten_khoa, cn.Chuyen_nganh, n.Ten_nganh" &
                 " FROM STU_HoSoSinhVien hs INNER JOIN STU_DanhSach ds ON hs.ID_sv = ds.ID_sv" &
-                " INNER JOIN STU_Lop l ON ds.ID_lop = l.ID_lop" &
+                " INNER JOIN STU_Lop l ON ds.ID_lop = l.ID_lop LEFT JOIN STU_He h ON l.ID_he = h.ID_he" &
+                " LEFT JOIN STU_Khoa k ON l.ID_khoa = k.ID_khoa LEFT JOIN STU_ChuyenNganh cn ON l.ID_chuyen_nganh = cn.ID_chuyen_nganh" &
+                " LEFT JOIN STU_Nganh n ON cn.ID_nganh = n.ID_nganh" &
                 " WHERE FIND_IN_SET(ds.ID_lop, ?)" & DieuKien & " ORDER BY l.Ten_lop, hs.Ten, hs.Ho_ten", mID_lop)
+            dt.Columns.Add("Chon", GetType(Boolean)).DefaultValue = False
+            For Each r As DataRow In dt.Rows
+                r("Chon") = False
+            Next
+            Return dt
         End Function
 
         Public Function Danh_sach_sinh_vien() As DataTable
