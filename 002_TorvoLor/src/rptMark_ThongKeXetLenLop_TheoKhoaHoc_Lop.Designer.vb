@@ -1096,6 +1096,7 @@ Partial Class rptMark_ThongKeXetLenLop_TheoKhoaHoc_Lop
         Me.GroupHeader1.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrTable6})
         Me.GroupHeader1.HeightF = 23.0!
         Me.GroupHeader1.Name = "GroupHeader1"
+        Me.GroupHeader1.GroupFields.AddRange(New DevExpress.XtraReports.UI.GroupField() {New DevExpress.XtraReports.UI.GroupField("Khoa_hoc")})
         '
         'XrTable6
         '

@@ -122,7 +122,7 @@ Namespace Reports
                 Next
             Next
             Dim dt As DataTable = Bang(cot)
-            For Each lop In {New Object() {"ĐH", "K45", "K45A", 20, 2}, New Object() {"ĐH", "K45", "K45B", 10, 1}}
+            For Each lop In {New Object() {"ĐH", "K45", "K45A", 20, 2}, New Object() {"ĐH", "K45", "K45B", 10, 1}, New Object() {"ĐH", "K46", "K46A", 8, 0}}
                 Dim r As DataRow = dt.NewRow
                 r("Ten_he") = lop(0) : r("Khoa_hoc") = lop(1) : r("Ten_lop") = lop(2) : r("So_sv_lop") = lop(3)
                 For Each c As DataColumn In dt.Columns
@@ -140,7 +140,11 @@ Namespace Reports
             Assert.StartsWith("K45A | 20 | 2 | 10.00% |", Dong(van_ban, "K45A"))
             Assert.EndsWith("| 1 | 5.00%", Dong(van_ban, "K45A"))
             Assert.StartsWith("K45B | 10 | 1 | 10.00% |", Dong(van_ban, "K45B"))
-            Assert.StartsWith("TỔNG SỐ SINH VIÊN | 30 |", Dong(van_ban, "TỔNG SỐ SINH VIÊN"))
+            ' One group per cohort, each with its own totals.
+            Assert.Contains("Khóa: | K46" & vbCrLf & "K46A | 8 |", van_ban)
+            Assert.StartsWith("Tổng khóa | 30 |", Dong(van_ban, "Tổng khóa"))
+            Assert.Contains(vbCrLf & "Tổng khóa | 8 |", van_ban)
+            Assert.StartsWith("TỔNG SỐ SINH VIÊN | 38 |", Dong(van_ban, "TỔNG SỐ SINH VIÊN"))
         End Sub
 
         <Fact>
