@@ -61,8 +61,8 @@ Public Class lorlaVia_ReportView
             bang.DataSource = Data
             Return bang
         End If
-        ' The constructor taking the most of what is handed: data for a DataView/DataTable parameter, captions in order for the strings.
-        Dim ctor = loai.GetConstructors.OrderByDescending(Function(c) c.GetParameters.Length).First(Function(c) c.GetParameters.All(Function(p) p.IsOptional OrElse p.ParameterType Is GetType(String) OrElse p.ParameterType Is GetType(DataView) OrElse p.ParameterType Is GetType(DataTable) OrElse p.ParameterType Is GetType(Object)))
+        ' The constructor with the most parameters: data for a DataView/DataTable parameter, captions in order for the strings.
+        Dim ctor = loai.GetConstructors.OrderByDescending(Function(c) c.GetParameters.Length).First
         Dim args As New List(Of Object), s As Integer = 0, coData As Boolean = False
         For Each p In ctor.GetParameters
             If p.ParameterType Is GetType(DataView) Then
@@ -72,7 +72,7 @@ Public Class lorlaVia_ReportView
             ElseIf p.ParameterType Is GetType(String) AndAlso s < cap.Count Then
                 args.Add(cap(s)) : s += 1
             Else
-                args.Add(If(p.IsOptional, p.DefaultValue, Nothing))
+                args.Add(If(p.IsOptional, p.DefaultValue, If(p.ParameterType.IsValueType, Activator.CreateInstance(p.ParameterType), Nothing)))
             End If
         Next
         Dim rpt As XtraReport = CType(ctor.Invoke(args.ToArray), XtraReport)
