@@ -228,7 +228,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
-    Private Sub cmdPrint_LopTC_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdPrint_LopTC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPrint_LopTC.ItemClick
         Try
             If mKy_dang_ky > 0 Then
                 Dim dv As DataView

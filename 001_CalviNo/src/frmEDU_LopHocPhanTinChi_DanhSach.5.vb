@@ -366,7 +366,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
     ''' Each checked course is locked by a separate call. Reselecting the term afterwards reloads
     ''' the course list with the new lock states.
     ''' </summary>
-    Private Sub cmdLock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdLock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLock.ItemClick
         Try
             If mKy_dang_ky > 0 Then
                 Dim mdt As DataView
@@ -404,7 +404,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
     ''' <summary>
     ''' This mirrors cmdLock_Click but passes False to unlock.
     ''' </summary>
-    Private Sub cmdUnLock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdUnLock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUnLock.ItemClick
         Try
             If mKy_dang_ky > 0 Then
                 Dim mdt As DataView

@@ -346,6 +346,8 @@ Public Class lorlaVia_LopHocPhanTinChi_GanChoLop
     End Sub
     Private Sub lorlaVia_LopTinChiGanLopHanhChinh_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LoadComboBox()
+        TreeViewLop1.HienThi_ESSTreeView()
+        AddHandler TreeViewLop1.TreeNodeSelected_, Sub() grdViewLopHanhChinh_CellClick(TreeViewLop1, EventArgs.Empty)
         ' Set after LoadComboBox because the combo must already hold its items for this value to
         ' select anything.
         cmbID_he.SelectedValue = mID_he
@@ -386,7 +388,7 @@ Public Class lorlaVia_LopHocPhanTinChi_GanChoLop
         End If
     End Sub
 
-    Private Sub cmbID_he_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbID_he_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbID_he.SelectedIndexChanged
         Try
             Dim dt As DataTable
             Dim clsDanhMuc As New DanhMuc_Bussines
@@ -406,7 +408,7 @@ Public Class lorlaVia_LopHocPhanTinChi_GanChoLop
             Thongbao(ex.Message)
         End Try
     End Sub
-    Private Sub cmbKhoa_hoc_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbKhoa_hoc_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbKhoa_hoc.SelectedIndexChanged
         Try
             Dim dt As DataTable
             Dim clsDanhMuc As New DanhMuc_Bussines
@@ -424,7 +426,7 @@ Public Class lorlaVia_LopHocPhanTinChi_GanChoLop
             Thongbao(ex.Message)
         End Try
     End Sub
-    Private Sub cmbID_khoa_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbID_khoa_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbID_khoa.SelectedIndexChanged
         Try
             Dim dt As DataTable
             Dim clsDanhMuc As New DanhMuc_Bussines
@@ -442,7 +444,7 @@ Public Class lorlaVia_LopHocPhanTinChi_GanChoLop
             Thongbao(ex.Message)
         End Try
     End Sub
-    Private Sub cmbID_chuyen_nganh_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbID_chuyen_nganh_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbID_chuyen_nganh.SelectedIndexChanged
         Fillter_LopHanhChinh()
         Fillter_LopTinChi()
     End Sub
@@ -547,7 +549,7 @@ Public Class lorlaVia_LopHocPhanTinChi_GanChoLop
             Thongbao(ex.Message)
         End Try
     End Sub
-    Private Sub cmdDangKyTudong_Click(sender As Object, e As EventArgs)
+    Private Sub cmdDangKyTudong_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
         Try
             ' This action runs only when the last entry of the intake-year combo is selected. Any
             ' other entry just shows the no-student-list message.
@@ -585,7 +587,7 @@ Public Class lorlaVia_LopHocPhanTinChi_GanChoLop
         Me.Tag = 0
         Close()
     End Sub
-    Private Sub optTruong_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub optTruong_CheckedChanged(sender As Object, e As EventArgs) Handles optTruong.CheckedChanged
         ' Both combos are cleared so the section filter no longer narrows by faculty or major.
         cmbID_khoa.SelectedIndex = -1
         cmbID_chuyen_nganh.SelectedIndex = -1
@@ -593,7 +595,7 @@ Public Class lorlaVia_LopHocPhanTinChi_GanChoLop
         cmbID_chuyen_nganh.Enabled = False
     End Sub
 
-    Private Sub optKhoa_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub optKhoa_CheckedChanged(sender As Object, e As EventArgs) Handles optKhoa.CheckedChanged
         cmbID_khoa.Enabled = True
         cmbID_chuyen_nganh.Enabled = True
     End Sub
@@ -645,7 +647,7 @@ Public Class lorlaVia_LopHocPhanTinChi_GanChoLop
         End Try
 
     End Sub
-    Private Sub cmdXoaDangKy_Click(sender As Object, e As EventArgs)
+    Private Sub cmdXoaDangKy_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         Try
             If cmbKhoa_hoc.SelectedIndex = cmbKhoa_hoc.Items.Count - 1 Then
                 If TreeViewLop1.ID_lop_list = "" Then Return

@@ -61,11 +61,25 @@ Namespace ESS.Bussines
             Return Connect.Query(SQL_LOP & " WHERE ltc.ID_mon_tc=? AND ltc.ID_lop_lt=0" & THU_TU, ID_mon_tc)
         End Function
 
-        ''' <summary>Các cặp tiết của mọi lớp tín chỉ của kỳ có phạm vi hệ, khoá (0 = mọi).</summary>
+        ''' <summary>
+        ''' Các cặp tiết của mọi lớp tín chỉ của kỳ có phạm vi hệ, khoá (0 = mọi), để gán cho lớp hành chính: Thu, Tu_tiet
+        ''' tính từ 0 (-1 = chưa xếp) và Den_tiet là tiết sau tiết cuối.
+        ''' </summary>
         Public Function DanhSachLopTinChi(ByVal ID_he As Integer, ByVal Khoa_hoc As Integer) As DataTable
             ThemCapTietTrong("mtc.Ky_dang_ky=?", mKy_dang_ky)
-            Return Connect.Query(SQL_LOP & " WHERE mtc.Ky_dang_ky=? AND (?<=0 OR pv.ID_he=?) AND (?<=0 OR pv.Khoa_hoc=?)" & THU_TU,
-                                 mKy_dang_ky, ID_he, ID_he, Khoa_hoc, Khoa_hoc)
+            Return LichTu0(Connect.Query(SQL_LOP & " WHERE mtc.Ky_dang_ky=? AND (?<=0 OR pv.ID_he=?) AND (?<=0 OR pv.Khoa_hoc=?)" & THU_TU,
+                                         mKy_dang_ky, ID_he, ID_he, Khoa_hoc, Khoa_hoc))
+        End Function
+
+        Private Shared Function LichTu0(ByVal dt As DataTable) As DataTable
+            For Each r As DataRow In dt.Rows
+                Dim Xep As Boolean = Not IsDBNull(r("Thu"))
+                r("Thu") = If(Xep, CInt(r("Thu")) - 2, -1)
+                r("Tu_tiet") = If(Xep, CInt(r("Tu_tiet")) - 1, -1)
+                r("Den_tiet") = If(Xep, CInt(r("Den_tiet")), -1)
+            Next
+            dt.AcceptChanges()
+            Return dt
         End Function
 
         ''' <summary>Các cặp tiết của nhóm thực hành thuộc lớp lý thuyết.</summary>
@@ -74,10 +88,10 @@ Namespace ESS.Bussines
             Return Connect.Query(SQL_LOP & " WHERE ltc.ID_lop_lt=?" & THU_TU, ID_lop_tc)
         End Function
 
-        ''' <summary>Các cặp tiết (cùng cột như DanhSachLopTinChi) của các lớp tín chỉ có trong cột ID_lop_tc của dt.</summary>
+        ''' <summary>Các cặp tiết (như DanhSachLopTinChi theo hệ, khoá) của các lớp tín chỉ có trong cột ID_lop_tc của dt.</summary>
         Public Function DanhSachLopTinChiGanLopHanhChinh(ByVal dt As DataTable) As DataTable
             Dim ds As String = String.Join(",", dt.Rows.Cast(Of DataRow).Select(Function(r) r("ID_lop_tc").ToString))
-            Return Connect.Query(SQL_LOP & " WHERE FIND_IN_SET(ltc.ID_lop_tc, ?)" & THU_TU, ds)
+            Return LichTu0(Connect.Query(SQL_LOP & " WHERE FIND_IN_SET(ltc.ID_lop_tc, ?)" & THU_TU, ds))
         End Function
 
         ''' <summary>Các cặp tiết của kỳ theo lớp tín chỉ (Loai 0), giảng viên (1) hay phòng (2) có mã ID (0 = mọi).</summary>

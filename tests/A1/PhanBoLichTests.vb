@@ -1,0 +1,179 @@
+Imports CalviNo
+Imports ESSConnect
+Imports ESS.Bussines
+
+Namespace A1
+    ''' <summary>Scopes, class links, timetables, imports and the planning dialogs (jobs A15–A30).</summary>
+    <Collection("GiaoDien")>
+    Public Class PhanBoLichTests
+        Private ReadOnly d As New DuLieuA1
+
+        Private Function LopDau(ByVal tc As Integer) As Integer
+            Return DuLieuA1.Dem("SELECT MIN(ID_lop_tc) FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=?", tc)
+        End Function
+
+        <Fact>
+        Public Sub A15_PhamViLopHanhChinh()
+            Dim tc As Integer = d.HocPhan(d.ID_mon, "V", 1), lop As Integer = LopDau(tc)
+            Dim mtc As New MonTinChi_Bussines(d.Ky)
+            Assert.Contains(lop, mtc.HienThi_ESStkbPhamViDangKyLopPhanBo_DanhSach(d.Ky, d.ID_dt).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID_lop_tc"))))
+            Assert.False(mtc.CheckExist_tkbPhamViDangKyLop(lop, d.ID_lop))
+            mtc.ThemMoi_ESStkbPhamViDangKyLop(lop, d.ID_lop)
+            Assert.Equal(lop, CInt(mtc.HienThi_ESStkbPhamViDangKyLopChon_DanhSach(d.Ky, d.ID_lop).Rows(0)("ID_lop_tc")))
+            mtc.Xoa_ESStkbPhamViDangKyLop(lop, d.ID_lop)
+            Assert.False(mtc.CheckExist_tkbPhamViDangKyLop(lop, d.ID_lop))
+        End Sub
+
+        <Fact>
+        Public Sub A16_A17_GanLop_VaDangKyCaLop()
+            Dim tc As Integer = d.HocPhan(d.ID_mon, "H", 1), lop As Integer = LopDau(tc)
+            Dim sv1 As Integer = d.SinhVien("H1"), sv2 As Integer = d.SinhVien("H2")
+            Dim plan As New Scheduling_Bussines(d.Ky)
+            Dim dtLop As DataTable = plan.DanhSachLopTinChi(d.ID_he, DuLieuA1.Khoa_hoc)
+            Assert.Equal(-1, CInt(dtLop.Select("ID_lop_tc=" & lop)(0)("Thu")))
+            Dim gan As New LopTinChiGanLopHanhChinh_Bussines
+            gan.ThemMoi_ESSLopTinChiGanLopHanhChinh(lop, d.ID_lop)
+            Dim dtGan As DataTable = plan.DanhSachLopTinChiGanLopHanhChinh(gan.HienThi_ESSLopTinChiGanLopHanhChinh(d.Ky, d.ID_lop))
+            Assert.Equal(lop, CInt(dtGan.Rows(0)("ID_lop_tc")))
+            Assert.Equal(dtLop.Columns.Count, dtGan.Columns.Count)
+            gan.Dangky_LopTinChiGanLopHanhChinh(d.Ky, d.ID_lop, lop)
+            gan.Dangky_LopTinChiGanLopHanhChinh(d.Ky, d.ID_lop, lop)
+            Assert.Equal(2, DuLieuA1.Dem("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=? AND ID_sv IN (?, ?)", lop, sv1, sv2))
+            gan.HuyDangky_LopTinChiGanLopHanhChinh(d.Ky, d.ID_lop, lop)
+            Assert.Equal(0, DuLieuA1.Dem("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=?", lop))
+        End Sub
+
+        <Fact>
+        Public Sub A18_PhamViHocPhan()
+            Dim tc As Integer = d.HocPhan(d.ID_mon, "S", 1)
+            Dim f = d.MoKeHoach()
+            A2.DuLieuA2.TraLoi(Of lorlaVia_PhamViDangKyHocPhan)(Sub() f.cmdAsign_HPTC.PerformClick(),
+                Function(dlg)
+                    dlg.cmbKy_dang_ky.SelectedValue = d.Ky
+                    dlg.cmbID_he.SelectedValue = d.ID_he : dlg.cmbKhoa_hoc.SelectedValue = DuLieuA1.Khoa_hoc
+                    dlg.cmbID_khoa.SelectedValue = 0 : dlg.cmbID_nganh.SelectedValue = 0 : dlg.cmbID_chuyen_nganh.SelectedValue = 0
+                    Dim dt As DataTable = dlg.grdHocPhan.DataSource
+                    dt.Select("ID_mon_tc=" & tc)(0)("Chon") = True
+                    dlg.cmdSave.PerformClick()
+                    dlg.Close()
+                    Return False
+                End Function)
+            Assert.Equal(0, DuLieuA1.Dem("SELECT ID_khoa + ID_nganh + ID_chuyen_nganh FROM PLAN_PhamViDangKy_TC WHERE ID_mon_tc=? AND ID_he=? AND Khoa_hoc=?", tc, d.ID_he, DuLieuA1.Khoa_hoc))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub A19_ThoiKhoaBieuPhong()
+            Dim tc As Integer = d.HocPhan(d.ID_mon, "B", 1)
+            Dim plan As New Scheduling_Bussines(d.Ky)
+            Dim sk As Integer = CInt(plan.DanhSachLopTinChi(tc).Rows(0)("idx_sk"))
+            plan.UpdateTKB(sk, 0, 2, 0, 2, d.ID_phong, d.ID_cb)
+            Dim f = d.MoKeHoach()
+            f.cmdThongKe_PH.PerformClick()
+            Dim tkb = Application.OpenForms.OfType(Of lorlaVia_XemThoiKhoaBieuPhongHoc).Single
+            tkb.cmbDoi_tuong.SelectedValue = d.ID_phong
+            Dim dt As DataTable = tkb.grdTKB.DataSource
+            Assert.StartsWith("B" & d.Ma & " (N01)", dt.Rows(2)("Thứ 4").ToString)
+            Assert.True(IsDBNull(dt.Rows(3)("Thứ 4")))
+            tkb.Close() : f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub A24_A25_DangKyLopHanhChinh_VaHuy()
+            Dim tc As Integer = d.HocPhan(d.ID_mon, "D", 1), lop As Integer = LopDau(tc)
+            Dim sv As Integer = d.SinhVien("D1")
+            Dim f As lorlaVia_LopHocPhanTinChi_DanhSach = A2.DuLieuA2.MoManHinh(Of lorlaVia_LopHocPhanTinChi_DanhSach)()
+            A2.DuLieuA2.TraLoi(Of lorlaVia_MoHocKyDangKy)(Sub() f.cmdOpen_ky.PerformClick(),
+                Function(dlg)
+                    dlg.cmbHoc_ky.SelectedIndex = 0 : dlg.cmbNam_hoc.SelectedItem = d.Nam_hoc : dlg.cmbKy_dang_ky.SelectedValue = d.Ky
+                    dlg.cmdOpen.PerformClick()
+                    Return False
+                End Function)
+            Dim dv As DataView = f.grvHocPhanTC.DataSource
+            f.grvHocPhanTC.FocusedRowHandle = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_lop_tc")) = lop)
+            Dim Enter = Sub(txt As TextBox)
+                            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(txt, {New KeyEventArgs(Keys.Enter)})
+                        End Sub
+            A2.DuLieuA2.TraLoi(Of frmEDU_DangKyTinChiChoLop)(Sub() f.cmdDangKy.PerformClick(),
+                Function(dlg)
+                    dlg.txtTen_lop.Text = "Lớp " & d.Ma
+                    Enter(dlg.txtTen_lop)
+                    Assert.Equal(1, DuLieuA1.Dem("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=? AND ID_sv=?", lop, sv))
+                    dlg.grvDanhSach.FocusedRowHandle = 0
+                    dlg.cmdRemove.PerformClick()
+                    dlg.Close()
+                    Return False
+                End Function)
+            Assert.Equal(0, DuLieuA1.Dem("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=? AND ID_sv=?", lop, sv))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub A26_PhanGiaoVien()
+            Dim tc As Integer = d.HocPhan(d.ID_mon, "GV", 1)
+            Dim f As New lorlaVia_PhanGiaoVien
+            A2.DuLieuA2.TraLoi(Of lorlaVia_PhanGiaoVien)(Sub() f.ShowDialog(New MonTinChi_Bussines(d.Ky), d.Ky),
+                Function(dlg)
+                    Dim dt As DataTable = dlg.fgLop.DataSource
+                    Dim r As DataRow = dt.Rows.Cast(Of DataRow).First(Function(x) x("Ten_mon").ToString = "Môn " & d.Ma & "M1")
+                    r("ID_cb") = d.ID_cb : r("Ho_ten") = "GV " & d.Ma
+                    dlg.cmdSave.PerformClick()
+                    dlg.Close()
+                    Return False
+                End Function)
+            Assert.Equal(d.ID_cb, DuLieuA1.Dem("SELECT ID_cb FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=?", tc))
+            Assert.True(f.Save)
+        End Sub
+
+        <Fact>
+        Public Sub A27_A28_ThongKePhong_XuatExcel()
+            Dim tc As Integer = d.HocPhan(d.ID_mon, "TP", 1)
+            Dim plan As New Scheduling_Bussines(d.Ky)
+            plan.UpdateTKB(CInt(plan.DanhSachLopTinChi(tc).Rows(0)("idx_sk")), 1, 0, 0, 3, d.ID_phong, 0)
+            Dim Luc As Date = Now.AddSeconds(-1)
+            Dim f As New lorlaVia_KeHoachLopTinChiThongKePhong
+            A2.DuLieuA2.TraLoi(Of lorlaVia_KeHoachLopTinChiThongKePhong)(Sub() f.ShowDialog(New MonTinChi_Bussines(d.Ky), ""),
+                Function(dlg)
+                    dlg.cmbCa_hoc.SelectedIndex = 1
+                    Dim dt As DataTable = dlg.fg.DataSource
+                    Dim r As DataRow = dt.Select("ID_phong=" & d.ID_phong)(0)
+                    Dim Thu_hai As Integer = Enumerable.Range(0, (d.Den_ngay - d.Tu_ngay).Days + 1).Count(Function(i) d.Tu_ngay.AddDays(i).DayOfWeek = DayOfWeek.Monday)
+                    Assert.Equal(4 * Thu_hai, Enumerable.Range(2, dt.Columns.Count - 2).Sum(Function(c) CInt(r(c))))
+                    dlg.cmdExportExcel.PerformClick()
+                    dlg.Close()
+                    Return False
+                End Function)
+            Assert.NotEmpty(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Export_*.xls").Where(Function(p) IO.File.GetLastWriteTime(p) >= Luc))
+        End Sub
+
+        <Fact>
+        Public Sub A29_SuaSuKien()
+            Dim f As New lorlaVia_SuKienThayDoi
+            f.objLtc = New QuaroRex.MellaTra With {.Ten_lop_tc = "L1", .Ten_mon = "Môn", .ID_phong = d.ID_phong, .Ca_hoc = 1, .So_sv_max = 40, .So_sv_min = 10, .So_tiet_tuan = 3}
+            A2.DuLieuA2.TraLoi(Of lorlaVia_SuKienThayDoi)(Sub() f.ShowDialog(),
+                Function(dlg)
+                    Assert.Equal(1, CInt(dlg.cmbCa_hoc.SelectedValue))
+                    dlg.txtSo_sv_max.Text = "60"
+                    Assert.Equal(60, dlg.getValueFromUI().So_sv_max)
+                    dlg.cmdSave.PerformClick()
+                    Return False
+                End Function)
+            Assert.False(f.Thoat)
+        End Sub
+
+        <Fact>
+        Public Sub A30_ThemSuKienKhac()
+            Dim plan As New Scheduling_Bussines(d.Ky)
+            Dim f As New lorlaVia_ThemSuKienKhac(plan, d.ID_phong, 2, 1, 2, 4)
+            A2.DuLieuA2.TraLoi(Of lorlaVia_ThemSuKienKhac)(Sub() f.ShowDialog(),
+                Function(dlg)
+                    dlg.txtNoi_dung.Text = "Họp " & d.Ma
+                    dlg.cmdSave.PerformClick()
+                    Return False
+                End Function)
+            Assert.True(f.Changed)
+            Assert.Equal(1, DuLieuA1.Dem("SELECT COUNT(*) FROM PLAN_SuKienNgoaiKhoa_TC WHERE Ky_dang_ky=? AND Loai=2 AND ID_doi_tuong=? AND Thu=1 AND Tiet=2 AND So_tiet=3", d.Ky, d.ID_phong))
+            Assert.Contains("Họp " & d.Ma, plan.ThoiKhoaBieu(2, d.ID_phong).Rows(3)("Thứ 3").ToString)
+        End Sub
+    End Class
+End Namespace
