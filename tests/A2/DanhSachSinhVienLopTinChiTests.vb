@@ -84,6 +84,11 @@ Namespace A2
             Assert.Contains("BẢNG ĐIỂM DANH ĐỢT 1 - HỌC PHẦN MÔN DS", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
             f.cmdPrint_KQTT.PerformClick()
             Assert.Contains(d.Ma & "An", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+            ' The attendance sheets of the ticked sections, each under its own section's title.
+            d.DangKy(mSv(0), mLop(1))
+            f.trvLopTinChi.trvLop.Nodes.Cast(Of TreeNode).First(Function(n) CInt(CType(n.Tag, DataRow)("ID_mon_tc")) = mID_mon_tc).Checked = True
+            f.cmdPrint_Chon_BTD.PerformClick()
+            Assert.Contains("LỚP DS-" & d.Ma & " (N02)", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
             DevExpress.XtraReports.UI.XtraReport.LastDocumentText = ""
             f.cmdPrint_DS_TH.PerformClick()
             Assert.Contains(d.Ma & "An", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
