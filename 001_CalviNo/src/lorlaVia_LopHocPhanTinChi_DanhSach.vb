@@ -42,6 +42,7 @@ Public Class lorlaVia_LopHocPhanTinChi_DanhSach
     Public Sub New()
         InitializeComponent()
         AddHandler cmdEdit_HPTC.ItemClick, AddressOf cmdEdit_HPTC_ItemClick
+        PopupMenu2.LinksPersistInfo.AddRange(PopupMenu3.LinksPersistInfo.Concat(PopupMenu1.LinksPersistInfo).ToList)
     End Sub
 
     Private Sub LoadComboBox()
@@ -501,6 +502,7 @@ Public Class lorlaVia_LopHocPhanTinChi_DanhSach
             ' clsMonTC is created only here. The lock, print, create and delete commands all rely
             ' on it.
             clsMonTC = New MonTinChi_Bussines(mKy_dang_ky)
+            plan = New Scheduling_Bussines(mKy_dang_ky)
             Me.cmdDangKy.Focus()
         End If
     End Sub
