@@ -534,7 +534,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
 
             End If
             Dim frm As New lorlaVia_TaoHocKyDangKy()
-            frm.ShowDialog(clsMonTC.Dot, clsMonTC.Hoc_ky, clsMonTC.Nam_hoc, clsMonTC.Tu_ngay, clsMonTC.Den_ngay, clsMonTC.Ky_dang_ky)
+            frm.ShowDialog(clsMonTC.Dot, clsMonTC.Hoc_ky, clsMonTC.Nam_hoc, clsMonTC.Tu_ngay, clsMonTC.Den_ngay, clsMonTC.Ky_phu)
 
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

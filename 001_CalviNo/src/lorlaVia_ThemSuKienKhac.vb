@@ -31,6 +31,10 @@ Public Class lorlaVia_ThemSuKienKhac
         Dim myBrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
     End Sub
+    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
+        Close()
+    End Sub
+
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Try
             If cmbThu.SelectedIndex < 0 Then

@@ -15,6 +15,7 @@ Namespace ESS.Bussines
         Private mNam_hoc As String = ""
         Private mTu_ngay As Date = Date.Today
         Private mDen_ngay As Date = Date.Today
+        Private mKy_phu As Boolean = False
 
 #Region "Constructor"
         Public Sub New()
@@ -22,10 +23,10 @@ Namespace ESS.Bussines
 
         Public Sub New(ByVal Ky_dang_ky As Integer)
             mKy_dang_ky = Ky_dang_ky
-            Dim dt As DataTable = Connect.Query("SELECT Dot, Hoc_ky, Nam_hoc, Tu_ngay, Den_ngay FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky=?", Ky_dang_ky)
+            Dim dt As DataTable = Connect.Query("SELECT Dot, Hoc_ky, Nam_hoc, Tu_ngay, Den_ngay, Ky_phu FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky=?", Ky_dang_ky)
             If dt.Rows.Count > 0 Then
                 Dim r As DataRow = dt.Rows(0)
-                mDot = r("Dot") : mHoc_ky = r("Hoc_ky") : mNam_hoc = r("Nam_hoc").ToString
+                mDot = r("Dot") : mHoc_ky = r("Hoc_ky") : mNam_hoc = r("Nam_hoc").ToString : mKy_phu = CBool(r("Ky_phu"))
                 If Not IsDBNull(r("Tu_ngay")) Then mTu_ngay = r("Tu_ngay")
                 If Not IsDBNull(r("Den_ngay")) Then mDen_ngay = r("Den_ngay")
             End If
@@ -93,6 +94,13 @@ Namespace ESS.Bussines
         Public ReadOnly Property Den_ngay As Date
             Get
                 Return mDen_ngay
+            End Get
+        End Property
+
+        ''' <summary>True khi đợt là kỳ phụ.</summary>
+        Public ReadOnly Property Ky_phu As Boolean
+            Get
+                Return mKy_phu
             End Get
         End Property
 

@@ -37,6 +37,22 @@ Namespace A1
         End Sub
 
         <Fact>
+        Public Sub A2_SuaKyDangMo_GiuKyPhu()
+            Dim f = d.MoKeHoach()
+            Dim ky_phu As Boolean = True
+            A2.DuLieuA2.TraLoi(Of lorlaVia_TaoHocKyDangKy)(Sub() f.cmdAdd_Ky.PerformClick(),
+                Function(dlg)
+                    ky_phu = dlg.chk_kyphu.Checked
+                    dlg.dtpDen_ngay.Value = d.Den_ngay.AddDays(-10)
+                    dlg.cmdAdd.PerformClick()
+                    Return False
+                End Function)
+            Assert.False(ky_phu)
+            Assert.Equal(1, DuLieuA1.Dem("SELECT COUNT(*) FROM PLAN_HocKyDangKy_TC WHERE Ky_dang_ky=? AND Ky_phu=0 AND Den_ngay=?", d.Ky, d.Den_ngay.AddDays(-10)))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub A4_TaoNhieuHocPhan()
             Dim f = d.MoKeHoach()
             A2.DuLieuA2.TraLoi(Of lorlaVia_LopHocPhanTinChi_TaoNhieuLop)(Sub() f.cmdAdd_Multi_HPTC.PerformClick(),
