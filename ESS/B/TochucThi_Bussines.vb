@@ -255,7 +255,7 @@ Namespace ESS.Bussines
         ''' </summary>
         Public Sub PhanPhongThi(ByVal ID_thi As Integer, ByVal dtPhong As DataTable)
             Dim dtSV As DataTable = Connect.Query("SELECT ct.ID_ds_thi FROM MARK_ToChucThiChiTiet_TC ct INNER JOIN STU_HoSoSinhVien sv ON sv.ID_sv = ct.ID_sv" &
-                                                  " WHERE ct.ID_thi = ? ORDER BY sv.Ho_ten, sv.Ma_sv", ID_thi)
+                                                  " WHERE ct.ID_thi = ? ORDER BY sv.Ten, sv.Ho_ten, sv.Ma_sv", ID_thi)
             Connect.ExecuteSql("DELETE FROM MARK_PhongThi_TC WHERE ID_thi = ?", ID_thi)
             Dim i As Integer = 0
             For Each p As DataRow In dtPhong.Rows
