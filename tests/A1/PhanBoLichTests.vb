@@ -111,18 +111,21 @@ Namespace A1
         <Fact>
         Public Sub A26_PhanGiaoVien()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "GV", 1)
-            Dim f As New lorlaVia_PhanGiaoVien
-            A2.DuLieuA2.TraLoi(Of lorlaVia_PhanGiaoVien)(Sub() f.ShowDialog(New MonTinChi_Bussines(d.Ky), d.Ky),
+            Dim f = d.MoKeHoach()
+            Dim luu As Boolean = False
+            A2.DuLieuA2.TraLoi(Of lorlaVia_PhanGiaoVien)(Sub() f.cmdPhanGiaoVien.PerformClick(),
                 Function(dlg)
                     Dim dt As DataTable = dlg.fgLop.DataSource
                     Dim r As DataRow = dt.Rows.Cast(Of DataRow).First(Function(x) x("Ten_mon").ToString = "Môn " & d.Ma & "M1")
                     r("ID_cb") = d.ID_cb : r("Ho_ten") = "GV " & d.Ma
                     dlg.cmdSave.PerformClick()
+                    luu = dlg.Save
                     dlg.Close()
                     Return False
                 End Function)
             Assert.Equal(d.ID_cb, DuLieuA1.Dem("SELECT ID_cb FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=?", tc))
-            Assert.True(f.Save)
+            Assert.True(luu)
+            f.Close()
         End Sub
 
         <Fact>
@@ -131,8 +134,8 @@ Namespace A1
             Dim plan As New Scheduling_Bussines(d.Ky)
             plan.UpdateTKB(CInt(plan.DanhSachLopTinChi(tc).Rows(0)("idx_sk")), 1, 0, 0, 3, d.ID_phong, 0)
             Dim Luc As Date = Now.AddSeconds(-1)
-            Dim f As New lorlaVia_KeHoachLopTinChiThongKePhong
-            A2.DuLieuA2.TraLoi(Of lorlaVia_KeHoachLopTinChiThongKePhong)(Sub() f.ShowDialog(New MonTinChi_Bussines(d.Ky), ""),
+            Dim f = d.MoKeHoach()
+            A2.DuLieuA2.TraLoi(Of lorlaVia_KeHoachLopTinChiThongKePhong)(Sub() f.cmdThongKePhong.PerformClick(),
                 Function(dlg)
                     dlg.cmbCa_hoc.SelectedIndex = 1
                     Dim dt As DataTable = dlg.fg.DataSource
@@ -144,6 +147,7 @@ Namespace A1
                     Return False
                 End Function)
             Assert.NotEmpty(IO.Directory.GetFiles(IO.Path.GetTempPath(), "Export_*.xls").Where(Function(p) IO.File.GetLastWriteTime(p) >= Luc))
+            f.Close()
         End Sub
 
         <Fact>
