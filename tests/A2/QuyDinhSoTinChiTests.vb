@@ -10,7 +10,7 @@ Namespace A2
 
         Public Sub New()
             mKy = d.KyDangKy(1, 1)
-            Connect.ExecuteSql("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc) VALUES (?, ?, ?, 62)", "Lớp 62 " & d.Ma, d.ID_he, d.ID_khoa)
+            Connect.ExecuteSql("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh) VALUES (?, ?, ?, 62, ?)", "Lớp 62 " & d.Ma, d.ID_he, d.ID_khoa, d.ID_chuyen_nganh)
         End Sub
 
         Private Sub Them(ByVal Khoa_hoc As Integer)
