@@ -305,8 +305,10 @@ Namespace ESS.Bussines
             Return Connect.ExecuteSql("UPDATE PLAN_MonTinChi_TC SET Ky_hieu_lop_tc=?, He_so=? WHERE ID_mon_tc=?", obj.Ky_hieu_lop_tc, obj.He_so, ID_mon_tc)
         End Function
 
-        ''' <summary>Xoá học phần; các lớp và phạm vi được xoá trước bằng Xoa_ESSLopTinChi và Xoa_ESSPhamViDangKy.</summary>
+        ''' <summary>Xoá học phần cùng các lớp còn lại của nó và thời khoá biểu của chúng.</summary>
         Public Function Xoa_ESSMonTinChi(ByVal ID_mon_tc As Integer) As Integer
+            Connect.ExecuteSql("DELETE FROM PLAN_ThoiKhoaBieu_TC WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=?)", ID_mon_tc)
+            Connect.ExecuteSql("DELETE FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=?", ID_mon_tc)
             Return Connect.ExecuteSql("DELETE FROM PLAN_MonTinChi_TC WHERE ID_mon_tc=?", ID_mon_tc)
         End Function
 
