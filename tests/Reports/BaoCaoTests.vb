@@ -109,7 +109,7 @@ Namespace Reports
         End Sub
 
         <Fact>
-        Public Sub C29_ThongKeXetLenLop_QuaReportView()
+        Public Sub ThongKeXetLenLop_CongTheoKhoa()
             Dim cot As String = "Ten_he,Khoa_hoc,Ten_lop,So_sv_lop:Int32"
             For Each c As String In {"SL", "PT", "KPT", "HPT"}
                 For k As Integer = 1 To 5
@@ -147,33 +147,55 @@ Namespace Reports
             Assert.StartsWith("TỔNG SỐ SINH VIÊN | 38 |", Dong(van_ban, "TỔNG SỐ SINH VIÊN"))
         End Sub
 
+        ''' <summary>The review screen on one class holding one reviewed student per warning level 0 to 4.</summary>
+        Private Function ManHinhXetLenLop(ByVal d As C.DuLieuC) As frmEDU_XetLenLop_New
+            Dim x As New ESS.Bussines.DanhSachXetLenLop_Bussines
+            For lan As Integer = 0 To 4
+                x.Insert_XetLenLop_KhiTongHop(d.SinhVien("W" & lan), 2, "2019-2020", lan, "Lần " & lan, 20 - lan, 2.0, 12, 1.5, 1, "", "", 0, "", 1.5, 0, 0, 1, 4, lan, 12, 0, "")
+            Next
+            Dim f As New frmEDU_XetLenLop_New
+            f.Show()
+            Dim q As New Queue(Of TreeNode)(f.trvLop.trvLop.Nodes.Cast(Of TreeNode))
+            While q.Count > 0
+                Dim n As TreeNode = q.Dequeue
+                Dim tag() As String = Split(CStr(n.Tag), "#")
+                If n.Nodes.Count = 0 AndAlso tag.Length > 3 AndAlso tag(3) = d.ID_lop.ToString Then
+                    n.Checked = True
+                    f.trvLop.trvLop.SelectedNode = n
+                End If
+                For Each c As TreeNode In n.Nodes : q.Enqueue(c) : Next
+            End While
+            f.cmbHoc_ky.Text = "2" : f.cmbNam_hoc.Text = "2019-2020"
+            f.cmdZ.PerformClick()
+            Return f
+        End Function
+
         <Fact>
         Public Sub C31_DanhSachCanhBao_TheoMucCanhBao()
-            Dim dv As DataView = Bang("Ma_sv,Ho_ten,Ngay_sinh:DateTime,Ten_lop,So_TCTL:Int32,TBCTL:Double,Lan_canh_bao:Int32,Ly_do",
-                                      {"W0", "Không Cảnh", #3/5/2004#, "L1", 30, 2.5, 0, ""},
-                                      {"W1", "Một Lần", #3/6/2004#, "L1", 20, 1.5, 1, "TBC thấp"},
-                                      {"W2", "Hai Lần", #3/7/2004#, "L1", 10, 1.2, 2, "TBC thấp"},
-                                      {"W3", "Ba Lần", #3/8/2004#, "L1", 5, 0.5, 3, "TBC thấp"},
-                                      {"W4", "Bốn Lần", #3/9/2004#, "L2", 4, 0.4, 4, "TBC thấp"}).DefaultView
-            Dim rpt1 As New rptMark_DanhSachCanhBao1(dv)
-            rpt1.CreateDocument()
-            Assert.Contains("1 | W1 | Một Lần | 06/03/2004 | L1 | 20 | 1.50 | 1 | TBC thấp", rpt1.DocumentText)
-            Assert.DoesNotContain("W2", rpt1.DocumentText)
-            Assert.Contains("Tổng số: 1 sinh viên", rpt1.DocumentText)
-            Dim rpt3 As New rptMark_DanhSach_ThoiHoc(dv)
-            rpt3.CreateDocument()
-            Assert.Contains("2 | W4 | Bốn Lần", rpt3.DocumentText)
-            Assert.Contains("Tổng số: 2 sinh viên", rpt3.DocumentText)
+            Dim d As New C.DuLieuC
+            Dim f As frmEDU_XetLenLop_New = ManHinhXetLenLop(d)
+            f.grvDanhSach_CB1.FocusedRowHandle = 0
+            f.btnPrint_CanhBao1.PerformClick()
+            Dim van_ban As String = XtraReport.LastDocumentText
+            Assert.Contains("1 | " & d.Ma & "W1 | Trần W1 | 06/05/2001 | Lớp " & d.Ma & " | 19 | 2.00 | 1 | Lần 1", van_ban)
+            Assert.DoesNotContain(d.Ma & "W2", van_ban)
+            Assert.Contains("Tổng số: 1 sinh viên", van_ban)
+            f.cmdPrint_CanhBao3.PerformClick()
+            Assert.Contains("BUỘC THÔI HỌC", XtraReport.LastDocumentText)
+            Assert.Contains("2 | " & d.Ma & "W4", XtraReport.LastDocumentText)
+            Assert.Contains("Tổng số: 2 sinh viên", XtraReport.LastDocumentText)
+            f.Close()
         End Sub
 
         <Fact>
         Public Sub C30_TongHopCanhBao_TheoLop_CongTong()
-            Dim dv As DataView = Bang("Ten_he,Khoa_hoc,Ten_lop,So_sv:Int32,So_binh_thuong:Int32,So_canh_bao1:Int32,So_canh_bao2:Int32,So_thoi_hoc:Int32",
-                                      {"ĐH", "K45", "K45A", 20, 15, 3, 1, 1}, {"ĐH", "K45", "K45B", 10, 9, 1, 0, 0}).DefaultView
-            Dim rpt As New rptTongHopKetQuaCanhBao_TheoLop(dv, "TỔNG HỢP CẢNH BÁO", "")
-            rpt.CreateDocument()
-            Assert.Contains("2 | ĐH | K45 | K45B | 10 | 9 | 1 | 0 | 0", rpt.DocumentText)
-            Assert.Contains("Tổng cộng | 30 | 24 | 4 | 1 | 1", rpt.DocumentText)
+            Dim d As New C.DuLieuC
+            Dim f As frmEDU_XetLenLop_New = ManHinhXetLenLop(d)
+            f.cmdPrint2.PerformClick()
+            Dim van_ban As String = XtraReport.LastDocumentText
+            Assert.Contains("THỐNG KÊ DANH SÁCH XÉT CẢNH BÁO ĐẾN HỌC KỲ 2 NĂM HỌC 2019-2020", van_ban)
+            Assert.Contains("Lớp " & d.Ma & " | 5 | 1 | 1 | 1 | 2" & vbCrLf & "Tổng cộng | 5 | 1 | 1 | 1 | 2", van_ban)
+            f.Close()
         End Sub
 
         <Fact>
