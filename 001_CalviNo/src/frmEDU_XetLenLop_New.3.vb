@@ -281,7 +281,7 @@ Partial Public Class frmEDU_XetLenLop_New
         End If
     End Sub
 
-    Private Sub cmdNoiDung_CB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdNoiDung_CB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNoiDung_CB.Click
         Try
             Dim objfrm As New frmEDU_NoiDung_CanhBao
             objfrm.ShowDialog()
