@@ -17,9 +17,9 @@ Namespace ESS.Bussines
             Return Connect.SelectTable(strSQL)
         End Function
 
-        ''' <summary>The ID and name columns of a lookup table, ordered by ID.</summary>
+        ''' <summary>The ID and name columns of a lookup table (the table may carry its ORDER BY).</summary>
         Public Function DanhMuc_Load(ByVal Ten_bang As String, ByVal Truong_ID As String, ByVal Truong_ten As String) As DataTable
-            Return Connect.Query("SELECT " & Truong_ID & ", " & Truong_ten & " FROM " & Ten_bang & " ORDER BY " & Truong_ID)
+            Return Connect.SelectTable("SELECT " & Truong_ID & ", " & Truong_ten & " FROM " & Ten_bang)
         End Function
 #End Region
 

@@ -4,23 +4,24 @@ Namespace ESS.Bussines
     ''' <summary>
     ''' Administrative classes and the lookups the class trees and filters need (programmes,
     ''' faculties, intakes, majors). dsID_lop limits the classes to those the user may see;
-    ''' Tinh_chat -1 takes every class, 0 the year-based and 1 the credit-based ones.
+    ''' Tinh_chat -1 takes every class, 0 the year-based and 1 the credit-based ones; Dang_hoc 1
+    ''' takes the classes still studying, 0 the graduated ones, -1 both.
     ''' </summary>
     Public Class Lop_Bussines
         Inherits DanhMuc_Bussines
 
         Private ReadOnly mdsID_lop As String
         Private ReadOnly mTinh_chat As Integer
-        Private ReadOnly mRa_truong As Integer
+        Private ReadOnly mDang_hoc As Integer
 
-        Public Sub New(ByVal Tinh_chat As Integer, ByVal Ra_truong As Integer, ByVal Dieu_kien As Integer)
-            Me.New("", Tinh_chat, Ra_truong, Dieu_kien)
+        Public Sub New(ByVal Tinh_chat As Integer, ByVal Dang_hoc As Integer, ByVal Dieu_kien As Integer)
+            Me.New("", Tinh_chat, Dang_hoc, Dieu_kien)
         End Sub
 
-        Public Sub New(ByVal dsID_lop As String, ByVal Tinh_chat As Integer, ByVal Ra_truong As Integer, ByVal Dieu_kien As Integer)
+        Public Sub New(ByVal dsID_lop As String, ByVal Tinh_chat As Integer, ByVal Dang_hoc As Integer, ByVal Dieu_kien As Integer)
             mdsID_lop = dsID_lop
             mTinh_chat = Tinh_chat
-            mRa_truong = Ra_truong
+            mDang_hoc = Dang_hoc
         End Sub
 
         ''' <summary>WHERE conditions on STU_Lop l for the classes this object covers.</summary>
@@ -28,7 +29,7 @@ Namespace ESS.Bussines
             Dim s As String = " WHERE 1=1"
             If mdsID_lop <> "" Then s &= " AND FIND_IN_SET(l.ID_lop, ?)" : args.Add(mdsID_lop)
             If mTinh_chat <> -1 Then s &= " AND l.Tinh_chat = ?" : args.Add(mTinh_chat)
-            If mRa_truong <> -1 Then s &= " AND l.Ra_truong = ?" : args.Add(mRa_truong)
+            If mDang_hoc <> -1 Then s &= " AND l.Ra_truong = ?" : args.Add(1 - mDang_hoc)
             Return s
         End Function
 
@@ -71,19 +72,19 @@ Namespace ESS.Bussines
         End Function
 
         Public Function Khoa() As DataTable
-            Return LopQuery("DISTINCT k.ID_khoa, k.Ten_khoa", " ORDER BY k.ID_khoa")
+            Return LopQuery("DISTINCT k.ID_khoa, k.Ten_khoa, l.ID_he", " ORDER BY k.ID_khoa")
         End Function
 
         Public Function Khoa_hoc_By_He() As DataTable
-            Return LopQuery("DISTINCT l.ID_he, l.Khoa_hoc", " ORDER BY l.ID_he, l.Khoa_hoc")
+            Return LopQuery("DISTINCT l.Khoa_hoc, l.Khoa_hoc AS Khoa_hoc1, l.ID_he", " ORDER BY l.ID_he, l.Khoa_hoc")
         End Function
 
         Public Function Nganh_dao_tao() As DataTable
-            Return LopQuery("DISTINCT n.ID_nganh, n.Ten_nganh", " ORDER BY n.ID_nganh")
+            Return LopQuery("DISTINCT n.ID_nganh, n.Ten_nganh, l.ID_he, l.ID_khoa, l.Khoa_hoc", " ORDER BY n.ID_nganh")
         End Function
 
         Public Function Chuyen_nganh_dao_tao(Optional ByVal ID_nganh As Integer = 0) As DataTable
-            Return LopQuery("DISTINCT cn.ID_chuyen_nganh, cn.Chuyen_nganh, cn.ID_nganh",
+            Return LopQuery("DISTINCT cn.ID_chuyen_nganh, cn.Chuyen_nganh, cn.ID_nganh, l.ID_he, l.ID_khoa, l.Khoa_hoc",
                             " AND (? = 0 OR cn.ID_nganh = ?) ORDER BY cn.ID_chuyen_nganh", ID_nganh, ID_nganh)
         End Function
 #End Region

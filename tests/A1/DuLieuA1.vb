@@ -20,7 +20,7 @@ Namespace A1
             ID_nganh = Connect.Insert("INSERT INTO STU_Nganh (Ma_nganh, Ten_nganh, ID_khoa) VALUES (?, ?, ?)", Ma, "Ngành " & Ma, ID_khoa)
             ID_chuyen_nganh = Connect.Insert("INSERT INTO STU_ChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES (?, ?, ?)", Ma, "CN " & Ma, ID_nganh)
             ID_dt = Connect.Insert("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, So_ky_hoc) VALUES (?, ?, ?, ?, 8)", ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh)
-            ID_lop = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa, ID_chuyen_nganh, ID_dt, Ra_truong) VALUES (?, ?, ?, ?, ?, ?, ?, 1)",
+            ID_lop = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa, ID_chuyen_nganh, ID_dt) VALUES (?, ?, ?, ?, ?, ?, ?)",
                                     "Lớp " & Ma, ID_he, ID_khoa, Khoa_hoc, (Today.Year - 6) & "-" & (Today.Year - 2), ID_chuyen_nganh, ID_dt)
             ID_mon = MonHoc("M1", 3, 45)
             ID_mon2 = MonHoc("M2", 2, 30)

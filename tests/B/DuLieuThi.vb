@@ -16,8 +16,9 @@ Namespace B
             Me.Nam_hoc = Nam_hoc
             ID_he = Connect.Insert("INSERT INTO STU_He (Ma_he, Ten_he) VALUES (?, ?)", Ma, "Hệ " & Ma)
             ID_khoa = Connect.Insert("INSERT INTO STU_Khoa (Ma_khoa, Ten_khoa) VALUES (?, ?)", Ma, "Khoa " & Ma)
+            Dim ID_chuyen_nganh As Integer = Connect.Insert("INSERT INTO STU_ChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (?, ?)", Ma, "CN " & Ma)
             ID_dt = Connect.Insert("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, ID_khoa, Khoa_hoc, So_ky_hoc) VALUES (?, ?, 60, 8)", ID_he, ID_khoa)
-            ID_lop = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_dt) VALUES (?, ?, ?, 60, ?)", "Lớp " & Ma, ID_he, ID_khoa, ID_dt)
+            ID_lop = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt) VALUES (?, ?, ?, 60, ?, ?)", "Lớp " & Ma, ID_he, ID_khoa, ID_chuyen_nganh, ID_dt)
             Ky_dang_ky = Connect.Insert("INSERT INTO PLAN_HocKyDangKy_TC (Dot, Hoc_ky, Nam_hoc, Ky_phu) VALUES (1, 1, ?, 0)", Nam_hoc)
         End Sub
 

@@ -87,10 +87,7 @@ Partial Public Module mdlCommon
     End Sub
 
     Public Sub Add_Hocky(ByVal cmb As Object)
-        cmb.Items.Clear()
-        For i As Integer = 1 To 3
-            cmb.Items.Add(i)
-        Next
+        FillComboHocky(cmb)
     End Sub
 
     Public Sub Add_Namhoc(ByVal cmb As Object)
