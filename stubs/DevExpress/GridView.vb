@@ -239,6 +239,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>Shows GridControl.DataSource: builds the columns, sorts by the grouped and sorted columns, focuses a row.</summary>
         Private mInGridEvent As Integer
 
+        ''' <summary>The designer has set the columns: an empty grid shows their headers.</summary>
+        Public Overrides Sub EndInit()
+            BindData()
+        End Sub
+
         Friend Sub BindData()
             If GridControl Is Nothing Then Exit Sub
             If mInGridEvent > 0 AndAlso GridControl.IsHandleCreated Then

@@ -427,7 +427,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property GridControl As GridControl
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
-        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        Public Overridable Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
     End Class
 

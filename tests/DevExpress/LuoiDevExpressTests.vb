@@ -114,6 +114,7 @@ Namespace Stubs
                                       dlg.Close()
                                   End Sub
             dlg.ShowDialog(dtPhong, 10)
+            dlg.Dispose()
             ' 10 students: 4 and 3 placed, the last room takes the other 3.
             Assert.Equal(4, dtPhong.Rows(0)("So_sv"))
             Assert.Equal(3, dtPhong.Rows(2)("So_sv"))
