@@ -52,6 +52,34 @@ Namespace Reports
         End Sub
 
         <Fact>
+        Public Sub TORSATRA_TongSoVaVangMat_TrenDanhSachSinhVien()
+            Dim dt As DataTable = Bang("Ma_sv,Ho_dem,Ten,Ten_lop,Diem_chu,Diem_thi:Double,TBCMH:Double,TBCMH_Chu,Ghi_chu,CC:Double",
+                                       {"T1", "Lê", "An", "L1", "F", 0.0, 0.0, "Không", "V", 0.0},
+                                       {"T2", "Trần", "Bình", "L1", "B", 7.0, 7.0, "Bảy", "", 5.0})
+            Dim dvCol As DataView = Bang("Nhom:Int32,Chuyen_can:Boolean,Ky_hieu,Ten_nhom,Ty_le_nhom:Int32", {1, True, "CC", "Chuyên cần", 10}).DefaultView
+            Dim rpt As New TorvoLor.rpt_TORSATRA_MARK_BangDiemTongHopMonHoc("BỘ", "TRƯỜNG", "PHÒNG", "", "", "", "", "", "", "", "", "Nơi", "BẢNG ĐIỂM", dvCol:=dvCol)
+            rpt.DataSource = dt.DefaultView
+            rpt.binding()
+            rpt.CreateDocument()
+            Assert.Contains("thi học phần:  2" & vbCrLf & "Vắng mặt:  1  Có lý do:  0  Không lý do:  1", rpt.DocumentText)
+        End Sub
+
+        <Fact>
+        Public Sub BangDiemTotNghiep_NC_MonHocDanhSo()
+            Dim chinh As DataTable = Bang("Ma_sv,Ho_ten,Ngay_sinh,Gioi_tinh,Khoa_hoc,Ten_lop,Ten_he,Ten_nganh,Chuyen_nganh,TBCHT_TK,Tong_so_TC_TK,TBCHT_DA,TBCHT10,Xep_loai,Ten_de_tai,Ghi_chu_tot_nghiep",
+                                          {"N9", "Phạm Chín", "2001-03-05", "Nam", "K1", "L1", "ĐH", "CNTT", "PM", "3.1", "120", "8", "7.5", "Khá", "Đề tài X", ""})
+            Dim mon As DataTable = Bang("Ten_mon,So_hoc_trinh,Diem_so,TBCMH,Diem_chu,Ky1_1,Ky2_1,Ky1_2,Ky2_2,Ky1_3,Ky2_3,Ky1_4,Ky2_4,Ky1_5,Ky2_5",
+                                        {"Toán A1", "3", "3", "8", "B+", "8.0"}, {"Vật lý", "2", "2", "6", "C", "", "6.0"})
+            Dim rpt As New TorvoLor.rpt_TORSATRA_BangDiemTotNghiep_Full_NC("BỘ", "TRƯỜNG", "", "", "", "", "", "", "", "", "", "Quy Nhơn", "BẢNG ĐIỂM", dtMain:=chinh)
+            rpt.SetupDatasource(mon.DefaultView)
+            rpt.CreateDocument()
+            Assert.Contains("Ngày sinh:  05/03/2001", rpt.DocumentText)
+            Assert.Contains("1 | Toán A1 | 3.0 | 8.0 |", rpt.DocumentText)
+            Assert.Contains(vbCrLf & "2 | Vật lý | 2.0 |  | 6.0 |", rpt.DocumentText)
+            Assert.Contains("THƯ KÝ KHOA", rpt.DocumentText)
+        End Sub
+
+        <Fact>
         Public Sub Wellerio_HangTieuDeThuHai_ChiKhiCoTieuDe8Den10()
             TorvoLor.ReportModel.Init()
             TorvoLor.ReportModel.HeaderTable.Add("STT", New TorvoLor.CellReport("STT", 30, "", "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, "", DevExpress.XtraPrinting.BorderSide.All))
