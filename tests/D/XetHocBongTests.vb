@@ -165,11 +165,12 @@ Namespace D
             Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_ds2.PerformClick()))
             Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_DanhSach1.PerformClick()))
             Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_ds1.PerformClick()))
-            Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.BarButtonItem2.PerformClick()))
             Assert.Contains(d.Ma & "S2", ToChucThiTests.InBaoCao(Sub() f.cmdPrint_List_HB_Du.PerformClick()))
             Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_DSHB.PerformClick()))
             Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_ds_thidua.PerformClick()))
             Assert.Contains("Lớp " & d.Ma, ToChucThiTests.InBaoCao(Sub() f.cmdPrint_THSL.PerformClick()))
+            ' By programme: every faculty in turn, so it goes last.
+            Assert.Contains(ma, ToChucThiTests.InBaoCao(Sub() f.BarButtonItem2.PerformClick()))
             f.Close()
         End Sub
 
