@@ -22,12 +22,6 @@ Public Module Start
             .UserID = CInt(st("UserID").Value), .UserName = st("UserName").Value, .ID_dv = st("ID_dv").Value,
             .ID_khoa = CInt(st("ID_khoa").Value), .ID_Bomon = CInt(st("ID_Bomon").Value), .ID_phong = CInt(st("ID_phong").Value)}
         gobjUser.TELVILIOVaiTro.Add(1)
-        Dim td As ESS.Objects.ESSBaoCaoTieuDe = New ESS.Bussines.BaoCaoTieuDe_Bussines(gobjUser.ID_dv, gobjUser.UserID).ESSBaoCaoTieuDe
-        gTieu_de_ten_truong = td.Tieu_de_ten_truong
-        gTieu_de_noi_ki = td.Tieu_de_noi_ky
-        gTieu_de_chuc_danh3 = td.Tieu_de_chuc_danh3
-        gTieu_de_chuc_danh4 = td.Tieu_de_chuc_danh4
-        gTieu_de_nguoi_ki3 = td.Tieu_de_nguoi_ky3
-        gTieu_de_nguoi_ki4 = td.Tieu_de_nguoi_ky4
+        GetReportHeader()
     End Sub
 End Module
