@@ -12,7 +12,7 @@ Public Class lorlaVia_Main
         "lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach", "lorlaVia_ThietLapThamSo_DangKyTinChiSom_DanhSach", "lorlaVia_MonHocRangBuoc",
         "lorlaVia_ThongKeDangKyTinChi_",
         "frmEDU_ToChucThi_DanhSach", "frmEDU_ToChucThi_DanhSach_PhucKhao", "frmEDU_ToChucThi_DanhSach_TrungLich",
-        "frmEDU_ToChucThi_DongTuiTuDong_TheoPhong", "frmEDU_ToChucThi_PhongThi", "lorlaVia_ThietLapThamSo_DangKyThiCaiThien_DanhSach",
+        "frmEDU_ToChucThi_DongTuiTuDong_TheoPhong", "lorlaVia_ThietLapThamSo_DangKyThiCaiThien_DanhSach",
         "frmEDU_BangDiemChiTietSinhVien", "frmEDU_ChuyenDiemChuyenNganh", "frmEDU_ThongKe_HocTap_TheoMon", "frmEDU_XetLenLop_New",
         "lorlaVia_TongHop_DiemNamHoc", "lorlaVia_TongHop_DiemRenLuyenNam",
         "frmEDU_XetHocBong", "lorlaVia_PhanLoaiHocBongTheoHocPhi",
