@@ -1,7 +1,7 @@
 Imports ESSConnect
 
 Namespace C
-    ''' <summary>Prints and exports of the area's screens (C4–C8, C11, C14–C16, C25–C28, C30–C33, C40, C41), on rows the tests add.</summary>
+    ''' <summary>Prints and exports of the area's screens (C4–C8, C11, C13, C14–C16, C25–C28, C30–C33, C40, C41), on rows the tests add.</summary>
     <Collection("GiaoDien")>
     Public Class ManHinhInXuatTests
         Private ReadOnly d As New DuLieuC
@@ -34,7 +34,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C4_C8_C11_BangDiem_InVaXuat()
+        Public Sub C4_C8_C11_C13_BangDiem_InVaXuat()
             Dim sv As Integer = d.SinhVien("IN")
             Dim mon As Integer = d.Mon("P1", 3)
             d.Diem(sv, mon, 1, "2020-2021", 8.7)
@@ -57,6 +57,8 @@ Namespace C
             cd.GetType().GetMethod("Load_BangDiem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cd, Nothing)
             cd.grvHocPhanThi.FocusedRowHandle = 1
             Assert.Equal(5.5, CDbl(cd.grvDiem.GetRowCellValue(0, "TBCMH1")))
+            Assert.NotNull(TepXuat(Sub() cd.cmdExport.PerformClick()))
+            Assert.Contains(d.Ma & "P2", VanBan(cd.cmdPrint_BD_Ky_TL))
             cd.Close()
         End Sub
 
