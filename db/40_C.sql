@@ -135,7 +135,7 @@ CREATE TABLE tinchi.udeKetQua (
 -- Subject flags of a curriculum and the subject group, read by the transcripts and the subject list.
 ALTER TABLE PLAN_ChuongTrinhDaoTaoChiTiet ADD COLUMN IF NOT EXISTS Khong_xet_diem TINYINT(1) NOT NULL DEFAULT 0;
 ALTER TABLE PLAN_ChuongTrinhDaoTaoChiTiet ADD COLUMN IF NOT EXISTS Khong_tinh_TBCHT TINYINT(1) NOT NULL DEFAULT 0;
-ALTER TABLE MARK_MonHoc ADD COLUMN IF NOT EXISTS ID_nhom_hp INT NOT NULL DEFAULT 0;
+ALTER TABLE MARK_MonHoc ADD COLUMN IF NOT EXISTS ID_nhom_hp INT NULL;
 
 -- Component 1 is the one the transcript screen writes its X mark to.
 INSERT INTO MARK_ThanhPhanDiem (ID_thanh_phan, Ky_hieu, Ten_thanh_phan) VALUES (1, 'X', 'Điểm quá trình');
