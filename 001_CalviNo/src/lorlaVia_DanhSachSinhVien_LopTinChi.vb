@@ -569,7 +569,7 @@ Public Class lorlaVia_DanhSachSinhVien_LopTinChi
                     dt = clsLopTC.Danh_sach_sinh_vien()
                     If CDbl(dsID_lop_tc(i)) > 0 Then
                         sTieude = "BẢNG ĐIỂM DANH"
-                        sTieude = sTieude & " ĐỢT " & trvLopTinChi.cmbKy_dang_ky.Text & " - HỌC PHẦN " & trvLopTinChi.Ten_mon.Split("|").GetValue(0) & " - LỚP " & trvLopTinChi.Ten_lop_tc.ToUpper
+                        sTieude = sTieude & " ĐỢT " & trvLopTinChi.cmbKy_dang_ky.Text & " - HỌC PHẦN " & dsTen_mon(i).Split("|").GetValue(0) & " - LỚP " & dsTen_lop_tc(i).ToUpper
                         sChu_tri = ""
                         sThu_ky = ""
                         sHien_dien = ""
@@ -577,7 +577,7 @@ Public Class lorlaVia_DanhSachSinhVien_LopTinChi
                         sVang_mat_cp = ""
                     Else
                         sTieude = "BẢNG ĐIỂM DANH"
-                        sTieude = sTieude & " ĐỢT " & trvLopTinChi.cmbKy_dang_ky.Text & " - HỌC PHẦN " & trvLopTinChi.Ten_mon.Split("|").GetValue(0) & " - LỚP " & trvLopTinChi.Ten_lop_tc.ToUpper
+                        sTieude = sTieude & " ĐỢT " & trvLopTinChi.cmbKy_dang_ky.Text & " - HỌC PHẦN " & dsTen_mon(i).Split("|").GetValue(0) & " - LỚP " & dsTen_lop_tc(i).ToUpper
                         sChu_tri = ""
                         sThu_ky = ""
                         sHien_dien = ""
