@@ -160,7 +160,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim prev As Integer = FocusedRowHandle
                 mFocused = value
                 PushFocus()
-                If prev <> value Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+                If prev = value Then Exit Property
+                RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+                ' Focusing a row selects it alone; with multiple selection that is a selection change.
+                If OptionsSelection.MultiSelect Then RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(CollectionChangeAction.Refresh, value))
             End Set
         End Property
 
@@ -220,7 +223,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             mBusy += 1
             Try
                 If g.CurrentCell Is Nothing OrElse g.CurrentCell.RowIndex <> h Then g.CurrentCell = g.Rows(h).Cells(colIndex)
-                If Not g.MultiSelect Then g.Rows(h).Selected = True
+                g.ClearSelection()
+                g.Rows(h).Selected = True
             Catch ex As InvalidOperationException
                 ' The grid is in the middle of its own change; it keeps its current cell.
             Finally
