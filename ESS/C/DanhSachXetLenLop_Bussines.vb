@@ -7,7 +7,6 @@ Namespace ESS.Bussines
     ''' in SYS_ThamSoHeThong, stores the results in MARK_XetLenLop and sums them up for the prints.
     ''' </summary>
     Public Class DanhSachXetLenLop_Bussines
-        Private mID_lop As String = ""
         Private mdtSinhVien As DataTable
 
         Public Sub New()
@@ -15,7 +14,6 @@ Namespace ESS.Bussines
 
         Public Sub New(ByVal ID_dv As String, ByVal ID_lop As String, ByVal ID_he As Integer, ByVal ID_khoa As Integer, ByVal Khoa_hoc As Integer,
                        ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal ID_dt As Integer, ByVal dtSinhVien As DataTable)
-            mID_lop = ID_lop
             mdtSinhVien = dtSinhVien
         End Sub
 

@@ -7,16 +7,13 @@ Namespace ESS.Bussines
     ''' transcripts built on them and the promotion review results (MARK_XetLenLop).
     ''' </summary>
     Partial Public Class Diem_Bussines
-        Private mID_dv As String = ""
-        Private mID_sv As Integer
+        ''' <summary>The programme whose subjects ESSMonHoc lists.</summary>
         Private mID_dt As Integer
 
         Public Sub New()
         End Sub
 
         Public Sub New(ByVal ID_dv As String, ByVal ID_sv As Integer, ByVal ID_dt As Integer)
-            mID_dv = ID_dv
-            mID_sv = ID_sv
             mID_dt = ID_dt
         End Sub
 
