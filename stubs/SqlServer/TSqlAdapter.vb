@@ -1,7 +1,7 @@
 ' Stand-in for SQL Server (see README): MariaDB runs the program's SQL, and this adapter rewrites
 ' only the T-SQL constructs the given statements use: TOP (n), isnull(a,b), + joining strings,
 ' convert(nvarchar, x), Convert(varchar(20), d, 103), alias = CASE … END, three-part names
-' db.dbo.t, DELETE t WHERE without FROM, and [name].
+' db.dbo.t, DELETE t WHERE without FROM, [name], and the column Lock (a reserved word in MariaDB).
 Imports System.Text
 Imports System.Text.RegularExpressions
 
@@ -17,6 +17,7 @@ Namespace ESSConnect
             code = Regex.Replace(code, "\b(\w+)\.dbo\.", "$1.", RegexOptions.IgnoreCase)
             code = Regex.Replace(code, "\bdbo\.", "", RegexOptions.IgnoreCase)
             code = Regex.Replace(code, "\bisnull\s*\(", "IFNULL(", RegexOptions.IgnoreCase)
+            code = Regex.Replace(code, "(?<![\w`])(lock)(?=\s*[=<>,)])", "`$1`", RegexOptions.IgnoreCase)
             code = Regex.Replace(code, "\bdelete\s+(?!from\b)(\w+)\s+where\b", "DELETE FROM $1 WHERE", RegexOptions.IgnoreCase)
             code = DoiConvert(code)
             code = DoiCase(code)
