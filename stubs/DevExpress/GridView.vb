@@ -67,6 +67,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>The DataView shown (Nothing before data is bound).</summary>
         Public ReadOnly Property DataSource As Object
             Get
+                TryCast(Grid?.CurrentRow?.DataBoundItem, DataRowView)?.EndEdit()
                 If mData IsNot Nothing Then Return mData
                 Return GridControl?.DataSource
             End Get

@@ -85,6 +85,8 @@ Namespace A2
             Dim ky As Integer = d.KyDangKy(1, 1)
             Dim lop() As Integer = Nothing
             Dim ID_mon_tc As Integer = d.HocPhan(ky, "PV", 1, lop)
+            ' The dialog offers the intakes of the classes there are.
+            Connect.ExecuteSql("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh) VALUES (?, ?, ?, 62, ?)", "Lớp 62 " & d.Ma, d.ID_he, d.ID_khoa, d.ID_chuyen_nganh)
             MoManHinh()
             DuLieuA2.TraLoi(Of lorlaVia_PhamViDangKyHocPhan)(Sub() f.ToolStripButton1.PerformClick(),
                 Function(dlg)

@@ -225,6 +225,7 @@ Namespace E
             Assert.Equal(4.5, CDbl(dt.Rows(0)("Diem_trung_binh")))
             f.TabControl1.SelectedIndex = 1
             f.cmbKhoa.SelectedValue = d.ID_khoa
+            f.cmbHocKyKhoa.SelectedValue = 2
             f.cmbNamKhoa.Text = Nam_hoc
             f.cmdThongKeKhoa.PerformClick()
             Assert.Equal(2, CInt(CType(f.DataGridView2.DataSource, DataTable).Rows(0)("So_cau_tra_loi")))
