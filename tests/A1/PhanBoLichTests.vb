@@ -12,35 +12,62 @@ Namespace A1
             Return DuLieuA1.Dem("SELECT MIN(ID_lop_tc) FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=?", tc)
         End Function
 
+        ''' <summary>The class node of the test's class in a class tree: ID_he#Khoa_hoc#ID_chuyen_nganh#ID_lop#ID_dt.</summary>
+        Private Function NutLop() As String
+            Return d.ID_he & "#" & DuLieuA1.Khoa_hoc & "#" & d.ID_chuyen_nganh & "#" & d.ID_lop & "#" & d.ID_dt
+        End Function
+
         <Fact>
         Public Sub A15_PhamViLopHanhChinh()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "V", 1), lop As Integer = LopDau(tc)
-            Dim mtc As New MonTinChi_Bussines(d.Ky)
-            Assert.Contains(lop, mtc.HienThi_ESStkbPhamViDangKyLopPhanBo_DanhSach(d.Ky, d.ID_dt).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID_lop_tc"))))
-            Assert.False(mtc.CheckExist_tkbPhamViDangKyLop(lop, d.ID_lop))
-            mtc.ThemMoi_ESStkbPhamViDangKyLop(lop, d.ID_lop)
-            Assert.Equal(lop, CInt(mtc.HienThi_ESStkbPhamViDangKyLopChon_DanhSach(d.Ky, d.ID_lop).Rows(0)("ID_lop_tc")))
-            mtc.Xoa_ESStkbPhamViDangKyLop(lop, d.ID_lop)
-            Assert.False(mtc.CheckExist_tkbPhamViDangKyLop(lop, d.ID_lop))
+            Dim f = d.MoKeHoach()
+            Const SQL As String = "SELECT COUNT(*) FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc=? AND ID_lop=?"
+            Dim sau_them As Integer = -1
+            A2.DuLieuA2.TraLoi(Of lorlaVia_PhamViDangKyLop)(Sub() f.cmdAsign_LTC.PerformClick(),
+                Function(dlg)
+                    dlg.EssToolBarTC1.cmbKy_dang_ky.ComboBox.SelectedValue = d.Ky
+                    A2.DuLieuA2.ChonNut(dlg.trvLop.trvLop, NutLop())
+                    dlg.optKhoa.Checked = True
+                    CType(dlg.grvHocPhan.DataSource, DataView).Cast(Of DataRowView).First(Function(r) CInt(r("ID_lop_tc")) = lop)("Chon") = True
+                    dlg.cmdAdd.PerformClick()
+                    sau_them = DuLieuA1.Dem(SQL, lop, d.ID_lop)
+                    CType(dlg.grvHocPhanChon.DataSource, DataView).Cast(Of DataRowView).First(Function(r) CInt(r("ID_lop_tc")) = lop)("Chon") = True
+                    dlg.cmdRemove.PerformClick()
+                    dlg.Close()
+                    Return False
+                End Function)
+            Assert.True(1 = sau_them, mdlMsg.ThongbaoCuoi)
+            Assert.Equal(0, DuLieuA1.Dem(SQL, lop, d.ID_lop))
+            f.Close()
         End Sub
 
         <Fact>
         Public Sub A16_A17_GanLop_VaDangKyCaLop()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "H", 1), lop As Integer = LopDau(tc)
             Dim sv1 As Integer = d.SinhVien("H1"), sv2 As Integer = d.SinhVien("H2")
-            Dim plan As New Scheduling_Bussines(d.Ky)
-            Dim dtLop As DataTable = plan.DanhSachLopTinChi(d.ID_he, DuLieuA1.Khoa_hoc)
-            Assert.Equal(-1, CInt(dtLop.Select("ID_lop_tc=" & lop)(0)("Thu")))
-            Dim gan As New LopTinChiGanLopHanhChinh_Bussines
-            gan.ThemMoi_ESSLopTinChiGanLopHanhChinh(lop, d.ID_lop)
-            Dim dtGan As DataTable = plan.DanhSachLopTinChiGanLopHanhChinh(gan.HienThi_ESSLopTinChiGanLopHanhChinh(d.Ky, d.ID_lop))
-            Assert.Equal(lop, CInt(dtGan.Rows(0)("ID_lop_tc")))
-            Assert.Equal(dtLop.Columns.Count, dtGan.Columns.Count)
-            gan.Dangky_LopTinChiGanLopHanhChinh(d.Ky, d.ID_lop, lop)
-            gan.Dangky_LopTinChiGanLopHanhChinh(d.Ky, d.ID_lop, lop)
-            Assert.Equal(2, DuLieuA1.Dem("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=? AND ID_sv IN (?, ?)", lop, sv1, sv2))
-            gan.HuyDangky_LopTinChiGanLopHanhChinh(d.Ky, d.ID_lop, lop)
-            Assert.Equal(0, DuLieuA1.Dem("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=?", lop))
+            Dim f = d.MoKeHoach()
+            Const GAN As String = "SELECT COUNT(*) FROM PLAN_LopTinChiGanLopHanhChinh_TC WHERE ID_lop_tc=? AND ID_lop=?"
+            Const DK As String = "SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=? AND ID_sv IN (?, ?)"
+            Dim kq As New List(Of Integer)
+            A2.DuLieuA2.TraLoi(Of lorlaVia_LopHocPhanTinChi_GanChoLop)(Sub() f.cmdAsign_LHC.PerformClick(),
+                Function(dlg)
+                    A2.DuLieuA2.ChonNut(dlg.TreeViewLop1.trvLop, NutLop())
+                    CType(dlg.grvHocPhan.DataSource, DataView).Cast(Of DataRowView).First(Function(r) CInt(r("ID_lop_tc")) = lop)("Chon") = True
+                    dlg.btnAdd.PerformClick()
+                    kq.Add(DuLieuA1.Dem(GAN, lop, d.ID_lop))
+                    Dim dv As DataView = dlg.grvHocPhanDangKy.DataSource
+                    dv.Cast(Of DataRowView).First(Function(r) CInt(r("ID_lop_tc")) = lop)("Chon") = True
+                    dlg.cmdSave.PerformClick()
+                    kq.Add(DuLieuA1.Dem(DK, lop, sv1, sv2))
+                    dlg.btnDelete.PerformClick()
+                    kq.Add(DuLieuA1.Dem(DK, lop, sv1, sv2))
+                    dlg.btnRemove.PerformClick()
+                    kq.Add(DuLieuA1.Dem(GAN, lop, d.ID_lop))
+                    dlg.Close()
+                    Return False
+                End Function)
+            Assert.True({1, 2, 0, 0}.SequenceEqual(kq), String.Join(",", kq) & " " & mdlMsg.ThongbaoCuoi)
+            f.Close()
         End Sub
 
         <Fact>
@@ -76,6 +103,41 @@ Namespace A1
             Assert.StartsWith("B" & d.Ma & " (N01)", dt.Rows(2)("Thứ 4").ToString)
             Assert.True(IsDBNull(dt.Rows(3)("Thứ 4")))
             tkb.Close() : f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub A20_NhapDangKyTuExcel()
+            Dim sv1 As Integer = d.SinhVien("I1"), sv2 As Integer = d.SinhVien("I2")
+            Dim tep As String = IO.Path.Combine(IO.Path.GetTempPath, d.Ma & "_dk.xls")
+            Dim wb As New NPOI.HSSF.UserModel.HSSFWorkbook
+            Dim sh = wb.CreateSheet("DK")
+            Dim dong()() As String = {New String() {"F_MASV", "F_MAMH", "F_SOTC", "F_TCHP", "F_MANH", "F_PHNHKEM", "TEN_LOP_TC"},
+                                      New String() {d.Ma & "I1", d.Ma & "M1", "3", "4", "N01", "", "K601"},
+                                      New String() {d.Ma & "I2", d.Ma & "M1", "3", "4", "N01", "", "K601"}}
+            For i As Integer = 0 To dong.Length - 1
+                Dim r = sh.CreateRow(i)
+                For c As Integer = 0 To dong(i).Length - 1
+                    r.CreateCell(c).SetCellValue(dong(i)(c))
+                Next
+            Next
+            Using fs As New IO.FileStream(tep, IO.FileMode.Create)
+                wb.Write(fs)
+            End Using
+            Dim f = d.MoKeHoach()
+            A2.DuLieuA2.TraLoi(Of lorlaVia_NhapLopTinChiTuExcel)(Sub() f.cmdImportDK.PerformClick(),
+                Function(dlg)
+                    E.DuLieuE.ChonTep(tep)
+                    dlg.cmdOpen.PerformClick()
+                    dlg.cmbHoc_ky.SelectedIndex = 0 : dlg.cmbNam_hoc.SelectedIndex = 0
+                    dlg.cmdSave.PerformClick()
+                    dlg.Close()
+                    Return False
+                End Function)
+            Assert.Equal("-", mdlMsg.ThongbaoCuoi)
+            Dim tc As Integer = DuLieuA1.Dem("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=? AND ID_mon=? AND Ky_hieu_lop_tc=? AND He_so=4", d.Ky, d.ID_mon, d.Ma & "M1-K601")
+            Dim lop As Integer = DuLieuA1.Dem("SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=? AND STT_lop=1", tc)
+            Assert.Equal(2, DuLieuA1.Dem("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=? AND ID_sv IN (?, ?)", lop, sv1, sv2))
+            f.Close()
         End Sub
 
         <Fact>
