@@ -57,7 +57,7 @@ Public Class frmEDU_DanhSachHocPhanMienChungChi
                 End If
                 mID_dt = trvLop1.ID_dt_list
                 Dim clsDiem As Diem_Bussines
-                clsDiem = New Diem_Bussines(gobjUser.ID_dv, gobjUser.ID_Bomon, 0, "", dsID_lop_TN, mID_dt, mdtDanhSachSinhVien_TN)
+                clsDiem = New Diem_Bussines(gobjUser.ID_dv, gobjUser.ID_Bomon, 0, "", dsID_lop_TN, mID_dt, dv.Table)
                 Dim dtInBangDiem As DataTable = clsDiem.BangDiemSinhVienToanKhoa_TotNghiep(grvDanhSach.GetFocusedDataRow.Item("ID_SV"), 0, "", 3)
                 dtInBangDiem.Columns.Add("Tieu_de_ten_bo")
                 dtInBangDiem.Columns.Add("Tieu_de_Ten_truong")
@@ -144,7 +144,7 @@ Public Class frmEDU_DanhSachHocPhanMienChungChi
                 End If
                 mID_dt = trvLop1.ID_dt_list
                 Dim clsDiem As Diem_Bussines
-                clsDiem = New Diem_Bussines(gobjUser.ID_dv, gobjUser.ID_Bomon, 0, "", dsID_lop_TN, mID_dt, mdtDanhSachSinhVien_TN)
+                clsDiem = New Diem_Bussines(gobjUser.ID_dv, gobjUser.ID_Bomon, 0, "", dsID_lop_TN, mID_dt, dv.Table)
                 Dim dtInBangDiem As DataTable = clsDiem.BangDiemSinhVienToanKhoa_TotNghiep(grvDanhSach.GetFocusedDataRow.Item("ID_SV"), 0, "", 3)
 
                 dtInBangDiem.Columns.Add("Ma_sv")

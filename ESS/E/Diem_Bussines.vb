@@ -26,11 +26,13 @@ Namespace ESS.Bussines
             mTN_dtSV = dtSV
         End Sub
 
-        ''' <summary>Exempt subjects: unit, department, term, classes, programme, students.</summary>
+        ''' <summary>Exempt subjects: unit, department, term, classes, programme, students; each student
+        ''' row gets its whole-course results (TongKetToanKhoa).</summary>
         Public Sub New(ByVal ID_dv As String, ByVal ID_Bomon As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String,
                        ByVal dsID_lop As String, ByVal ID_dt As String, ByVal dtSV As DataTable)
             mTN_ID_dt = ID_dt
             mTN_dtSV = dtSV
+            TongKetToanKhoa()
         End Sub
 
         ''' <summary>Master's transcripts: level, unit, student, programme, term.</summary>
@@ -43,17 +45,18 @@ Namespace ESS.Bussines
 #Region "Bang diem toan khoa"
         ''' <summary>
         ''' One row per subject of the programme the student has a mark in, with the best attempt:
-        ''' So_thu_tu, Hoc_ky (term of the programme), Ky_hieu, Ten_mon, So_hoc_trinh, TBCMH, Diem4, Diem_chu.
+        ''' So_thu_tu, Hoc_ky (term of the programme), Ky_hieu, Ten_mon, So_hoc_trinh, Khong_tinh_TBCHT, TBCMH,
+        ''' Lan_thi (the last attempt), Diem4, Diem_chu.
         ''' </summary>
         Public Function BangDiemSinhVienToanKhoa_TotNghiep(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String,
                                                            ByVal Loai As Object) As DataTable
             Dim dt As DataTable = Connect.Query("SELECT 0 AS So_thu_tu, ct.Ky_thu AS Hoc_ky, mh.ID_mon, mh.Ky_hieu, mh.Ten_mon, mh.Ten_tieng_anh," &
-                " ct.So_hoc_trinh, MAX(t.TBCMH) AS TBCMH" &
+                " ct.So_hoc_trinh, ct.Khong_tinh_TBCHT, MAX(t.TBCMH) AS TBCMH, MAX(t.Lan_thi) AS Lan_thi" &
                 " FROM PLAN_ChuongTrinhDaoTaoChiTiet ct INNER JOIN MARK_MonHoc mh ON ct.ID_mon = mh.ID_mon" &
                 " INNER JOIN MARK_Diem_TC d ON d.ID_mon = ct.ID_mon AND d.ID_sv = ?" &
                 " INNER JOIN MARK_DiemThi_TC t ON t.ID_diem = d.ID_diem" &
                 " WHERE FIND_IN_SET(ct.ID_dt, ?) AND (? = 0 OR ct.Ky_thu = ?)" &
-                " GROUP BY ct.Ky_thu, mh.ID_mon, mh.Ky_hieu, mh.Ten_mon, mh.Ten_tieng_anh, ct.So_hoc_trinh" &
+                " GROUP BY ct.Ky_thu, mh.ID_mon, mh.Ky_hieu, mh.Ten_mon, mh.Ten_tieng_anh, ct.So_hoc_trinh, ct.Khong_tinh_TBCHT" &
                 " ORDER BY ct.Ky_thu, mh.Ky_hieu", ID_sv, mTN_ID_dt.Replace(" ", ""), Hoc_ky, Hoc_ky)
             dt.Columns.Add("Diem_chu", GetType(String))
             dt.Columns.Add("Diem4", GetType(Double))
@@ -65,6 +68,32 @@ Namespace ESS.Bussines
             Next
             Return dt
         End Function
+
+        ''' <summary>
+        ''' Adds to each student row the results over the subjects of the student's transcript (best
+        ''' attempt, weighted by credits, subjects left out of the average excepted): TBCHT (4-point),
+        ''' TBCHT10, its grade XEP_hang and PhanTram_ThiLai, the percent of credits sat more than once.
+        ''' </summary>
+        Private Sub TongKetToanKhoa()
+            For Each c As String In {"TBCHT", "TBCHT10", "PhanTram_ThiLai", "XEP_hang"}
+                If Not mTN_dtSV.Columns.Contains(c) Then mTN_dtSV.Columns.Add(c, If(c = "XEP_hang", GetType(String), GetType(Double)))
+            Next
+            For Each sv As DataRow In mTN_dtSV.Rows
+                Dim Tong4 As Double = 0, Tong10 As Double = 0, Tin_chi As Double = 0, Thi_lai As Double = 0
+                For Each m As DataRow In BangDiemSinhVienToanKhoa_TotNghiep(CInt(sv("ID_sv")), 0, "", Nothing).Rows
+                    If IsDBNull(m("TBCMH")) OrElse CBool(m("Khong_tinh_TBCHT")) Then Continue For
+                    Dim tc As Double = CDbl(m("So_hoc_trinh"))
+                    Tong4 += CDbl(m("Diem4")) * tc
+                    Tong10 += CDbl(m("TBCMH")) * tc
+                    Tin_chi += tc
+                    If CInt(m("Lan_thi")) > 1 Then Thi_lai += tc
+                Next
+                sv("TBCHT") = If(Tin_chi > 0, Math.Round(Tong4 / Tin_chi, 2), 0)
+                sv("TBCHT10") = If(Tin_chi > 0, Math.Round(Tong10 / Tin_chi, 2), 0)
+                sv("PhanTram_ThiLai") = If(Tin_chi > 0, Math.Round(100 * Thi_lai / Tin_chi, 2), 0)
+                sv("XEP_hang") = XepLoai(CDbl(sv("TBCHT")))
+            Next
+        End Sub
 
         ''' <summary>The master's transcript: the same rows as the undergraduate one.</summary>
         Public Function BangDiemSinhVienToanKhoa_TotNghiep_SDH(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String,

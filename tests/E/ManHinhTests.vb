@@ -247,6 +247,34 @@ Namespace E
         End Function
 
         <Fact>
+        Public Sub E25_MienHoc_InBangDiemToanKhoa()
+            Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (2, ?, ?)", d.ID_dt, d.Mon("QP2", 1))
+            Dim sv As Integer = d.SinhVien("BD")
+            d.Diem(sv, d.Mon("TA", 3), 8.5)
+            d.Diem(sv, d.Mon("TB", 2), 3, 6)
+            DevExpress.XtraReports.UI.XtraReport.ShowWindows = False
+            Try
+                Dim f As frmEDU_DanhSachHocPhanMienChungChi = CType(d.MoManHinh("frmEDU_DanhSachHocPhanMienChungChi"), frmEDU_DanhSachHocPhanMienChungChi)
+                DuLieuE.ChonNut(f.trvLop1.trvLop, d.ID_he & "#60#" & d.ID_chuyen_nganh)
+                f.cmbLoaiChungChi.SelectedValue = 2
+                f.grvDanhSach.FocusedRowHandle = 0
+                f.cmdPrint_BD_toankhoa.PerformClick()
+                ' Best attempts: A (4) on 3 credits, C (2) on 2 credits.
+                Dim van_ban As String = DevExpress.XtraReports.UI.XtraReport.LastDocumentText
+                Assert.Contains("Môn TA", van_ban)
+                Assert.Contains("Môn TB", van_ban)
+                Assert.Contains("Điểm TBC học tập:  " & (3.2).ToString & "  Xếp loại:  Giỏi", van_ban)
+                f.BarButtonItem1.PerformClick()
+                van_ban = DevExpress.XtraReports.UI.XtraReport.LastDocumentText
+                Assert.Contains((7.5).ToString, van_ban)
+                Assert.Contains("Tỷ lệ thi lại:  40", van_ban)
+                f.Close()
+            Finally
+                DevExpress.XtraReports.UI.XtraReport.ShowWindows = True
+            End Try
+        End Sub
+
+        <Fact>
         Public Sub E1_E3_E4_E7_E8_Nganh2_BangDiem_Bang_BanSao_DanhSach_ThongKe()
             Dim sv As Integer = d.SinhVien("IN")
             Dim mon As Integer = d.Mon("KT", 3)
