@@ -4,24 +4,16 @@ Imports ESSConnect
 Namespace A1
     ''' <summary>Rows the A1 tests add: a programme with a class and students, subjects in its curriculum, a room, a lecturer, a round.</summary>
     Friend Class DuLieuA1
-        Public ReadOnly Ma As String = "A1" & New Random().Next(100000, 999999)
+        Inherits DuLieuLop
         ''' <summary>The school year the A1 tests own.</summary>
         Public ReadOnly Nam_hoc As String = (Today.Year - 6) & "-" & (Today.Year - 5)
         Public ReadOnly Tu_ngay As New Date(Today.Year - 6, 9, 1), Den_ngay As New Date(Today.Year - 6, 12, 31)
-        Public ReadOnly ID_he, ID_khoa, ID_nganh, ID_chuyen_nganh, ID_dt, ID_lop, ID_mon, ID_mon2, ID_phong, ID_cb, Ky As Integer
+        Public ReadOnly ID_mon, ID_mon2, ID_phong, ID_cb, Ky As Integer
         Public Const Khoa_hoc As Integer = 51
 
         Public Sub New()
-            Start.KhoiTao()
-            mdlMsg.TuDongTraLoi = MsgBoxResult.Yes
+            MyBase.New("A1", Khoa_hoc, (Today.Year - 6) & "-" & (Today.Year - 2))
             Connect.ExecuteSql("DELETE FROM PLAN_HocKyDangKy_TC WHERE Nam_hoc=?", Nam_hoc)
-            ID_he = Connect.Insert("INSERT INTO STU_He (Ma_he, Ten_he) VALUES (?, ?)", Ma, "Hệ " & Ma)
-            ID_khoa = Connect.Insert("INSERT INTO STU_Khoa (Ma_khoa, Ten_khoa) VALUES (?, ?)", Ma, "Khoa " & Ma)
-            ID_nganh = Connect.Insert("INSERT INTO STU_Nganh (Ma_nganh, Ten_nganh, ID_khoa) VALUES (?, ?, ?)", Ma, "Ngành " & Ma, ID_khoa)
-            ID_chuyen_nganh = Connect.Insert("INSERT INTO STU_ChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES (?, ?, ?)", Ma, "CN " & Ma, ID_nganh)
-            ID_dt = Connect.Insert("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, So_ky_hoc) VALUES (?, ?, ?, ?, 8)", ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh)
-            ID_lop = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa, ID_chuyen_nganh, ID_dt) VALUES (?, ?, ?, ?, ?, ?, ?)",
-                                    "Lớp " & Ma, ID_he, ID_khoa, Khoa_hoc, (Today.Year - 6) & "-" & (Today.Year - 2), ID_chuyen_nganh, ID_dt)
             ID_mon = MonHoc("M1", 3, 45)
             ID_mon2 = MonHoc("M2", 2, 30)
             ID_phong = Connect.Insert("INSERT INTO PLAN_PhongHoc (So_phong, Ten_nha, Ten_phong) VALUES (?, 'A', ?)", Ma, "P " & Ma)

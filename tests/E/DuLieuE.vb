@@ -3,19 +3,10 @@ Imports ESSConnect
 Namespace E
     ''' <summary>Rows the graduation tests add: a programme with one class, students, subjects and marks.</summary>
     Friend Class DuLieuE
-        Public ReadOnly ID_he, ID_khoa, ID_chuyen_nganh, ID_dt, ID_lop As Integer
-        Public ReadOnly Ma As String = "E" & New Random().Next(100000, 999999)
+        Inherits DuLieuLop
 
         Public Sub New()
-            CalviNo.Start.KhoiTao()
-            CalviNo.mdlMsg.TuDongTraLoi = MsgBoxResult.Yes
-            ID_he = Connect.Insert("INSERT INTO STU_He (Ma_he, Ten_he) VALUES (?, ?)", Ma, "Hệ " & Ma)
-            ID_khoa = Connect.Insert("INSERT INTO STU_Khoa (Ma_khoa, Ten_khoa) VALUES (?, ?)", Ma, "Khoa " & Ma)
-            Dim ID_nganh As Integer = Connect.Insert("INSERT INTO STU_Nganh (Ma_nganh, Ten_nganh, ID_khoa) VALUES (?, ?, ?)", Ma, "Ngành " & Ma, ID_khoa)
-            ID_chuyen_nganh = Connect.Insert("INSERT INTO STU_ChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES (?, ?, ?)", Ma, "CN " & Ma, ID_nganh)
-            ID_dt = Connect.Insert("INSERT INTO PLAN_ChuongTrinhDaoTao (ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, So_ky_hoc) VALUES (?, ?, 60, ?, 8)", ID_he, ID_khoa, ID_chuyen_nganh)
-            ID_lop = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa, ID_chuyen_nganh, ID_dt) VALUES (?, ?, ?, 60, '2020-2024', ?, ?)",
-                                    "Lớp " & Ma, ID_he, ID_khoa, ID_chuyen_nganh, ID_dt)
+            MyBase.New("E", 60, "2020-2024")
         End Sub
 
         Public Function SinhVien(ByVal Ten As String) As Integer
