@@ -30,6 +30,15 @@ Public Class GarviLin_Report_Complex
     Protected _MarginRight As Single
 #End Region
 
+    ''' <summary>The form with a footer line in place of the third title, shown when Co_footer is set.</summary>
+    Public Sub New(ByVal pageKind As PaperKind, ByVal landScape As Boolean, ByVal margin As Margins, ByVal tableHeaderHeight As Single,
+                   ByVal Tieu_de_bao_cao1 As String, ByVal Tieu_de_bao_cao2 As String, ByVal footer As String,
+                   ByVal Co_footer As Boolean, ByVal footerFontSize As Single, ByVal Complex As Boolean,
+                   ByVal headerFontSize As Single, ByVal valueFontSize As Single, Optional ByVal Ghi_chu As String = "", Optional ByVal Ghi_chu2 As String = "")
+        Me.New(pageKind, landScape, margin, tableHeaderHeight, Tieu_de_bao_cao1, Tieu_de_bao_cao2, If(Co_footer, footer, ""), "", "",
+               Complex, headerFontSize, valueFontSize, Ghi_chu, Ghi_chu2)
+    End Sub
+
     Public Sub New(ByVal pageKind As PaperKind, ByVal landScape As Boolean, ByVal margin As Margins, ByVal tableHeaderHeight As Single,
                    ByVal Tieu_de_bao_cao1 As String, ByVal Tieu_de_bao_cao2 As String, ByVal Tieu_de_bao_cao3 As String,
                    ByVal Tieu_de_bao_cao4 As String, ByVal Tieu_de_bao_cao5 As String, ByVal Complex As Boolean,

@@ -99,6 +99,8 @@ Namespace A2
             Assert.Contains("THÔNG KÊ SỐ LƯỢNG SINH VIÊN ĐĂNG KÝ THEO LỚP TÍN CHỈ", van_ban)
             Assert.Contains("TK-" & d.Ma & " (N01)", van_ban)
             Assert.Contains("GV " & d.Ma, van_ban)
+            ' The print's footer flag and size are not title lines.
+            Assert.DoesNotContain(vbLf & "True" & vbLf, vbLf & van_ban.Replace(vbCr, ""))
             Dim truoc As Date = Now.AddSeconds(-1)
             f.cmdExportExcel.PerformClick()
             Assert.Contains("TK-" & d.Ma & " (N02)", DuLieuA2.TepXuatMoiNhat(truoc))
