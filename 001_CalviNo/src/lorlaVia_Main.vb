@@ -6,8 +6,8 @@ Public Class lorlaVia_Main
     Inherits System.Windows.Forms.Form
 
     Private Shared ReadOnly DanhSachManHinh() As String = {
-        "frmEDU_LopHocPhanTinChi_DanhSach", "lorlaVia_LopHocPhanTinChi_DanhSach", "lorlaVia_PhanGiaoVien",
-        "lorlaVia_KeHoachLopTinChiThongKePhong", "lorlaVia_SuKienThayDoi", "lorlaVia_ThemSuKienKhac", "lorlaVia_KeHoachKhacList",
+        "frmEDU_LopHocPhanTinChi_DanhSach", "lorlaVia_LopHocPhanTinChi_DanhSach",
+        "lorlaVia_SuKienThayDoi", "lorlaVia_KeHoachKhacList",
         "lorlaVia_DanhSachSinhVien_LopTinChi", "lorlaVia_DangKyLopHocPhanTinChi_LuanVanTotNghiep", "lorlaVia_InThoiKhoaBieuSinhVien",
         "lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach", "lorlaVia_ThietLapThamSo_DangKyTinChiSom_DanhSach", "lorlaVia_MonHocRangBuoc",
         "lorlaVia_ThongKeDangKyTinChi_",
