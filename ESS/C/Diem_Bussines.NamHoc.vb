@@ -37,7 +37,7 @@ Namespace ESS.Bussines
 
         ''' <summary>
         ''' One row per student of the classes: for each subject of the programme its mark of the year
-        ''' (attempt Lan_thi, or the best of attempts 1 and 2 with Lan_thi 2) on the 10-point scale (MI),
+        ''' (attempt Lan_thi, or the best of attempts 1 and 2 with Lan_thi 2) on the 10-point scale (MI, and M10_nLan),
         ''' as a letter (MC), on the 4-point scale (MS), shown in M as a number or a letter (Diem_chu),
         ''' with its exam mark (T..Thi) and component marks (T + ID_mon + ID_thanh_phan); then the
         ''' year's credits and averages, the accumulated ones, the grade and the failed subjects.
@@ -54,6 +54,7 @@ Namespace ESS.Bussines
                 Dim id As String = ESSMonHoc(i).ID_mon.ToString
                 dt.Columns.Add("M" & id, If(Diem_chu, GetType(String), GetType(Double)))
                 dt.Columns.Add("MI" & id, GetType(Double))
+                dt.Columns.Add("M10_nLan" & id, GetType(Double))
                 dt.Columns.Add("MC" & id, GetType(String))
                 dt.Columns.Add("MS" & id, GetType(Double))
                 dt.Columns.Add("T" & id & "Thi", GetType(Double))
@@ -93,6 +94,7 @@ Namespace ESS.Bussines
                     Dim id As String = mon.ID_mon.ToString
                     Dim d10 As Double = CDbl(trongNam("TBCMH"))
                     dr("MI" & id) = d10
+                    dr("M10_nLan" & id) = d10
                     dr("MC" & id) = QuyDoiDiemChu(d10)
                     dr("MS" & id) = QuyDoiDiemSo(dr("MC" & id).ToString)
                     dr("M" & id) = If(Diem_chu, dr("MC" & id), d10)

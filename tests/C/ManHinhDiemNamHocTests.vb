@@ -42,6 +42,10 @@ Namespace C
             DevExpress.XtraReports.UI.XtraReport.LastDocumentText = ""
             f.cmdPrint1.PerformClick()
             Assert.Contains(d.Ma & "YA", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+            ' Mẫu 3 with only "Điểm 10" ticked prints each subject's mark of the year.
+            DevExpress.XtraReports.UI.XtraReport.LastDocumentText = ""
+            f.cmdPrint31.PerformClick()
+            Assert.Contains("Xuất sắc | 0 | 9.1", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
             DevExpress.XtraReports.UI.XtraReport.LastDocumentText = ""
             f.cmdPrint_THKQHT.PerformClick()
             Assert.Contains("Lớp " & d.Ma, DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
