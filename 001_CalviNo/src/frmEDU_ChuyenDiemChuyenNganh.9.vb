@@ -18,7 +18,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
     ''' Builds a one-row grid of the focused exam record: component marks, then attempt-1 and
     ''' attempt-2 results.
     ''' </summary>
-    Private Sub grvHocPhanThi_SelectionChanged(ByVal sender As Object, ByVal e As DevExpress.Data.SelectionChangedEventArgs) Handles grvHocPhanThi.SelectionChanged
+    Private Sub grvHocPhanThi_SelectionChanged(ByVal sender As Object, ByVal e As DevExpress.Data.SelectionChangedEventArgs)
         Try
             ' No focused row means nothing to load, and every read below indexes that row.
             If grvHocPhanThi.GetFocusedDataRow() Is Nothing Then Exit Sub

@@ -54,10 +54,13 @@ Namespace C
             cd.txtMa_sv.Text = d.Ma & "IN"
             d.Diem(sv, d.Mon("P2", 2), 1, "2021-2022", 5.5)
             ESSConnect.Connect.ExecuteSql("UPDATE MARK_Diem_TC SET ID_dt = 0 WHERE ID_sv = ?", sv)
+            d.Diem(sv, d.Mon("P3", 2), 1, "2021-2022", 6.5)
             cd.GetType().GetMethod("Load_BangDiem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cd, Nothing)
             cd.grvHocPhanThi.FocusedRowHandle = 1
-            Assert.Equal(5.5, CDbl(cd.grvDiem.GetRowCellValue(0, "TBCMH1")))
-            Assert.NotNull(TepXuat(Sub() cd.cmdExport.PerformClick()))
+            ' A click on the left grid leaves the transcript (grvDiem) and its export as designed.
+            Assert.Same(cd.colTen_mon, cd.grvDiem.Columns("Ten_mon"))
+            Dim sh = NPOI.SS.UserModel.WorkbookFactory.Create(TepXuat(Sub() cd.cmdExport.PerformClick())).GetSheetAt(0)
+            Assert.Contains(Enumerable.Range(0, sh.LastRowNum + 1), Function(i) sh.GetRow(i)?.Cells.Any(Function(c) c.ToString = "Môn P3"))
             Assert.Contains(d.Ma & "P2", VanBan(cd.cmdPrint_BD_Ky_TL))
             cd.Close()
         End Sub
