@@ -2,7 +2,7 @@ Imports ESSConnect
 
 Namespace ESS.Bussines
     ''' <summary>
-    ''' Conduct scores (STU_DiemRenLuyen) of the students of some classes (a comma list of ID_lop),
+    ''' Conduct scores (STU_DiemRenLuyen) of the students of some classes (a comma list of ID_lop, "0" for every class),
     ''' or of one student when Theo_sinh_vien is set, summed up per term, year or whole course.
     ''' </summary>
     Public Class DiemRenLuyen_Bussines
@@ -11,7 +11,7 @@ Namespace ESS.Bussines
 
         Public Sub New(ByVal ID_lops As Object, Optional ByVal Theo_sinh_vien As Boolean = False)
             mGia_tri = CStr(ID_lops)
-            mDieuKien = If(Theo_sinh_vien, "FIND_IN_SET(hs.ID_sv, ?)", "FIND_IN_SET(ds.ID_lop, ?)")
+            mDieuKien = If(Theo_sinh_vien, "FIND_IN_SET(hs.ID_sv, ?)", If(mGia_tri = "0", "? = '0'", "FIND_IN_SET(ds.ID_lop, ?)"))
         End Sub
 
         ''' <summary>Grade of a 100-point conduct score.</summary>

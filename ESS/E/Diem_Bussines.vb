@@ -46,7 +46,7 @@ Namespace ESS.Bussines
         ''' <summary>
         ''' One row per subject of the programme the student has a mark in, with the best attempt:
         ''' So_thu_tu, Hoc_ky (term of the programme), Ky_hieu, Ten_mon, So_hoc_trinh, Khong_tinh_TBCHT, TBCMH,
-        ''' Lan_thi (the last attempt), Diem4, Diem_chu.
+        ''' Lan_thi (the last attempt), Diem4 (also as Diem_so), Diem_chu.
         ''' </summary>
         Public Function BangDiemSinhVienToanKhoa_TotNghiep(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String,
                                                            ByVal Loai As Object) As DataTable
@@ -60,6 +60,7 @@ Namespace ESS.Bussines
                 " ORDER BY ct.Ky_thu, mh.Ky_hieu", ID_sv, mTN_ID_dt.Replace(" ", ""), Hoc_ky, Hoc_ky)
             dt.Columns.Add("Diem_chu", GetType(String))
             dt.Columns.Add("Diem4", GetType(Double))
+            dt.Columns.Add("Diem_so", GetType(Double), "Diem4")
             For i As Integer = 0 To dt.Rows.Count - 1
                 dt.Rows(i)("So_thu_tu") = i + 1
                 If IsDBNull(dt.Rows(i)("TBCMH")) Then Continue For

@@ -277,13 +277,17 @@ Namespace E
         <Fact>
         Public Sub E1_E3_E4_E7_E8_Nganh2_BangDiem_Bang_BanSao_DanhSach_ThongKe()
             Dim sv As Integer = d.SinhVien("IN")
-            Dim mon As Integer = d.Mon("KT", 3)
-            d.Diem(sv, mon, 7.5)
+            d.Diem(sv, d.Mon("KT", 3), 8.5)
+            d.Diem(sv, d.Mon("KU", 2), 6.5)
+            Connect.ExecuteSql("INSERT INTO STU_DiemRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Tong_diem) VALUES (?, 1, '2022-2023', 85)", sv)
             DevExpress.XtraReports.UI.XtraReport.ShowWindows = False
             Try
                 Dim f As frmEDU_XetTotNghiep_Nganh2 = Nganh2_MotSinhVien(sv)
                 f.BarButtonItem3.PerformClick()
-                Assert.Contains("Môn KT", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                Dim van_ban As String = DevExpress.XtraReports.UI.XtraReport.LastDocumentText
+                Assert.Contains("| A | 4", van_ban)
+                Assert.Contains("| C+ | " & (2.5).ToString, van_ban)
+                Assert.Contains("Điểm rèn luyện:  85  Xếp loại rèn luyện:  Tốt", van_ban)
                 f.btnInBang_TN.PerformClick()
                 Assert.Contains("Nguyễn IN", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
                 DevExpress.XtraReports.UI.XtraReport.LastDocumentText = ""
