@@ -282,7 +282,7 @@ Public Class frmEDU_ToChucThi_DanhSach_PhucKhao
         ' With no rows, only the checkbox changes and the view is left as it is.
         If grvDanhSachThi.DataRowCount = 0 Then Exit Sub
         If chkView_Mon.Checked Then
-            Dim oDV As DataView = GetFilteredDataView(grcDanhSachThi)
+            Dim oDV As DataView = grvDanhSachThi.DataSource
             ' Shows only registered requests and groups them by subject instead of by student.
             oDV.RowFilter = "Phuc_khao=1"
             colSo_bao_danh.Visible = False
@@ -292,7 +292,7 @@ Public Class frmEDU_ToChucThi_DanhSach_PhucKhao
             colTen_mon.GroupIndex = 0
             grvDanhSachThi.ExpandAllGroups()
         Else
-            Dim oDV As DataView = GetFilteredDataView(grcDanhSachThi)
+            Dim oDV As DataView = grvDanhSachThi.DataSource
             ' "1=1" clears the filter, and student grouping returns to level 0 as set in the
             ' designer.
             oDV.RowFilter = "1=1"
@@ -310,7 +310,7 @@ Public Class frmEDU_ToChucThi_DanhSach_PhucKhao
     Private Sub cmdView_Thi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdView_Thi.Click
         If grvDanhSachThi.DataRowCount = 0 Then Exit Sub
 
-        Dim oDV As DataView = GetFilteredDataView(grcDanhSachThi)
+        Dim oDV As DataView = grvDanhSachThi.DataSource
         ' Same filter and grouping as ticking chkView_Mon, plus the SBD, Túi số and Số phách
         ' columns. The checkbox itself is not changed.
         oDV.RowFilter = "Phuc_khao=1"

@@ -301,7 +301,7 @@ Public Class frmEDU_ToChucThi_DanhSach_TrungLich
         ' checkbox, so a new search does not re-apply the deferred-only view.
         If grvDanhSachThi.DataRowCount = 0 Then Exit Sub
         If chkView_Mon.Checked Then
-            Dim dtView As DataView = mdlCommon.GetFilteredDataView(grcDanhSachThi)
+            Dim dtView As DataView = grvDanhSachThi.DataSource
             ' Only deferred rows stay, regrouped by subject and then round instead of by student.
             dtView.RowFilter = "Hoan_thi=1"
             colHo_ten_Group.GroupIndex = -1
@@ -309,7 +309,7 @@ Public Class frmEDU_ToChucThi_DanhSach_TrungLich
             colDot_thi.GroupIndex = 1
             grvDanhSachThi.ExpandAllGroups()
         Else
-            Dim dtView As DataView = mdlCommon.GetFilteredDataView(grcDanhSachThi)
+            Dim dtView As DataView = grvDanhSachThi.DataSource
             ' The "1=1" filter matches every row, so this removes the deferred-only filter.
             dtView.RowFilter = "1=1"
             colHo_ten_Group.GroupIndex = 0

@@ -9,7 +9,9 @@ Partial Module mdlCommon
     Public Function GetFilteredDataView(ByVal grid As GridControl) As DataView
         Dim view As GridView = TryCast(grid.MainView, GridView)
         If view Is Nothing Then Return Nothing
-        Return TryCast(view.DataSource, DataView)
+        Dim dv As DataView = TryCast(view.DataSource, DataView)
+        If dv Is Nothing Then Return Nothing
+        Return New DataView(dv.Table, dv.RowFilter, dv.Sort, dv.RowStateFilter)
     End Function
 
     ''' <summary>Writes the grid as shown to a workbook in the temp folder and opens it; returns the file.</summary>
