@@ -285,6 +285,7 @@ Namespace E
                 Dim f As frmEDU_XetTotNghiep_Nganh2 = Nganh2_MotSinhVien(sv)
                 f.BarButtonItem3.PerformClick()
                 Dim van_ban As String = DevExpress.XtraReports.UI.XtraReport.LastDocumentText
+                Assert.Contains("Môn KT", van_ban)
                 Assert.Contains("| A | 4", van_ban)
                 Assert.Contains("| C+ | " & (2.5).ToString, van_ban)
                 Assert.Contains("Điểm rèn luyện:  85  Xếp loại rèn luyện:  Tốt", van_ban)
