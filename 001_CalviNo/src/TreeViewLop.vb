@@ -38,7 +38,7 @@ Public Class TreeViewLop
     Public Sub Get_ID_lops(ByVal Parent As TreeNode, ByRef ID_lops As String, ByRef ID_dts As String)
         If Parent.Level = 3 Then
             Dim arr = Split(Parent.Tag.ToString, "#")
-            ID_lops = arr(3).ToString & ","
+            ID_lops = ID_lops & arr(3).ToString & ","
             ID_dts = ID_dts & arr(4).ToString & ","
         End If
         
@@ -46,7 +46,7 @@ Public Class TreeViewLop
             If child.Level = 3 Then
                 Dim arr = Split(child.Tag.ToString, "#")
                 ID_lops = ID_lops & arr(3).ToString & ","
-                If ID_dts.IndexOf(arr(4).ToString) < 0 Then
+                If ("," & ID_dts).IndexOf("," & arr(4).ToString & ",") < 0 Then
                     ID_dts = ID_dts & arr(4).ToString & ","
                 End If
             Else
@@ -76,7 +76,7 @@ Public Class TreeViewLop
             arr1 = Split(NodeChild.Tag, "#")
 
             mID_lop_list_checked &= arr1(3).ToString & ","
-            If Not InStr(mID_dt_list_checked, arr1(4).ToString & ",") > 0 Then
+            If Not InStr("," & mID_dt_list_checked, "," & arr1(4).ToString & ",") > 0 Then
                 mID_dt_list_checked &= arr1(4).ToString & ","
             End If
         Next
@@ -136,7 +136,7 @@ Public Class TreeViewLop
                         mChuyen_nganh = dtLop.Rows(j)("Chuyen_nganh").ToString
 
                         mID_lop_list &= dtLop.Rows(j)("ID_lop").ToString & ","
-                        If Not InStr(mID_dt_list, dtLop.Rows(j)("ID_dt").ToString & ",") > 0 Then
+                        If Not InStr("," & mID_dt_list, "," & dtLop.Rows(j)("ID_dt").ToString & ",") > 0 Then
                             mID_dt_list &= dtLop.Rows(j)("ID_dt").ToString & ","
                         End If
 
@@ -471,7 +471,7 @@ Public Class TreeViewLop
                 arr1 = Split(NodeChild.Tag, "#")
 
                 mID_lop_list_checked &= arr1(3).ToString & ","
-                If Not InStr(mID_dt_list_checked, arr1(4).ToString & ",") > 0 Then
+                If Not InStr("," & mID_dt_list_checked, "," & arr1(4).ToString & ",") > 0 Then
                     mID_dt_list_checked &= arr1(4).ToString & ","
                 End If
                 marrID_dt_list_checked &= arr1(4).ToString & ","
