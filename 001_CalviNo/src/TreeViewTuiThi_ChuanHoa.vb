@@ -125,7 +125,11 @@ Public Class TreeViewTuiThi_ChuanHoa
             ' Selecting index 0 fires the program handler, which fills the round combo.
             If dt.Rows.Count > 0 Then cmbID_he.SelectedIndex = 0
         Catch ex As Exception
-
+            cmbID_he.DataSource = Nothing
+            cmbID_he.Items.Clear()
+            cmbKy_dang_ky.DataSource = Nothing
+            cmbKy_dang_ky.Items.Clear()
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
    
@@ -395,13 +399,15 @@ Tui_thi:
 
             End If
             dt = objDanhMuc.DanhMuc_Load(sSQL)
-            ' If no round matches, the round combo keeps its previous items and selection.
+            ' If no round matches, the round combo is left empty.
+            FillCombo(cmbKy_dang_ky, dt)
             If dt.Rows.Count > 0 Then
-                FillCombo(cmbKy_dang_ky, dt)
                 cmbKy_dang_ky.SelectedIndex = 0
             End If
         Catch ex As Exception
-
+            cmbKy_dang_ky.DataSource = Nothing
+            cmbKy_dang_ky.Items.Clear()
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
