@@ -16,6 +16,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
         ' the bottom.
         Dim oBrush1 As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(oBrush1, 0, 0, Me.Width, Me.Height)
+        oBrush1.Dispose()
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
@@ -151,6 +152,8 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                         dtData.Rows(i)("Chuyen_nganh") = objSV.Chuyen_nganh
                         ' The report's Ten_tinh column carries the place of birth.
                         dtData.Rows(i)("Ten_tinh") = objSV.Noi_sinh
+                        dtData.Rows(i)("TBC_RL") = iTongdiem
+                        dtData.Rows(i)("Xep_loai_RL") = strXepLoai
                         dtData.Rows(i)("Ten_lop") = objSV.Ten_lop
                         dtData.Rows(i)("Nien_khoa") = objSV.Nien_khoa
 
@@ -159,8 +162,9 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                 Next
                 ' This handler prints the semester report under the title "KẾT QUẢ HỌC TẬP". The
                 ' other print handler builds the same data for the full-course report.
-                Dim vFrm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien", dtData.DefaultView, strTieude_rpt, "", "", "", "", "", "", False)
-                vFrm.ShowDialog(False, Nothing)
+                Using vFrm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien", dtData.DefaultView, strTieude_rpt, "", "", "", "", "", "", False)
+                    vFrm.ShowDialog(False, Nothing)
+                End Using
 
             End If
         Catch ex As Exception
@@ -195,9 +199,10 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                 Dim dsID_lop As String = gobjUser.dsID_lop
                 dsID_lop = dsID_lop & ","
                 ' The comma appended to the list lets its last class id match as well. For
-                ' example, "5,7" becomes "5,7," and class 7 is found as "7,".
-                If dsID_lop.IndexOf(objSV.ID_lop.ToString() & ",") < 0 Then
+                ' example, "5,7" becomes "5,7," and class 7 is found as ",7," within ",5,7,".
+                If ("," & dsID_lop.Replace(" ", "")).IndexOf("," & objSV.ID_lop.ToString() & ",") < 0 Then
                     Thongbao("Bạn không có quyền xem điểm của sinh viên.", MsgBoxStyle.Critical, "Thông báo")
+                    ID_sv = 0
                     grcDiem.DataSource = Nothing
                     Exit Sub
                 End If
@@ -293,14 +298,17 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                         dtData.Rows(i)("Ten_tinh") = objSV.Noi_sinh
                         dtData.Rows(i)("Ten_lop") = objSV.Ten_lop
                         dtData.Rows(i)("Nien_khoa") = objSV.Nien_khoa
+                        dtData.Rows(i)("TBC_RL") = iTongdiem
+                        dtData.Rows(i)("Xep_loai_RL") = strXepLoai
 
 
                     End If
                 Next
                 ' Same data as the semester print, sent to the full-course report under the
                 ' full-course title.
-                Dim vFrm As New lorlaVia_ReportView(gobjUser, "rptMARK_BangDiemSinhVien", dtData.DefaultView, strTieude_rpt, "", "", "", "", "", "", False)
-                vFrm.ShowDialog(False, Nothing)
+                Using vFrm As New lorlaVia_ReportView(gobjUser, "rptMARK_BangDiemSinhVien", dtData.DefaultView, strTieude_rpt, "", "", "", "", "", "", False)
+                    vFrm.ShowDialog(False, Nothing)
+                End Using
 
             End If
         Catch ex As Exception
@@ -317,7 +325,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
             Dim blnReload As Boolean = False
             For nRow As Integer = 0 To dv.Count - 1
                 ' Only rows the user edited are saved. A row with an empty ID_diem or a
-                ' non-numeric Diem_thi is skipped without any message.
+                ' non-numeric Diem_thi other than the absence marker K is skipped without any message.
                 If dv(nRow).Row.RowState = DataRowState.Modified Then
                     Dim iID_diem As Integer = 0
                     Dim dDiem As Double = 0
@@ -336,7 +344,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                     Dim objDiemThi As New ESSDiemThi
 
                     If dv(nRow)("ID_diem").ToString <> "" Then
-                        If dv(nRow)("Diem_thi").ToString.Trim <> "" AndAlso IsNumeric(dv(nRow)("Diem_thi").ToString.Trim) Then
+                        If dv(nRow)("Diem_thi").ToString.Trim <> "" AndAlso (IsNumeric(dv(nRow)("Diem_thi").ToString.Trim) OrElse dv(nRow)("Diem_thi").ToString.Trim.ToUpper = "K") Then
                             iID_diem = dv(nRow)("ID_diem")
                             If dv(nRow)("Ky_phu").ToString <> "" Then
                                 blnKyPhu = CBool(dv(nRow)("Ky_phu"))
@@ -384,12 +392,12 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                                 End If
 
                             End If
-                            dDiem_thi = CDbl(dv(nRow)("Diem_thi"))
+                            If IsNumeric(dv(nRow)("Diem_thi").ToString.Trim) Then dDiem_thi = CDbl(dv(nRow)("Diem_thi"))
                             objDiemThi.Hoc_ky_thi = iHoc_ky_thi
                             objDiemThi.Nam_hoc_thi = strNam_hoc_thi
                             objDiemThi.Lan_thi = iLan_thi
 
-                            If iTy_le > 0 Then
+                            If iTy_le > 0 AndAlso dv(nRow)("Diem_thi").ToString.Trim.ToUpper <> "K" Then
                                 If dv(nRow)("Diem_thi").ToString.Trim = "" Then
                                     objDiemThi.Diem_thi = -1
                                 Else
@@ -483,7 +491,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                         iID_diem_thi = grvDiem.GetFocusedDataRow()("ID_diem_thi")
                     End If
 
-                    iHoc_ky_thi = grvDiem.GetFocusedDataRow()("Hoc_ky_thi").ToString
+                    If grvDiem.GetFocusedDataRow()("Hoc_ky_thi").ToString <> "" Then iHoc_ky_thi = grvDiem.GetFocusedDataRow()("Hoc_ky_thi").ToString
                     strNam_hoc_thi = grvDiem.GetFocusedDataRow()("Nam_hoc_thi").ToString
                     blnKyPhu = IIf(grvDiem.GetFocusedDataRow()("Ky_phu").ToString <> "", grvDiem.GetFocusedDataRow()("Ky_phu"), False)
                     ' Save defaults the attempt to 1, but here an empty Lan_thi passes 0.
