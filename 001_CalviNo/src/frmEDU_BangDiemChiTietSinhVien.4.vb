@@ -79,19 +79,17 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                 If (txtY.Text.Trim <> "" And IsNumeric(txtY.Text.Trim)) Then
                     '2.2 Thêm bảng ESSDiemThanhPhan
                     If (txtTy_le.Text <> "" AndAlso IsNumeric(txtTy_le.Text.Trim)) Then
-                        ' Implicit conversion to Integer, so a fractional percentage is rounded to
-                        ' a whole number.
-                        Ty_le = txtTy_le.Text.Trim
-
                         If (txtX.Text.Trim <> "" AndAlso IsNumeric(txtX.Text.Trim)) Then
+                            ' Implicit conversion to Integer, so a fractional percentage is rounded to
+                            ' a whole number.
+                            Ty_le = txtTy_le.Text.Trim
                             ' X is read only when a valid Ty_le was entered. Otherwise it stays 0.
                             Diem_X = txtX.Text.Trim
                         End If
                     End If
-                    ' With no weight, no component row is saved and the average is Y alone.
+                    ' With no weight or no X, no component row is saved and the average is Y alone.
                     If (Ty_le > 0) Then
-                        ' If X is left blank while Ty_le is positive, Diem_X stays 0. That 0 is
-                        ' saved and weighs down the average.
+                        ' Ty_le is set only when X was entered, so Diem_X holds the entered X.
                         If (Diem_X >= 0) Then
                             objDiem_thanh_phan.ID_thanh_phan = 1
                             objDiem_thanh_phan.Ty_le = Ty_le
@@ -358,8 +356,8 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                     For k = 0 To myDT.Rows.Count - 1
                         myDT_Ky.DefaultView.RowFilter = "Hoc_ky=" & myDT.Rows(k)("Hoc_ky_thi") & " AND Nam_hoc='" & myDT.Rows(k)("Nam_hoc_thi") & "'"
                         If (myDT_Ky.DefaultView.Count > 0) Then
-                            myDT.Rows(k)("TBC_TL") = 0
-                            myDT.Rows(k)("TBC_TK") = 0
+                            myDT.Rows(k)("TBC_TL") = TBCTL_Khoa
+                            myDT.Rows(k)("TBC_TK") = TBC_Khoa
                             myDT.Rows(k)("Xep_loai") = ""
                             ' ThongTin_Diem and ThongTin_Ky are not added above, so the query
                             ' result must already carry these columns.
@@ -374,12 +372,14 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
 
                 ' Terms print in year then term order, with subjects grouped under each term's
                 ' heading text.
+                myDT.DefaultView.RowFilter = ""
                 myDT.DefaultView.Sort = "Nam_hoc_thi,Hoc_ky_thi,ThongTin_Ky,ThongTin_Diem"
                 Dim myView As DataView = myDT.DefaultView
 
 
-                Dim frm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_TheoKy", myView, TieuDe, "", "", "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_TheoKy", myView, TieuDe, "", "", "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             End If
         Catch ex As Exception
             CalviNo.mdlMsg.Thongbao("Lỗi khi in bảng điểm sinh viên, thông tin lỗi: " + ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
