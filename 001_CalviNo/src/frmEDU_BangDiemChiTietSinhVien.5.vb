@@ -98,7 +98,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                                         ' must share the same format.
                                         dv_TongHopDiem_CaNhan.RowFilter = "((Hoc_ky_thi<" & Table_ThongTin_DiemTheoKy.Rows(Hoc_Ky)("Hoc_ky").ToString & " AND Nam_hoc_thi='" & Table_ThongTin_DiemTheoKy.Rows(Hoc_Ky)("Nam_hoc").ToString & "') OR (Nam_hoc_thi<'" & Table_ThongTin_DiemTheoKy.Rows(Hoc_Ky)("Nam_hoc").ToString & "')) AND ID_mon= " & Table_Diem.DefaultView(Row_Diem)("ID_mon").ToString
                                         For index2 As Integer = 0 To dv_TongHopDiem_CaNhan.Count - 1
-                                            If DTB_Mon_CuNhat < dv_TongHopDiem_CaNhan(index2)("TBCMH_Max") Then
+                                            If dv_TongHopDiem_CaNhan(index2)("TBCMH_Max").ToString <> "" AndAlso DTB_Mon_CuNhat < dv_TongHopDiem_CaNhan(index2)("TBCMH_Max") Then
                                                 DTB_Mon_CuNhat = dv_TongHopDiem_CaNhan(index2)("TBCMH_Max")
                                             End If
                                         Next
@@ -109,6 +109,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                                         If DTB_Mon_MoiNhat > DTB_Mon_CuNhat Then
                                             If DTB_Mon_CuNhat < 4 Then
                                                 SoTinChi_Dat_Mot_ky += Table_Diem.DefaultView(Row_Diem)("So_hoc_trinh")
+                                                DTB_Mon_CuNhat = 0
                                             End If
                                             TBC_Ky_Mot_Ky = TBC_Ky_Mot_Ky + (DTB_Mon_MoiNhat * Table_Diem.DefaultView(Row_Diem)("So_hoc_trinh")) - (DTB_Mon_CuNhat * Table_Diem.DefaultView(Row_Diem)("So_hoc_trinh"))
                                             If DTB_Mon_CuNhat < 4 Then
@@ -124,7 +125,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                                         Dim DTB_Mon_CuNhat As Double = -1
                                         dv_TongHopDiem_CaNhan.RowFilter = "((Hoc_ky_thi<" & Table_ThongTin_DiemTheoKy.Rows(Hoc_Ky)("Hoc_ky").ToString & " AND Nam_hoc_thi='" & Table_ThongTin_DiemTheoKy.Rows(Hoc_Ky)("Nam_hoc").ToString & "') OR (Nam_hoc_thi<'" & Table_ThongTin_DiemTheoKy.Rows(Hoc_Ky)("Nam_hoc").ToString & "')) AND ID_mon= " & Table_Diem.DefaultView(Row_Diem)("ID_mon").ToString
                                         For index2 As Integer = 0 To dv_TongHopDiem_CaNhan.Count - 1
-                                            If DTB_Mon_CuNhat < dv_TongHopDiem_CaNhan(index2)("TBCMH_Max") Then
+                                            If dv_TongHopDiem_CaNhan(index2)("TBCMH_Max").ToString <> "" AndAlso DTB_Mon_CuNhat < dv_TongHopDiem_CaNhan(index2)("TBCMH_Max") Then
                                                 DTB_Mon_CuNhat = dv_TongHopDiem_CaNhan(index2)("TBCMH_Max")
                                             End If
                                         Next
@@ -134,6 +135,12 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                                         TBC_TL_Mot_ky += (DTB_Mon_MoiNhat * Table_Diem.DefaultView(Row_Diem)("So_hoc_trinh"))
                                         TBC_TL_Mau_Mot_ky += Table_Diem.DefaultView(Row_Diem)("So_hoc_trinh")
                                         If DTB_Mon_MoiNhat > DTB_Mon_CuNhat Then
+                                            ' No earlier graded attempt counted, so this one adds its
+                                            ' credits and its full grade.
+                                            If DTB_Mon_CuNhat < 0 Then
+                                                TBC_TL_Ky_Tong += Table_Diem.DefaultView(Row_Diem)("So_hoc_trinh")
+                                                DTB_Mon_CuNhat = 0
+                                            End If
                                             TBC_Ky_Mau_Mot_Ky = TBC_Ky_Mau_Mot_Ky + (DTB_Mon_MoiNhat * Table_Diem.DefaultView(Row_Diem)("So_hoc_trinh")) - (DTB_Mon_CuNhat * Table_Diem.DefaultView(Row_Diem)("So_hoc_trinh"))
                                             TBC_TK_Ky_Tong = TBC_TK_Ky_Tong + (DTB_Mon_MoiNhat * Table_Diem.DefaultView(Row_Diem)("So_hoc_trinh")) - (DTB_Mon_CuNhat * Table_Diem.DefaultView(Row_Diem)("So_hoc_trinh"))
                                         End If
@@ -235,8 +242,9 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                     dv_Ds(index)("TT") = index + 1
                 Next
 
-                Dim frm_Report As lorlaVia_ReportView = New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_KyNam", dv_Ds, strTieude, "", "", "", "", "", "", False)
-                frm_Report.ShowDialog(False, Nothing)
+                Using frm_Report As lorlaVia_ReportView = New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_KyNam", dv_Ds, strTieude, "", "", "", "", "", "", False)
+                    frm_Report.ShowDialog(False, Nothing)
+                End Using
             End If
         Catch ex As Exception
             ' Any failure while building or showing the report ends up here as a message, and no
