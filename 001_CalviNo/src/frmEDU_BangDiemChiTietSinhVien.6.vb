@@ -137,7 +137,12 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                                         SoHocTrinhKyNay += dt_HT.DefaultView.Item(j)("So_hoc_trinh")
                                         If DiemHe10KhongHocLanDauTien4 > DiemHe10DauTien4 Then 'TH hoc ko dau tien tot hon hoc dau tien thi dau tien la 0
                                             MaxKyLy = MaxKyLy + (DiemTrenThangDiemKhongHocLanDauTien4 * dt_HT.DefaultView.Item(j)("So_hoc_trinh")) - (DiemTrenThangDiemDauTien4 * dt_HT.DefaultView.Item(j)("So_hoc_trinh"))
-                                            TongTichLuy = TongTichLuy + (DiemTrenThangDiemKhongHocLanDauTien4 * dt_HT.DefaultView.Item(j)("So_hoc_trinh")) - (DiemTrenThangDiemDauTien4 * dt_HT.DefaultView.Item(j)("So_hoc_trinh"))
+                                            If DiemTrenThangDiemDauTien4 < 0 Then
+                                                TongTBC_HeDiem += dt_HT.DefaultView.Item(j)("So_hoc_trinh")
+                                                TongTichLuy += DiemTrenThangDiemKhongHocLanDauTien4 * dt_HT.DefaultView.Item(j)("So_hoc_trinh")
+                                            Else
+                                                TongTichLuy = TongTichLuy + (DiemTrenThangDiemKhongHocLanDauTien4 * dt_HT.DefaultView.Item(j)("So_hoc_trinh")) - (DiemTrenThangDiemDauTien4 * dt_HT.DefaultView.Item(j)("So_hoc_trinh"))
+                                            End If
                                             MaxTongKH = MaxTongKH + (DiemHe10KhongHocLanDauTien4 * dt_HT.DefaultView.Item(j)("So_hoc_trinh")) - (DiemHe10DauTien4 * dt_HT.DefaultView.Item(j)("So_hoc_trinh"))
                                         End If
                                     End If
@@ -160,7 +165,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                                         SoHocTrinhKyNay += dt_HT.DefaultView.Item(j)("So_hoc_trinh")
                                         MaxKyLy += dt_HT.DefaultView.Item(j)("Diem_so_max") * dt_HT.DefaultView.Item(j)("So_hoc_trinh")
                                         Max_SoHocTrinhKy += dt_HT.DefaultView.Item(j)("Diem_so_max") * dt_HT.DefaultView.Item(j)("So_hoc_trinh")
-                                        ' Credits enter TongTBC_HeDiem only on a subject's first
+                                        ' Credits enter TongTBC_HeDiem on a subject's first graded
                                         ' attempt, so retakes swap scores in TongTichLuy without
                                         ' counting credits twice.
                                         TongTBC_HeDiem += dt_HT.DefaultView.Item(j)("So_hoc_trinh")
@@ -236,8 +241,9 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                 For i As Integer = 0 To dv.Count - 1
                     dv(i)("TT") = i + 1
                 Next
-                Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_KyNam_He4", dv, _Params, "", "", "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_KyNam_He4", dv, _Params, "", "", "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
 
             End If
         Catch ex As Exception
