@@ -126,7 +126,11 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                                                     Price += tableGPT.DefaultView(b).Item("So_hoc_trinh")
                                                 End If
 
-                                                TBC_Tong = TBC_Tong + Diem_So_Max * tableGPT.DefaultView(b).Item("So_hoc_trinh") - Diem_So_Max_lan_thi_truoc_do * tableGPT.DefaultView(b).Item("So_hoc_trinh")
+                                                If Diem_So_Max_lan_thi_truoc_do >= 1 Then
+                                                    TBC_Tong = TBC_Tong + Diem_So_Max * tableGPT.DefaultView(b).Item("So_hoc_trinh") - Diem_So_Max_lan_thi_truoc_do * tableGPT.DefaultView(b).Item("So_hoc_trinh")
+                                                Else
+                                                    TBC_Tong += Diem_So_Max * tableGPT.DefaultView(b).Item("So_hoc_trinh")
+                                                End If
                                                 If Diem_So_Max_lan_thi_truoc_do < 1 Then
                                                     So_tin_chi_mhthi_tichluy += tableGPT.DefaultView(b).Item("So_hoc_trinh")
                                                 End If
@@ -164,8 +168,14 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                                             Tong_so_hoc_trinh_So_diem_4 += tableGPT.DefaultView(b).Item("So_hoc_trinh")
                                             If TBCMH_Max > TBCMH_Max_lan_thi_truoc_do Then
                                                 ' The cumulative sums replace the old points with
-                                                ' the new ones. TBC_TL_4 is not increased, so a
-                                                ' retaken subject's credits are counted once.
+                                                ' the new ones. TBC_TL_4 grows only when no earlier
+                                                ' graded attempt counted, so a retaken subject's
+                                                ' credits are counted once.
+                                                If Diem_So_Max_lan_thi_truoc_do < 0 Then
+                                                    TBC_TL_4 += tableGPT.DefaultView(b).Item("So_hoc_trinh")
+                                                    Diem_So_Max_lan_thi_truoc_do = 0
+                                                    TBCMH_Max_lan_thi_truoc_do = 0
+                                                End If
                                                 TBC_Tong_4 = TBC_Tong_4 + Diem_So_Max * tableGPT.DefaultView(b).Item("So_hoc_trinh") - Diem_So_Max_lan_thi_truoc_do * tableGPT.DefaultView(b).Item("So_hoc_trinh")
                                                 TBC_TK_4 = TBC_TK_4 + Diem_So_Max * tableGPT.DefaultView(b).Item("So_hoc_trinh") - Diem_So_Max_lan_thi_truoc_do * tableGPT.DefaultView(b).Item("So_hoc_trinh")
                                                 TBC_TL_10 = TBC_TL_10 + TBCMH_Max * tableGPT.DefaultView(b).Item("So_hoc_trinh") - TBCMH_Max_lan_thi_truoc_do * tableGPT.DefaultView(b).Item("So_hoc_trinh")
@@ -276,10 +286,11 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                 Next
                 ' The sorted view is passed instead of the table, so the report keeps the order
                 ' and numbering above.
-                Dim clsReport As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_KyNam_He4", view_GTP, stLyDo, "", "", "", "", "", "", False)
+                Using clsReport As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_KyNam_He4", view_GTP, stLyDo, "", "", "", "", "", "", False)
 
 
-                clsReport.ShowDialog(False, Nothing)
+                    clsReport.ShowDialog(False, Nothing)
+                End Using
             End If
         Catch ex As Exception
             ' Any failure while computing or printing ends here, and only the message is shown.
