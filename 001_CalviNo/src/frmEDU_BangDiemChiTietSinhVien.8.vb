@@ -218,8 +218,8 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
             colDiem_thi1.OptionsColumn.AllowEdit = False
             colDiem_thi1.Visible = True
             ' Fixed columns follow the component columns. With 3 components, those take indexes
-            ' 0–2, Diem_thi1 gets 3, and Diem_so2 gets 10. With no components, all eight fixed
-            ' columns receive index 0 rather than 0–7.
+            ' 0–2, Diem_thi1 gets 3, and Diem_so2 gets 10. With no components, the eight fixed
+            ' columns take indexes 0–7.
             If tb_TPMon_tg.Rows.Count > 0 Then
                 colDiem_thi1.VisibleIndex = tb_TPMon_tg.Rows.Count
             Else
@@ -246,7 +246,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
             If tb_TPMon_tg.Rows.Count > 0 Then
                 colTBCMH1.VisibleIndex = tb_TPMon_tg.Rows.Count + 1
             Else
-                colTBCMH1.VisibleIndex = 0
+                colTBCMH1.VisibleIndex = 1
             End If
             colTBCMH1.Width = 80
             grvDiem.Columns.Add(colTBCMH1)
@@ -269,7 +269,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
             If tb_TPMon_tg.Rows.Count > 0 Then
                 colDiem_chu1.VisibleIndex = tb_TPMon_tg.Rows.Count + 2
             Else
-                colDiem_chu1.VisibleIndex = 0
+                colDiem_chu1.VisibleIndex = 2
             End If
             colDiem_chu1.Width = 80
             grvDiem.Columns.Add(colDiem_chu1)
@@ -292,7 +292,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
             If tb_TPMon_tg.Rows.Count > 0 Then
                 colDiem_so1.VisibleIndex = tb_TPMon_tg.Rows.Count + 3
             Else
-                colDiem_so1.VisibleIndex = 0
+                colDiem_so1.VisibleIndex = 3
             End If
             colDiem_so1.Width = 80
             grvDiem.Columns.Add(colDiem_so1)
@@ -315,7 +315,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
             If tb_TPMon_tg.Rows.Count > 0 Then
                 colDiem_thi2.VisibleIndex = tb_TPMon_tg.Rows.Count + 4
             Else
-                colDiem_thi2.VisibleIndex = 0
+                colDiem_thi2.VisibleIndex = 4
             End If
             colDiem_thi2.Width = 80
             grvDiem.Columns.Add(colDiem_thi2)
@@ -338,7 +338,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
             If tb_TPMon_tg.Rows.Count > 0 Then
                 colTBCMH2.VisibleIndex = tb_TPMon_tg.Rows.Count + 5
             Else
-                colTBCMH2.VisibleIndex = 0
+                colTBCMH2.VisibleIndex = 5
             End If
             colTBCMH2.Width = 80
             grvDiem.Columns.Add(colTBCMH2)
@@ -361,7 +361,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
             If tb_TPMon_tg.Rows.Count > 0 Then
                 colDiem_chu2.VisibleIndex = tb_TPMon_tg.Rows.Count + 6
             Else
-                colDiem_chu2.VisibleIndex = 0
+                colDiem_chu2.VisibleIndex = 6
             End If
             colDiem_chu2.Width = 80
             grvDiem.Columns.Add(colDiem_chu2)
@@ -384,7 +384,7 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
             If tb_TPMon_tg.Rows.Count > 0 Then
                 colDiem_so2.VisibleIndex = tb_TPMon_tg.Rows.Count + 7
             Else
-                colDiem_so2.VisibleIndex = 0
+                colDiem_so2.VisibleIndex = 7
             End If
             colDiem_so2.Width = 80
             grvDiem.Columns.Add(colDiem_so2)
