@@ -11,18 +11,26 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
 
             Dim db As New ESS.Bussines.DanhMuc_Bussines
             Dim strID_diem As String
+            Dim soLoi As Integer = 0
+            Dim loiCuoi As String = ""
             For i As Integer = 0 To dv.Count - 1
                 If dv.Item(i)("Chon") Then
-                    ' A failed update is swallowed so the remaining records still move.
+                    ' A failed update is counted so the remaining records still move.
                     Try
                         strID_diem = "UPDATE MARK_DIEM_TC SET ID_dt=" & ID_dt & " WHERE ID_diem=" & dv.Item(i)("ID_diem")
                         db.Execute(strID_diem)
                     Catch ex As Exception
+                        soLoi += 1
+                        loiCuoi = ex.Message
                     End Try
                 End If
             Next
 
-            ' This appears even when single updates failed.
+            ' This appears only when every update succeeded.
+            If soLoi > 0 Then
+                Thongbao("Có " & soLoi & " bản ghi điểm chuyển không thành công! " & loiCuoi, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
             Thongbao("Chuyển dữ liệu điểm thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         Catch ex As Exception
