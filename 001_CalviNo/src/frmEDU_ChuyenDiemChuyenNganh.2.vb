@@ -37,6 +37,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
         ' whole form.
         Dim b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
 
     Private Sub cmdClose_Click(sender As Object, e As EventArgs) Handles cmdClose.Click
@@ -178,12 +179,15 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                         dtSort.Rows(j)("Ten_tinh") = objSV.Noi_sinh
                         dtSort.Rows(j)("Ten_lop") = objSV.Ten_lop
                         dtSort.Rows(j)("Nien_khoa") = objSV.Nien_khoa
+                        dtSort.Rows(j)("TBC_RL") = iTong_diem_ren_luyen
+                        dtSort.Rows(j)("Xep_loai_RL") = cXep_loai_ren_luyen
                     End If
                 Next
                 ' This differs from the whole-course print only in the title and the report name.
-                Dim Rptsp As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien", dtSort.DefaultView, ssty, "", "", "", "", "", "", False)
-                ' The dialog is modal, so the handler waits here until the report window closes.
-                Rptsp.ShowDialog(False, Nothing)
+                Using Rptsp As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien", dtSort.DefaultView, ssty, "", "", "", "", "", "", False)
+                    ' The dialog is modal, so the handler waits here until the report window closes.
+                    Rptsp.ShowDialog(False, Nothing)
+                End Using
             End If
         Catch ex As Exception
             Thongbao("Lỗi khi in bảng điểm sinh viên, thông tin lỗi: " & ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
@@ -209,16 +213,17 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                 objSV = New ESS.Bussines.ThongTinSinhVien_Bussines(ID_sv).ESSThongTinSinhVien
 
                 ' Access is limited to the classes listed in the user's class list.
-                Dim Str_ID_Lop = gobjUser.dsID_lop & ","
-                ' The trailing comma lets the last entry match too. With "3,7" the text becomes
-                ' "3,7,", and class 7 is searched as "7," and found at index 2.
-                Dim ss = Str_ID_Lop.IndexOf(objSV.ID_lop.ToString & ",")
+                Dim Str_ID_Lop = "," & gobjUser.dsID_lop & ","
+                ' The surrounding commas let the first and last entries match too. With "3,7" the text becomes
+                ' ",3,7,", and class 7 is searched as ",7," and found at index 2.
+                Dim ss = Str_ID_Lop.IndexOf("," & objSV.ID_lop.ToString & ",")
 
                 ' The grid is cleared and nothing else is rebuilt, so obj_Bussines and both grade
                 ' grids keep what the previous allowed lookup set.
                 If ss < 0 Then
                     Thongbao("Bạn không có quyền xem điểm của sinh viên.", MsgBoxStyle.Critical, "Thông báo")
                     grcDiem.DataSource = Nothing
+                    ID_sv = 0
                     Exit Sub
                 End If
 
@@ -341,11 +346,14 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                         dtSort.Rows(j)("Ten_tinh") = objSV.Noi_sinh
                         dtSort.Rows(j)("Ten_lop") = objSV.Ten_lop
                         dtSort.Rows(j)("Nien_khoa") = objSV.Nien_khoa
+                        dtSort.Rows(j)("TBC_RL") = iTong_diem_ren_luyen
+                        dtSort.Rows(j)("Xep_loai_RL") = cXep_loai_ren_luyen
                     End If
                 Next
                 ' This differs from the semester print only in the title and the report name.
-                Dim Rptsp As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptMARK_BangDiemSinhVien", dtSort.DefaultView, ssty, "", "", "", "", "", "", False)
-                Rptsp.ShowDialog(False, Nothing)
+                Using Rptsp As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptMARK_BangDiemSinhVien", dtSort.DefaultView, ssty, "", "", "", "", "", "", False)
+                    Rptsp.ShowDialog(False, Nothing)
+                End Using
             End If
         Catch ex As Exception
             Thongbao("Lỗi khi in bảng điểm sinh viên, thông tin lỗi: " & ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
