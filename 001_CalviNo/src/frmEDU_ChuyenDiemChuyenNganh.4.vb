@@ -142,8 +142,8 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                     For i As Integer = 0 To dtDiem.Rows.Count - 1
                         dtDetail.DefaultView.RowFilter = "Hoc_ky=" & dtDiem.Rows(i)("Hoc_ky_thi") & " AND Nam_hoc='" & dtDiem.Rows(i)("Nam_hoc_thi") & "'"
                         If dtDetail.DefaultView.Count > 0 Then
-                            dtDiem.Rows(i)("TBC_TL") = 0
-                            dtDiem.Rows(i)("TBC_TK") = 0
+                            dtDiem.Rows(i)("TBC_TL") = TBCTL_TK
+                            dtDiem.Rows(i)("TBC_TK") = TBC_TK
                             dtDiem.Rows(i)("Xep_loai") = ""
 
                             dtDiem.Rows(i)("ThongTin_Diem") = dtDetail.DefaultView(0)("ThongTin_Diem")
@@ -155,13 +155,14 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                 End If
 
                 Dim dtView As DataView = dtDiem.DefaultView
+                dtView.RowFilter = ""
                 ' Orders rows by year, then term, then the term texts, so each term's courses stay
                 ' together in the report.
                 dtView.Sort = "Nam_hoc_thi,Hoc_ky_thi,ThongTin_Ky,ThongTin_Diem"
 
-                Dim Report As TorvoLor.lorlaVia_ReportView
-                Report = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_TheoKy", dtView, Title, "", "", "", "", "", "", False)
-                Report.ShowDialog(False, Nothing)
+                Using Report As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_TheoKy", dtView, Title, "", "", "", "", "", "", False)
+                    Report.ShowDialog(False, Nothing)
+                End Using
             End If
             Exit Sub
         Catch ex As Exception
