@@ -115,9 +115,10 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                                                 TBCMH_Max_cu = dv3_temp.Item(l)("TBCMH_Max")
                                             End If
                                         Next
-                                        If TBCMH_Max > TBCMH_Max_cu Then
+                                        If TBCMH_Max > TBCMH_Max_cu AndAlso dv3_temp.Count > 0 Then
                                             If TBCMH_Max_cu < 4 Then
                                                 So_HT_Ky += dt0.DefaultView.Item(j)("So_hoc_trinh")
+                                                TBCMH_Max_cu = 0
                                             End If
                                             TBCTK_Ky = TBCTK_Ky + TBCMH_Max * dt0.DefaultView.Item(j)("So_hoc_trinh") - TBCMH_Max_cu * dt0.DefaultView.Item(j)("So_hoc_trinh")
                                             If TBCMH_Max_cu < 4 Then
@@ -141,7 +142,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                                         Next
                                         TBC_Ky += TBCMH_Max * dt0.DefaultView.Item(j)("So_hoc_trinh")
                                         So_HT_TL_Ky += dt0.DefaultView.Item(j)("So_hoc_trinh")
-                                        If TBCMH_Max > TBCMH_Max_cu Then
+                                        If TBCMH_Max > TBCMH_Max_cu AndAlso dv3_temp.Count > 0 Then
                                             TBCTL_Ky = TBCTL_Ky + TBCMH_Max * dt0.DefaultView.Item(j)("So_hoc_trinh") - TBCMH_Max_cu * dt0.DefaultView.Item(j)("So_hoc_trinh")
                                             TBC_TL = TBC_TL + TBCMH_Max * dt0.DefaultView.Item(j)("So_hoc_trinh") - TBCMH_Max_cu * dt0.DefaultView.Item(j)("So_hoc_trinh")
                                         End If
@@ -238,8 +239,9 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                     TBC(tt)("TT") = tt + 1
                 Next
 
-                Dim frm_Print_TN As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_KyNam", TBC, Source_0, "", "", "", "", "", "", False)
-                frm_Print_TN.ShowDialog(False, Nothing)
+                Using frm_Print_TN As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_KyNam", TBC, Source_0, "", "", "", "", "", "", False)
+                    frm_Print_TN.ShowDialog(False, Nothing)
+                End Using
 
             End If
         Catch ex As Exception
