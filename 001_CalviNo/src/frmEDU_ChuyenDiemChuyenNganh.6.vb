@@ -134,7 +134,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                                             ' 3 and TC_TL is unchanged. If the earlier best was
                                             ' below 1, it was never accumulated, so the credits
                                             ' are added and the full 3.0*3 goes in.
-                                            If diem_HP_Current > SoMon_HP_PrevMax Then
+                                            If diem_HP_Current > SoMon_HP_PrevMax AndAlso dvRowDiem.Count > 0 Then
                                                 If diem_HP_PrevMax < 1 Then
                                                     TC_Ky_TL += dtImport.DefaultView.Item(k).Item("So_hoc_trinh")
                                                 End If
@@ -174,7 +174,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                                             ' For the cumulative total, the earlier best is
                                             ' swapped for the current result without adding to
                                             ' TC_TK, so the course is counted once.
-                                            If diem_HP_Current > SoMon_HP_PrevMax Then
+                                            If diem_HP_Current > SoMon_HP_PrevMax AndAlso dvRowDiem.Count > 0 Then
                                                 tongDiem_Nhan_So_TC_Ky_TK = tongDiem_Nhan_So_TC_Ky_TK + Diem_Nhan_SoMon_HP_Current * dtImport.DefaultView.Item(k).Item("So_hoc_trinh") - diem_HP_PrevMax * dtImport.DefaultView.Item(k).Item("So_hoc_trinh")
                                                 tongDiem_Nhan_So_TC_TK = tongDiem_Nhan_So_TC_TK + Diem_Nhan_SoMon_HP_Current * dtImport.DefaultView.Item(k).Item("So_hoc_trinh") - diem_HP_PrevMax * dtImport.DefaultView.Item(k).Item("So_hoc_trinh")
                                                 tongDiem_Nhan_So_TC_TK_CT = tongDiem_Nhan_So_TC_TK_CT + diem_HP_Current * dtImport.DefaultView.Item(k).Item("So_hoc_trinh") - SoMon_HP_PrevMax * dtImport.DefaultView.Item(k).Item("So_hoc_trinh")
@@ -285,8 +285,9 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                 For i As Integer = 0 To dtView.Count - 1
                     dtView.Item(i).Item("TT") = i + 1
                 Next
-                Dim frm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_KyNam_He4", dtView, strTitle, "", "", "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_KyNam_He4", dtView, strTitle, "", "", "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
 
             End If
 
