@@ -112,7 +112,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                                             ' Strictly greater, so a retake that ties or scores
                                             ' lower leaves the earlier attempt in the cumulative
                                             ' figures.
-                                            If Diem_Phan_Cu > Diem_Phan_Moi Then
+                                            If Diem_Phan_Cu > Diem_Phan_Moi AndAlso dvMon.Count > 0 Then
                                                 If Diem_So_Moi < 1 Then
                                                     Tong_TC_TL_Ky += dt.DefaultView(j).Item("So_hoc_trinh")
                                                 End If
@@ -154,7 +154,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                                             DTB_Ky += (Diem_So_Cu * dt.DefaultView(j).Item("So_hoc_trinh"))
                                             Tong_TC_Ky += dt.DefaultView(j).Item("So_hoc_trinh")
 
-                                            If Diem_Phan_Cu > Diem_Phan_Moi Then
+                                            If Diem_Phan_Cu > Diem_Phan_Moi AndAlso dvMon.Count > 0 Then
                                                 DTong_Ky = DTong_Ky + Diem_So_Cu * dt.DefaultView(j).Item("So_hoc_trinh") - Diem_So_Moi * dt.DefaultView(j).Item("So_hoc_trinh")
                                                 DTong_TuTK = DTong_TuTK + Diem_So_Cu * dt.DefaultView(j).Item("So_hoc_trinh") - Diem_So_Moi * dt.DefaultView(j).Item("So_hoc_trinh")
                                                 T12_DTong_TL = T12_DTong_TL + Diem_Phan_Cu * dt.DefaultView(j).Item("So_hoc_trinh") - Diem_Phan_Moi * dt.DefaultView(j).Item("So_hoc_trinh")
@@ -243,9 +243,11 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                     Next
                 End If
                 dvThongTin = dt.DefaultView
+                dvThongTin.RowFilter = ""
                 dvThongTin.Sort = "Nam_hoc_thi,Hoc_ky_thi,ThongTin_Ky,ThongTin_Diem"
-                Dim obj = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_TheoKy", dvThongTin, strTitle_report, "", "", "", "", "", "", False)
-                obj.ShowDialog(False, Nothing)
+                Using obj = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_TheoKy", dvThongTin, strTitle_report, "", "", "", "", "", "", False)
+                    obj.ShowDialog(False, Nothing)
+                End Using
 
             End If
 
