@@ -126,7 +126,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                                             ' Only a retake that beats the best earlier attempt
                                             ' changes the totals. Its score replaces the old one:
                                             ' 3 credits going from 2.0 to 3.0 adds 9 - 6 = 3.
-                                            If DiemThiMax > DiemTic_luy_chua_dat Then
+                                            If DiemThiMax > DiemTic_luy_chua_dat AndAlso DV_DataKetQuaThiLan2.Count > 0 Then
 
                                                 'Cộng tuần tự điểm tích lũy kỳ
                                                 If DiemTic_luy_dat < 1 Then
@@ -179,13 +179,15 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                                             ' improve.
                                             iTotalDiemTrungBinhHP += DiemThiHSMax * dtData.DefaultView(j)("So_hoc_trinh")
                                             iTotalSoHocTrinhKy += dtData.DefaultView(j)("So_hoc_trinh")
-                                            If DiemThiMax > DiemTic_luy_chua_dat Then
+                                            If DiemThiMax > DiemTic_luy_chua_dat AndAlso DV_DataKetQuaThiLan2.Count > 0 Then
                                                 iTotalDiemTrungBinhKy = iTotalDiemTrungBinhKy + DiemThiHSMax * dtData.DefaultView(j)("So_hoc_trinh") - DiemTic_luy_dat * dtData.DefaultView(j)("So_hoc_trinh")
                                                 ' The cumulative credit total is only increased on
                                                 ' first attempts, so a retake replaces its score
                                                 ' without counting the credits twice.
                                                 iTotalDiemTrungBinh10_TL = iTotalDiemTrungBinh10_TL + DiemThiHSMax * dtData.DefaultView(j)("So_hoc_trinh") - DiemTic_luy_dat * dtData.DefaultView(j)("So_hoc_trinh")
                                                 iTotalDiemTBCMH10 = iTotalDiemTBCMH10 + DiemThiMax * dtData.DefaultView(j)("So_hoc_trinh") - DiemTic_luy_chua_dat * dtData.DefaultView(j)("So_hoc_trinh")
+                                            Else
+                                                iTotalDiemTrungBinhKy += DiemThiHSMax * dtData.DefaultView(j)("So_hoc_trinh")
                                             End If
                                         End If
                                         ' Cleared so the copied view does not stay narrowed to one
@@ -303,8 +305,9 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
                     ' loop. Numbering follows the printed order.
                     DV_Diem(i)("TT") = i + 1
                 Next
-                Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_KyNam_He4", DV_Diem, ReportName, "", "", "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_KyNam_He4", DV_Diem, ReportName, "", "", "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
 
             End If
 
