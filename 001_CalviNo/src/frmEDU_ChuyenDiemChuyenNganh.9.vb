@@ -169,6 +169,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
             grvDiem.Columns.Clear()
 
             For i = 0 To tblThanhPhan.Rows.Count - 1
+                If grvDiem.Columns.ColumnByFieldName("ID_thanh_phan" & tblThanhPhan.Rows(i)("ID_thanh_phan")) IsNot Nothing Then Continue For
                 Dim colThanhPhan As DevExpress.XtraGrid.Columns.GridColumn = New DevExpress.XtraGrid.Columns.GridColumn()
                 'Thiết lập color mặc định cho tất cả các cột
                 colThanhPhan.AppearanceCell.BackColor = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
@@ -253,11 +254,11 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
             colTBCMH1.Name = "colTBCMH1"
             colTBCMH1.OptionsColumn.AllowEdit = False
             colTBCMH1.Visible = True
-            ' With no components, every result column is given index 0 rather than 0 to 7.
+            ' With no components, the result columns take indexes 0 to 7.
             If tblThanhPhan.Rows.Count > 0 Then
                 colTBCMH1.VisibleIndex = tblThanhPhan.Rows.Count + 1
             Else
-                colTBCMH1.VisibleIndex = 0
+                colTBCMH1.VisibleIndex = 1
             End If
             colTBCMH1.Width = 80
             grvDiem.Columns.Add(colTBCMH1)
@@ -286,7 +287,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
             If tblThanhPhan.Rows.Count > 0 Then
                 colDiem_chu1.VisibleIndex = tblThanhPhan.Rows.Count + 2
             Else
-                colDiem_chu1.VisibleIndex = 0
+                colDiem_chu1.VisibleIndex = 2
             End If
             colDiem_chu1.Width = 80
             grvDiem.Columns.Add(colDiem_chu1)
@@ -315,7 +316,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
             If tblThanhPhan.Rows.Count > 0 Then
                 colDiem_so1.VisibleIndex = tblThanhPhan.Rows.Count + 3
             Else
-                colDiem_so1.VisibleIndex = 0
+                colDiem_so1.VisibleIndex = 3
             End If
             colDiem_so1.Width = 80
             grvDiem.Columns.Add(colDiem_so1)
@@ -344,7 +345,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
             If tblThanhPhan.Rows.Count > 0 Then
                 colDiem_thi2.VisibleIndex = tblThanhPhan.Rows.Count + 4
             Else
-                colDiem_thi2.VisibleIndex = 0
+                colDiem_thi2.VisibleIndex = 4
             End If
             colDiem_thi2.Width = 80
             grvDiem.Columns.Add(colDiem_thi2)
@@ -373,7 +374,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
             If tblThanhPhan.Rows.Count > 0 Then
                 colTBCMH2.VisibleIndex = tblThanhPhan.Rows.Count + 5
             Else
-                colTBCMH2.VisibleIndex = 0
+                colTBCMH2.VisibleIndex = 5
             End If
             colTBCMH2.Width = 80
             grvDiem.Columns.Add(colTBCMH2)
@@ -402,7 +403,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
             If tblThanhPhan.Rows.Count > 0 Then
                 colDiem_chu2.VisibleIndex = tblThanhPhan.Rows.Count + 6
             Else
-                colDiem_chu2.VisibleIndex = 0
+                colDiem_chu2.VisibleIndex = 6
             End If
             colDiem_chu2.Width = 80
             grvDiem.Columns.Add(colDiem_chu2)
@@ -431,7 +432,7 @@ Partial Public Class frmEDU_ChuyenDiemChuyenNganh
             If tblThanhPhan.Rows.Count > 0 Then
                 colDiem_so2.VisibleIndex = tblThanhPhan.Rows.Count + 7
             Else
-                colDiem_so2.VisibleIndex = 0
+                colDiem_so2.VisibleIndex = 7
             End If
             colDiem_so2.Width = 80
             grvDiem.Columns.Add(colDiem_so2)

@@ -383,6 +383,11 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
         End Property
 
+        ''' <summary>The column bound to this field (any case), or Nothing.</summary>
+        Public Function ColumnByFieldName(ByVal fieldName As String) As GridColumn
+            Return Item(fieldName)
+        End Function
+
         Public Sub AddRange(ByVal columns As IEnumerable(Of GridColumn))
             For Each c As GridColumn In columns
                 MyBase.InsertItem(Count, c)
