@@ -74,6 +74,7 @@ Public Class frmEDU_DangKyTinChiChoLop
         ' the whole form.
         Dim brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Width, Height)
+        brush.Dispose()
     End Sub
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.Close()
@@ -191,6 +192,7 @@ Public Class frmEDU_DangKyTinChiChoLop
                     clsDKHP.Xoa_ESSDanhSachLopTinChi_Mon(ID_SV, ID_lop_tc)
                 End If
             Next
+            ID_lops_ok = ("," & ID_lops_ok).Replace("," & grvDanhSach.GetFocusedDataRow()("ID_lop").ToString & ",", ",").Substring(1)
             grcDanhSach.DataSource = dt.DefaultView
             grcDanhSach.RefreshDataSource()
         Catch ex As Exception
@@ -211,7 +213,7 @@ Public Class frmEDU_DangKyTinChiChoLop
 
     ''' <summary>
     ''' Enter runs these steps in order: the class must exist, must not already be in ID_lops_ok,
-    ''' and its ID_dt curriculum must contain ID_mon. Each student is then checked and inserted.
+    ''' and its ID_dt curriculum must contain ID_mon. All students are checked before any is inserted.
     ''' </summary>
     Private Sub txtTen_lop_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTen_lop.KeyDown
         If e.KeyCode = Keys.Enter Then
@@ -227,7 +229,7 @@ Public Class frmEDU_DangKyTinChiChoLop
                 ' Only the first row returned by Get_Lop is used.
                 Dim dtLop As DataTable = clsLop.Get_Lop(txtTen_lop.Text.Trim)
                 If dtLop.Rows.Count > 0 Then
-                    If ID_lops_ok.IndexOf(dtLop.Rows(0)("ID_lop").ToString) >= 0 Then
+                    If ("," & ID_lops_ok).IndexOf("," & dtLop.Rows(0)("ID_lop").ToString & ",") >= 0 Then
                         txtTen_lop.Clear()
                         Exit Sub
                     End If
@@ -245,9 +247,6 @@ Public Class frmEDU_DangKyTinChiChoLop
                         Exit Sub
                     End If
 
-                    ' From here on the class counts as added on this form. Entering it again only
-                    ' clears the box, even if the loop below stops early.
-                    ID_lops_ok &= dtLop.Rows(0)("ID_lop").ToString & ","
                     ID_lop = dtLop.Rows(0)("ID_lop").ToString
 
 
@@ -260,6 +259,18 @@ Public Class frmEDU_DangKyTinChiChoLop
                     ' student in another group of the same course also blocks the class.
                     Dim sSQLCheck As String = "SELECT distinct ID_sv FROM STU_DANHSACHLOPTINCHI " & _
                     "WHERE ID_lop_tc IN (SELECT ID_lop_tc FROM PLAN_MonTinChi_TC mtc INNER JOIN PLAN_LOPTINCHI_TC ltc ON mtc.ID_mon_tc=ltc.ID_mon_tc WHERE mtc.id_mon_tc =" & ID_mon_tc & ")"
+
+                    For i As Integer = 0 To dvDSSV.Count - 1
+                        ID_SV = dvDSSV(i)("ID_sv")
+                        ID_DT = dvDSSV(i)("ID_dt")
+                        If ID_SV > 0 And ID_DT > 0 Then
+                            If clsDM.DanhMuc_Load(sSQLCheck & " AND ID_sv= " & ID_SV).Rows.Count > 0 Then
+                                Thongbao("Lớp bạn chọn đã được đăng ký theo học phần này!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                                txtTen_lop.Clear()
+                                Exit Sub
+                            End If
+                        End If
+                    Next
 
                     For i As Integer = 0 To dvDSSV.Count - 1
                         ID_SV = dvDSSV(i)("ID_sv")
@@ -283,6 +294,10 @@ Public Class frmEDU_DangKyTinChiChoLop
                             clsDKHP.ThemMoi_ESSDanhSachLopTinChi(objDKHP)
                         End If
                     Next
+
+                    ' From here on the class counts as added on this form. Entering it again only
+                    ' clears the box.
+                    ID_lops_ok &= dtLop.Rows(0)("ID_lop").ToString & ","
 
                     ' ItemArray copies Get_Lop's columns by position, so its column order and
                     ' count must match the grid table's.
