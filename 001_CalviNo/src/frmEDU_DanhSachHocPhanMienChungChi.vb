@@ -126,6 +126,7 @@ Public Class frmEDU_DanhSachHocPhanMienChungChi
                 PrintXtraReport(prt, False)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -204,6 +205,7 @@ Public Class frmEDU_DanhSachHocPhanMienChungChi
                 PrintXtraReport(prt, False)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -225,7 +227,7 @@ Public Class frmEDU_DanhSachHocPhanMienChungChi
                 Thongbao("Khóa danh sách tốt nghiệp thành công.", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
@@ -247,7 +249,7 @@ Public Class frmEDU_DanhSachHocPhanMienChungChi
                 Thongbao("Mở khóa danh sách tốt nghiệp thành công.", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub lorlaVia_XetTotNghiep_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -315,8 +317,8 @@ Public Class frmEDU_DanhSachHocPhanMienChungChi
                         End If
                     Else
                         dtMIENHOC.Rows(k).Item("Mien_" & ID_chung_chi.ToString & "_" & dtMon.Item(i).Item("ID_mon").ToString) = False
-                        dtMIENHOC.Rows(k).Item("Ghi_chu") = ""
-                        dtMIENHOC.Rows(k).Item("Ghi_chu_xet") = ""
+                        dtMIENHOC.Rows(k).Item("Ghi_chu") = dtMIENHOC.Rows(k).Item("Ghi_chu").ToString
+                        dtMIENHOC.Rows(k).Item("Ghi_chu_xet") = dtMIENHOC.Rows(k).Item("Ghi_chu_xet").ToString
                     End If
                 Next
                 If countMienHoc = dtMon.Count Then
