@@ -41,6 +41,7 @@ Public Class frmEDU_InBangChungChi
         ' An angle of 90 degrees makes the gradient run top to bottom across the whole form.
         Dim brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 
     Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpen.Click
@@ -52,7 +53,7 @@ Public Class frmEDU_InBangChungChi
             Me.Cursor = Cursors.WaitCursor
             xlsFileName = dlgOpenFile.FileName
 
-            Dim dbConnect As Data.OleDb.OleDbConnection
+            Dim dbConnect As Data.OleDb.OleDbConnection = Nothing
             Try
                 cmbChonFile.Items.Clear()
                 dbConnect = New Data.OleDb.OleDbConnection( _
@@ -71,6 +72,9 @@ Public Class frmEDU_InBangChungChi
                     cmbChonFile.SelectedIndex = 0
                 End If
             Catch ex As Exception
+                Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Finally
+                If dbConnect IsNot Nothing Then dbConnect.Dispose()
             End Try
             Me.Cursor = Cursors.Default
         End If
@@ -112,7 +116,7 @@ Public Class frmEDU_InBangChungChi
                     If dt.Rows(i).Item("f_hotenta").ToString = "" AndAlso dt.Rows(i).Item("f_hotenvn").ToString <> "" Then
                         dt.Rows(i).Item("f_hotenta") = IIf(chkTienTo.Checked, dt.Rows(i).Item("f_phaita").ToString & " " & ChuyenSangKhongDau(dt.Rows(i).Item("f_hotenvn").ToString), ChuyenSangKhongDau(dt.Rows(i).Item("f_hotenvn").ToString))
                     Else
-                        dt.Rows(i).Item("f_hotenta") = ""
+                        dt.Rows(i).Item("f_hotenta") = dt.Rows(i).Item("f_hotenta").ToString
                     End If
                     If dt.Rows(i).Item("f_ngaysinhta").ToString = "" AndAlso dt.Rows(i).Item("f_ngaysinh").ToString <> "" Then
                         ' CDate throws on a cell that is not a date, and that stops the whole
@@ -120,13 +124,14 @@ Public Class frmEDU_InBangChungChi
                         ' culture, 5 March 2001 gives "05 March  2001", keeping the double space.
                         dt.Rows(i).Item("f_ngaysinhta") = Format(CDate(dt.Rows(i).Item("f_ngaysinh")), "dd MMMM  yyyy")
                     Else
-                        dt.Rows(i).Item("f_ngaysinhta") = ""
+                        dt.Rows(i).Item("f_ngaysinhta") = dt.Rows(i).Item("f_ngaysinhta").ToString
                     End If
                 Next
 
                 grvSinhVienTN.DataSource = dt.DefaultView
                 Loader = True
             Catch ex As Exception
+                Loader = True
                 Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End Try
         End If
@@ -163,9 +168,8 @@ Public Class frmEDU_InBangChungChi
                 End If
                 Me.Cursor = System.Windows.Forms.Cursors.Default
                 Dim dv As DataView = CType(grvSinhVienTN.DataSource, DataView)
-                ' The view is the grid's own DataSource, so this filter also hides the unticked
-                ' rows in the grid after printing.
-                dv.RowFilter = "f_chon='True'"
+                ' Only the ticked rows are printed; the grid keeps showing every row.
+                dv = New DataView(dv.Table, "f_chon='True'", dv.Sort, DataViewRowState.CurrentRows)
                 If dv.Count = 0 Then
                     Thongbao("Bạn hãy chọn sinh viên cần In bằng.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
                     Exit Sub
@@ -234,8 +238,8 @@ Public Class frmEDU_InBangChungChi
     Private Sub cmdPrint_GCN_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPrint_GCN.Click
         Try
             Dim dv As DataView = CType(grvSinhVienTN.DataSource, DataView)
-            ' This narrows the grid to the ticked rows, the same as the diploma print does.
-            dv.RowFilter = "f_chon='True'"
+            ' Only the ticked rows are printed, the same as the diploma print does.
+            dv = New DataView(dv.Table, "f_chon='True'", dv.Sort, DataViewRowState.CurrentRows)
             If dv.Count = 0 Then
                 Thongbao("Bạn hãy chọn sinh viên cần quyết định.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
@@ -243,6 +247,7 @@ Public Class frmEDU_InBangChungChi
             Dim itemPrint As New rpt_TORSATRA_GiayChungNhan_TotNghiep(dv)
             PrintXtraReport(itemPrint, False)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -255,9 +260,9 @@ Public Class frmEDU_InBangChungChi
             Me.Cursor = Cursors.WaitCursor
             xlsFileName = dlgOpenFile.FileName
 
-            Dim dbConnect As Data.OleDb.OleDbConnection
+            Dim dbConnect As Data.OleDb.OleDbConnection = Nothing
             Try
-                cmbChonFile.Items.Clear()
+                cmbChonFile1.Items.Clear()
                 dbConnect = New Data.OleDb.OleDbConnection( _
                     "Provider=Microsoft.ACE.OLEDB.12.0;" & _
                     "Data Source=" & xlsFileName & ";" & _
@@ -272,6 +277,9 @@ Public Class frmEDU_InBangChungChi
                     cmbChonFile1.SelectedIndex = 0
                 End If
             Catch ex As Exception
+                Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Finally
+                If dbConnect IsNot Nothing Then dbConnect.Dispose()
             End Try
             Me.Cursor = Cursors.Default
         End If
@@ -310,6 +318,7 @@ Public Class frmEDU_InBangChungChi
                 grvSinhVienTN.DataSource = dt.DefaultView
                 Loader = True
             Catch ex As Exception
+                Loader = True
                 Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End Try
         End If
@@ -323,7 +332,7 @@ Public Class frmEDU_InBangChungChi
         ' ticked.
         Dim Row As Integer = dv.Count - 1
         For i As Integer = 0 To Row
-            dv.Item(i).Item("f_chon") = True
+            dv.Item(i).Item("f_chon") = chkAll.Checked
         Next
 
         grvSinhVienTN.DataSource = dv

@@ -39,6 +39,17 @@ Namespace Global.System.Data.OleDb
             End Using
         End Sub
 
+        ''' <summary>Lets the workbook go; a later Open reads the file again.</summary>
+        Public Sub Close()
+            If mWorkbook Is Nothing Then Exit Sub
+            mWorkbook.Close()
+            mWorkbook = Nothing
+        End Sub
+
+        Public Sub Dispose()
+            Close()
+        End Sub
+
         Friend ReadOnly Property Workbook As IWorkbook
             Get
                 Open()
