@@ -67,15 +67,15 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
 #Region "KHOA DU LIEU"
     Private Sub KhoaDuLieu()
         Try
-            For i As Integer = 0 To grvHocPhanTC.RowCount - 1
-                If (grvHocPhanTC.GetDataRow(i)("Locked") = True) Then
-                    grvHocPhanTC.Columns(i).OptionsColumn.ReadOnly = True
-                Else
-                    grvHocPhanTC.Columns(i).OptionsColumn.ReadOnly = False
-                End If
-            Next
+            RemoveHandler grvHocPhanTC.ShowingEditor, AddressOf HocPhanTC_KhoaDong_ShowingEditor
+            AddHandler grvHocPhanTC.ShowingEditor, AddressOf HocPhanTC_KhoaDong_ShowingEditor
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
+    End Sub
+    Private Sub HocPhanTC_KhoaDong_ShowingEditor(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim row As DataRow = grvHocPhanTC.GetFocusedDataRow()
+        If row IsNot Nothing AndAlso Not IsDBNull(row("Locked")) AndAlso row("Locked") = True AndAlso grvHocPhanTC.FocusedColumn IsNot colChon1 Then e.Cancel = True
     End Sub
     Private Sub KhoaDuLieu_LopTH(ByVal Locked As Boolean)
         Try
@@ -350,6 +350,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
             ' skipped in that case too.
             If Not dvLT Is Nothing Then
                 If dvLT.Count > 0 Then
+                    If Not KiemTra_Ngay_LopTinChi(dvLT) OrElse Not KiemTra_Ngay_LopTinChi(dvTH) Then Exit Sub
                     'update cap nhat
                     Dim objesstc As ESSLopTinChi
                     For i As Integer = 0 To dvLT.Count - 1
@@ -365,8 +366,8 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
                         objesstc.Den_ngay = dvLT(i)("Den_ngay")
                         objesstc.ID_phong = dvLT(i)("ID_phong")
                         objesstc.ID_cb = dvLT(i)("ID_cb")
-                        ' The date check is inclusive at both ends. The first row out of range
-                        ' stops the save, but rows written before it are already updated.
+                        ' The date check is inclusive at both ends. Every theory and practice row
+                        ' is checked before any is written, so a row out of range leaves nothing saved.
                         If (objesstc.Tu_ngay < clsMonTC.Tu_ngay Or objesstc.Tu_ngay > clsMonTC.Den_ngay) Then
                             Thongbao("Bạn phải nhập ngày bắt đầu trong phạm vi của đợt học", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                             Exit Sub

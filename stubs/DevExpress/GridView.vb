@@ -55,6 +55,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event RowCellClick As RowCellClickEventHandler
         Public Event CustomDrawRowIndicator As RowIndicatorCustomDrawEventHandler
         Public Event KeyDown As KeyEventHandler
+        ''' <summary>A cell editor is about to open; e.Cancel keeps it shut.</summary>
+        Public Event ShowingEditor As CancelEventHandler
 #End Region
 
         Private ReadOnly Property Grid As DataGridView
@@ -108,6 +110,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Function GetDataRow(ByVal rowHandle As Integer) As DataRow
             If mData Is Nothing OrElse rowHandle < 0 OrElse rowHandle >= mData.Count Then Return Nothing
             Return mData(rowHandle).Row
+        End Function
+
+        ''' <summary>Position in the bound DataView of a row handle, which is that same position here.</summary>
+        Public Function GetDataSourceRowIndex(ByVal rowHandle As Integer) As Integer
+            If rowHandle < 0 OrElse rowHandle >= RowCount Then Return GridControl.InvalidRowHandle
+            Return rowHandle
         End Function
 
         Public Function GetFocusedDataRow() As DataRow
@@ -259,6 +267,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim prevHandle As Integer = FocusedRowHandle
             Dim prevRow As DataRow = GetFocusedDataRow()
             Dim source As Object = GridControl.DataSource
+            RemoveHandler Grid.CellBeginEdit, AddressOf Grid_CellBeginEdit
+            AddHandler Grid.CellBeginEdit, AddressOf Grid_CellBeginEdit
             Dim sameData As Boolean = mData IsNot Nothing AndAlso (source Is mData OrElse source Is mData.Table)
             mBusy += 1
             Try
@@ -491,6 +501,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Friend Sub OnBeginEdit(ByVal rowIndex As Integer, ByVal colIndex As Integer)
             mEditing = True
             mOriginal = Grid.Rows(rowIndex).Cells(colIndex).Value
+        End Sub
+
+        ''' <summary>The hosted grid is about to open the editor of the current cell: the screen may keep it shut.</summary>
+        Private Sub Grid_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
+            If e.Cancel Then Exit Sub
+            RaiseEvent ShowingEditor(Me, e)
+            If e.Cancel Then OnEndEdit()
         End Sub
 
         Friend Sub OnEndEdit()
