@@ -67,9 +67,9 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
             ' Edits in the first three visible columns do not trigger a timetable check.
             If .FocusedColumn.VisibleIndex < 3 Then Exit Sub
 
-            Dim mSelect As Integer = .FocusedRowHandle
-            ' The focused row handle is used directly as the DataView position, so the grid and
-            ' the view must list rows in the same order.
+            Dim mSelect As Integer = .GetDataSourceRowIndex(.FocusedRowHandle)
+            ' The focused row handle is mapped to its DataView position, so sorting or grouping
+            ' the grid does not change which row is read.
             mId_sk = mdt(mSelect).Item("idx_sk")
 
             If mdt(mSelect).Item("CaID").ToString <> "" Then
@@ -164,7 +164,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
                 If mEmpty_ph Then
                     Exit Sub
                 Else
-                    If grvLopTinChiLT_List.GetFocusedDataRow.Item("ID_phong").ToString = "" Then
+                    If grvLopTinChiTH_List.GetFocusedDataRow.Item("ID_phong").ToString = "" Then
                         mEmpty_ph = True
                     Else
                         mEmpty_ph = False
@@ -177,7 +177,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
                 If mEmpty_cb Then
                     Exit Sub
                 Else
-                    If grvLopTinChiLT_List.GetFocusedDataRow.Item("ID_cb").EditedFormattedValue.ToString = "" Then
+                    If grvLopTinChiTH_List.GetFocusedDataRow.Item("ID_cb").ToString = "" Then
                         mEmpty_cb = True
                     Else
                         mEmpty_cb = False
@@ -516,7 +516,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
             luePhongHocTH.DataSource = dtPhongHoc.DefaultView
 
             'phần quản lý nhóm thực hành
-            If grvLopTinChiLT_List.GetFocusedDataRow.Item("Locked") = 1 Then
+            If grvLopTinChiLT_List.GetFocusedDataRow.Item("Locked") = True Then
                 KhoaDuLieu_LopTH(True)
             End If
 
