@@ -324,6 +324,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
             Dim clsMon As MonTinChi_Bussines = New MonTinChi_Bussines
             If Not dv Is Nothing Then
                 If dv.Count > 0 Then
+                    If Not KiemTra_Ngay_LopTinChi(dv) OrElse Not KiemTra_Ngay_LopTinChi(dvTH) Then Exit Sub
                     Dim objTKBLT As ESSLopTinChi
                     For i As Integer = 0 To dv.Count - 1
                         objTKBLT = New ESSLopTinChi
@@ -341,9 +342,9 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
                             .ID_phong = dv(i)("ID_phong")
                             .ID_cb = dv(i)("ID_cb")
                             ' Start and end dates must both fall inside clsMonTC.Tu_ngay to
-                            ' clsMonTC.Den_ngay, ends included. On the first row that fails, the
-                            ' method returns: rows already written stay saved, later rows and the
-                            ' timetable updates below are skipped.
+                            ' clsMonTC.Den_ngay, ends included. Every theory and practice row is
+                            ' checked before any is written, so a failing row leaves nothing saved
+                            ' and the timetable updates below are skipped.
                             If .Tu_ngay < clsMonTC.Tu_ngay Or .Tu_ngay > clsMonTC.Den_ngay Then
                                 Thongbao("Bạn phải nhập ngày bắt đầu trong phạm vi của đợt học", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                                 Exit Sub
@@ -431,5 +432,24 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
+
+    Private Function KiemTra_Ngay_LopTinChi(ByVal dvx As DataView) As Boolean
+        If dvx Is Nothing Then Return True
+        Dim obj As ESSLopTinChi
+        For i As Integer = 0 To dvx.Count - 1
+            obj = New ESSLopTinChi
+            obj.Tu_ngay = dvx(i)("Tu_ngay")
+            obj.Den_ngay = dvx(i)("Den_ngay")
+            If obj.Tu_ngay < clsMonTC.Tu_ngay Or obj.Tu_ngay > clsMonTC.Den_ngay Then
+                Thongbao("Bạn phải nhập ngày bắt đầu trong phạm vi của đợt học", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Return False
+            End If
+            If obj.Den_ngay < clsMonTC.Tu_ngay Or obj.Den_ngay > clsMonTC.Den_ngay Then
+                Thongbao("Bạn phải nhập ngày kết thúc trong phạm vi của đợt học", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Return False
+            End If
+        Next
+        Return True
+    End Function
 
 End Class
