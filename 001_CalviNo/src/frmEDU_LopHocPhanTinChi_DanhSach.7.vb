@@ -233,7 +233,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
 
         ' Edits in the first two visible columns do not trigger the timetable check.
         If e.Column.VisibleIndex >= 2 And grvLopTinChiLT_List.FocusedRowHandle >= 0 Then
-            row = grvLopTinChiLT_List.FocusedRowHandle
+            row = grvLopTinChiLT_List.GetDataSourceRowIndex(grvLopTinChiLT_List.FocusedRowHandle)
 
             idx_sk = dv(row)("idx_sk")
 
@@ -345,7 +345,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
             ' columns are ignored.
             If grvLopTinChiTH_List.FocusedColumn.VisibleIndex < 3 Then Exit Sub
 
-            row = grvLopTinChiTH_List.FocusedRowHandle
+            row = grvLopTinChiTH_List.GetDataSourceRowIndex(grvLopTinChiTH_List.FocusedRowHandle)
 
             idx_sk = dv(row)("idx_sk")
 
@@ -505,7 +505,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
             luePhongHoc.DataSource = dtPhongHoc.DefaultView
             lueGiaoVien.DataSource = dtGiangVien.DefaultView
             ' For a Locked course, editing of the theory grid is locked.
-            If grvHocPhanTC.GetFocusedDataRow()("Locked") = 1 Then
+            If grvHocPhanTC.GetFocusedDataRow()("Locked") = True Then
                 KhoaDuLieu_LopLT(True)
             End If
         Catch ex As Exception
@@ -548,7 +548,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
             clsDM.CapNhatChoTrong_LopTinCHi(mKy_dang_ky)
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -560,7 +560,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
             clsDM.Xoa_HP_TienQuyet(mKy_dang_ky)
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
