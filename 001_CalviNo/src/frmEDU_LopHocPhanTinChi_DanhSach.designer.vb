@@ -909,6 +909,7 @@ Partial Class frmEDU_LopHocPhanTinChi_DanhSach
         'So_Tiet1
         '
         Me.So_Tiet1.Caption = "Số tiết/cặp tiết"
+        Me.So_Tiet1.FieldName = "So_tiet"
         Me.So_Tiet1.Name = "So_Tiet1"
         Me.So_Tiet1.Visible = True
         Me.So_Tiet1.VisibleIndex = 8
