@@ -82,6 +82,7 @@ Public Class frmEDU_ToChucThi_DanhSach_PhucKhao
     Private Sub lorlaVia_ToChucThiList_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim oBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+        oBrush.Dispose()
     End Sub
 #End Region
 
@@ -140,12 +141,16 @@ Public Class frmEDU_ToChucThi_DanhSach_PhucKhao
                 " ORDER BY Dot"
 
             dtcls = obj1.DanhMuc_Load(sSQL)
-            ' When the term has no periods, cmbKy_dang_ky keeps its previous items and selection.
+            ' When the term has no periods, cmbKy_dang_ky is emptied.
             If dtcls.Rows.Count > 0 Then
 
                 FillCombo(cmbKy_dang_ky, dtcls)
 
                 cmbKy_dang_ky.SelectedIndex = 0
+            Else
+                cmbKy_dang_ky.DataSource = Nothing
+                cmbKy_dang_ky.Items.Clear()
+                cmbKy_dang_ky.Text = ""
             End If
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -341,8 +346,9 @@ Public Class frmEDU_ToChucThi_DanhSach_PhucKhao
             sHead1 = "DANH SÁCH SINH VIÊN ĐĂNG KÝ PHÚC KHẢO"
             sHead2 = "Môn: " & grvDanhSachThi.GetFocusedDataRow()("Ten_mon").ToString & " (" & grvDanhSachThi.GetFocusedDataRow()("Ky_hieu").ToString & ") Đợt:" & grvDanhSachThi.GetFocusedDataRow()("Dot_thi").ToString & " - Lần thi:" & grvDanhSachThi.GetFocusedDataRow()("Lan_thi").ToString
 
-            Dim frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_ToChucThi_DanhSach_PhucKhao", dvData, sHead1, sHead2, "", "", "", "", "", False)
-            frm.ShowDialog(False, Nothing)
+            Using frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_ToChucThi_DanhSach_PhucKhao", dvData, sHead1, sHead2, "", "", "", "", "", False)
+                frm.ShowDialog(False, Nothing)
+            End Using
         Catch ex As Exception
             Thongbao("Có lỗi xảy ra: " & ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
