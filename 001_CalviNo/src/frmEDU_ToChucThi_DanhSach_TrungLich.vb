@@ -47,6 +47,7 @@ Public Class frmEDU_ToChucThi_DanhSach_TrungLich
         ' at the bottom.
         Dim br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
     ''' <summary>
@@ -171,10 +172,9 @@ Public Class frmEDU_ToChucThi_DanhSach_TrungLich
                   "WHERE hoc_ky=" & Val(cmbHoc_ky.Text) & " AND Nam_hoc='" & Replace(cmbNam_hoc.Text, "'", "''") & "' " & _
                   " ORDER BY Dot"
             dt = clsdm.DanhMuc_Load(sSQL)
-            ' When no round matches, the round combo keeps the items from the previous term and
-            ' year.
+            ' When no round matches, the round combo is left empty.
+            mdlCommon.FillCombo(cmbKy_dang_ky, dt)
             If dt.Rows.Count > 0 Then
-                mdlCommon.FillCombo(cmbKy_dang_ky, dt)
                 cmbKy_dang_ky.SelectedIndex = 0
             End If
         Catch ex As Exception
