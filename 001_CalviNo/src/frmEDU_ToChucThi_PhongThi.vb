@@ -41,10 +41,10 @@ Public Class frmEDU_ToChucThi_PhongThi
             If mSo_sv_con_lai >= 0 Then
                 dtTemp(dtTemp.Count - 1)("So_sv") = mSo_sv_con_lai
             Else
-                ' Earlier rows exceed the total, so the remainder row is zeroed and the edited
-                ' cell cleared.
+                ' Earlier rows exceed the total, so the remainder row and the edited cell are
+                ' set to 0.
                 dtTemp(dtTemp.Count - 1)("So_sv") = 0
-                dtTemp(e.RowHandle)("So_sv") = ""
+                dtTemp(e.RowHandle)("So_sv") = 0
                 Thongbao("Số sinh viên nhập không hợp lý. Bạn hãy nhập lại", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
             grcPhongChon.DataSource = dtTemp
