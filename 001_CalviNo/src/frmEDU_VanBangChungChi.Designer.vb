@@ -182,10 +182,10 @@ Partial Class frmEDU_VanBangChungChi
         '
         Me.grcDanhSach.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.grcDanhSach.Location = New System.Drawing.Point(252, 153)
+        Me.grcDanhSach.Location = New System.Drawing.Point(252, 189)
         Me.grcDanhSach.MainView = Me.grvDanhSach
         Me.grcDanhSach.Name = "grcDanhSach"
-        Me.grcDanhSach.Size = New System.Drawing.Size(946, 200)
+        Me.grcDanhSach.Size = New System.Drawing.Size(946, 164)
         Me.grcDanhSach.TabIndex = 236
         Me.grcDanhSach.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.grvDanhSach})
         '
@@ -308,10 +308,10 @@ Partial Class frmEDU_VanBangChungChi
         Me.grcDanhSachChon.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.grcDanhSachChon.Location = New System.Drawing.Point(252, 141)
+        Me.grcDanhSachChon.Location = New System.Drawing.Point(252, 389)
         Me.grcDanhSachChon.MainView = Me.grvDanhSachChon
         Me.grcDanhSachChon.Name = "grcDanhSachChon"
-        Me.grcDanhSachChon.Size = New System.Drawing.Size(946, 390)
+        Me.grcDanhSachChon.Size = New System.Drawing.Size(946, 142)
         Me.grcDanhSachChon.TabIndex = 236
         Me.grcDanhSachChon.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.grvDanhSachChon})
         '
