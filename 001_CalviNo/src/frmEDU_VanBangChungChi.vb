@@ -93,7 +93,7 @@ Public Class frmEDU_VanBangChungChi
             ' them.
             Dim dtSV_Chuaxet As System.Data.DataTable = clsChungChi.DSSV_ChuaXetTheoLanXet(cmbLoaiChungChi.SelectedValue)
             clsDiem = New Diem_Bussines(gobjUser.ID_dv, 0, 0, "", dsID_lop, id_dt, dtSV_Chuaxet, "")
-            Dim dv1 As DataView = clsDiem.TongHopDiemMonChungChi(id_dt, cmbLoaiChungChi.SelectedValue, dTBCMH, dTBCMH).DefaultView
+            Dim dv1 As DataView = clsDiem.TongHopDiemMonChungChi(id_dt, cmbLoaiChungChi.SelectedValue, dTBCMH, dTBCHT).DefaultView
             If chkKhong_Dat.Checked Then
                 ' The failing view keeps the chosen type, plus rows with ID_xep_loai of 6 or more
                 ' or with any Ly_do other than empty or 'M'.
@@ -101,7 +101,7 @@ Public Class frmEDU_VanBangChungChi
             Else
                 ' Rows marked 'M' pass whatever their TBCHT. Rows with an empty Ly_do must reach
                 ' the TBC threshold, and any other Ly_do is left out.
-                dv1.RowFilter = "Ly_do='M' Or (Ly_do='' AND TBCHT>=" & dTBCHT & ")"
+                dv1.RowFilter = "Ly_do='M' Or (Ly_do='' AND TBCHT>=" & dTBCHT.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
             End If
 
             grcDanhSach.DataSource = dv1
@@ -291,12 +291,13 @@ Public Class frmEDU_VanBangChungChi
             If grvDanhSachChon.RowCount > 0 Then
                 tieudebaocao = "DANH SÁCH SINH VIÊN ĐƯỢC CẬP CHỨNG CHỈ " & cmbLoaiChungChi.Text.ToUpper & " LẦN " & cmbLan_xet1.Text
                 phude = trvLop1.Tieu_de.ToUpper
-                Dim frpt As New lorlaVia_ReportView(gobjUser, "rptMARK_DanhSachSinhVienCapChungChi", objDSChon,
+                Using frpt As New lorlaVia_ReportView(gobjUser, "rptMARK_DanhSachSinhVienCapChungChi", objDSChon,
                                      tieudebaocao, phude, "", "", "", "", "", False)
-                frpt.ShowDialog(False, Nothing)
+                    frpt.ShowDialog(False, Nothing)
+                End Using
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -334,27 +335,30 @@ Public Class frmEDU_VanBangChungChi
             clsDiem = New Diem_Bussines(gobjUser.ID_dv, 0, 0, "", dsID_lop, id_dt, dtSV_Chuaxet, "")
             ' Both thresholds are re-read from the text boxes, so the printed list follows
             ' whatever values are shown now.
-            Dim dv1 As DataView = clsDiem.TongHopDiemMonChungChi(id_dt, cmbLoaiChungChi.SelectedValue, dTBCMH, dTBCMH).DefaultView
+            Dim dv1 As DataView = clsDiem.TongHopDiemMonChungChi(id_dt, cmbLoaiChungChi.SelectedValue, dTBCMH, dTBCHT).DefaultView
 
             If chkKhong_Dat.Checked Then
-                dv1.RowFilter = "ID_chung_chi=" & cmbLoaiChungChi.SelectedValue & " AND Ly_do<>''"
+                dv1.RowFilter = "ID_chung_chi=" & cmbLoaiChungChi.SelectedValue & " AND (ID_xep_loai>=6 or (Ly_do<>'' AND Ly_do<>'M'))"
             Else
-                ' The list is rebuilt from the database rather than taken from the grid. Only rows
-                ' with an empty Ly_do and a TBCHT at or above the threshold are printed.
-                dv1.RowFilter = "Ly_do='' AND TBCHT>=" & dTBCHT
+                ' The list is rebuilt from the database rather than taken from the grid. Rows
+                ' marked 'M' are printed whatever their TBCHT, and rows with an empty Ly_do must
+                ' reach the threshold.
+                dv1.RowFilter = "Ly_do='M' Or (Ly_do='' AND TBCHT>=" & dTBCHT.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
             End If
 
             If dv1.Count > 0 Then
                 tieudebaocao = "DANH SÁCH SINH VIÊN ĐƯỢC CẬP CHỨNG CHỈ " & cmbLoaiChungChi.Text.ToUpper
                 phude = trvLop1.Tieu_de.ToUpper & " LẦN " & cmbLan_xet1.Text
 
-                Dim frpt1 As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptMARK_DanhSachSinhVienCapChungChi", dv1,
+                Using frpt1 As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptMARK_DanhSachSinhVienCapChungChi", dv1,
                                             tieudebaocao, phude, "", "", "", "", "", False)
-                frpt1.ShowDialog(False, Nothing)
+                    frpt1.ShowDialog(False, Nothing)
+                End Using
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
+        Me.Cursor = Cursors.Default
     End Sub
     Private Sub cmdUpdate_TT_Click(sender As Object, e As EventArgs) Handles cmdUpdate_TT.Click
         Try
@@ -376,7 +380,7 @@ Public Class frmEDU_VanBangChungChi
             grcDanhSachChon.DataSource = objDSChon
             cmbLan_xet1_SelectedIndexChanged(Nothing, Nothing)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -433,9 +437,9 @@ Public Class frmEDU_VanBangChungChi
             '1.    Nội dung 1: nội dung được lấy trên khung ngày tháng bằng chữ. Nếu chứng chỉ được cấp cho nhiều môn trong nhiều lần đào tạo thì ta sẽ lưu lại thời gian kết thúc đào tạo đến đâu thì lấy theo ngày được cấp chứng chỉ này (nếu Học viên tham gia nhiều chứng chỉ cùng một lúc thì lấy ngày kết thúc đào tạo của lần đó).
 
             '2.    Nội dung 2: Ngày tháng cuối cùng chính là ngày bắt đầu được cấp.
-            objData.RowFilter = "Chon='True'"
+            objData = New DataView(objData.Table, "Chon='True'", objData.Sort, DataViewRowState.CurrentRows)
             ' The dates from the first ticked row go on every certificate in this print. With
-            ' nothing ticked, Item(0) throws and the empty Catch ends the print without a message.
+            ' nothing ticked, Item(0) throws and the Catch ends the print with a message.
             Dim dtmTuNgay, dtmDenNgay, dtmNgayQD As DateTime
             If objData.Item(0).Item("Tu_ngay").ToString <> "" Then
                 ' Rounding through the short date form drops the time part of the stored date.
@@ -465,6 +469,7 @@ Public Class frmEDU_VanBangChungChi
             End If
             optAllNganh12.Checked = False
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
