@@ -329,11 +329,11 @@ Partial Public Class frmEDU_XetHocBong
                 dvView = dtDaXet.DefaultView
             End If
             If radThang4.Checked Then
-                ' In a DataView sort, keys without ASC or DESC sort ascending, so only the last
-                ' two keys here descend. radThang4 decides which score columns are compared first.
-                dvView.Sort = "ID_xep_loai_hb ASC,TBCHT_HB,TBCHT10_HB,TBCHT,TBCHT10 DESC,Tong_diem_rl DESC"
+                ' In a DataView sort, keys without ASC or DESC sort ascending, so every score
+                ' key here is marked DESC. radThang4 decides which score columns are compared first.
+                dvView.Sort = "ID_xep_loai_hb ASC,TBCHT_HB DESC,TBCHT10_HB DESC,TBCHT DESC,TBCHT10 DESC,Tong_diem_rl DESC"
             Else
-                dvView.Sort = "ID_xep_loai_hb ASC,TBCHT10_HB,TBCHT_HB,TBCHT10,TBCHT DESC,Tong_diem_rl DESC"
+                dvView.Sort = "ID_xep_loai_hb ASC,TBCHT10_HB DESC,TBCHT_HB DESC,TBCHT10 DESC,TBCHT DESC,Tong_diem_rl DESC"
             End If
             grdView.DataSource = dvView
         Catch ex As Exception
