@@ -18,7 +18,7 @@ Partial Public Class frmEDU_XetHocBong
             End If
 
 
-            lblNum_sv.Text = dtChuaXet.Rows.Count.ToString
+            If dtChuaXet IsNot Nothing Then lblNum_sv.Text = dtChuaXet.Rows.Count.ToString Else lblNum_sv.Text = 0
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Finally
@@ -53,6 +53,7 @@ Partial Public Class frmEDU_XetHocBong
     Private Sub optDa_xet_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDa_xet.CheckedChanged
         Try
             If Not Loader Then Exit Sub
+            If Not optDa_xet.Checked Then Exit Sub
             If cmbID_phan_bo.SelectedValue Is Nothing Then
                 grdView.DataSource = Nothing
                 Exit Sub
@@ -177,9 +178,12 @@ ThoatPhanXet:
 
                 lblNum_sv.Text = grdView.RowCount.ToString
                 txtSo_sv.Text = dv.Count.ToString
-                ' Tien_con_lai is recomputed only in the money branch. In count mode this shows
-                ' the value from an earlier run.
-                txtSoxuat_con.Text = Format(Tien_con_lai, "###,###")
+                ' In count mode this shows the remaining award count, otherwise the remaining money.
+                If chkXet_Xuat_Tien.Checked = True Then
+                    txtSoxuat_con.Text = Xuat_con_lai.ToString
+                Else
+                    txtSoxuat_con.Text = Format(Tien_con_lai, "###,###")
+                End If
             Else
                 Dim dtPhan_bo As New DataTable
                 dtPhan_bo = ob.DanhMuc_Load("SELECT * FROM STU_QuyHocBongPhanBoLop B INNER JOIN STU_QuyHocBongPhanBo C ON C.ID_phan_bo = B.ID_phan_bo WHERE B.ID_phan_bo = " & cmbID_phan_bo.SelectedValue.ToString)
