@@ -87,14 +87,16 @@ Partial Public Class frmEDU_XetHocBong
                 tblData.DefaultView.Sort = "Ten_lop ASC,ID_xep_loai_hb,TBCHT_HB DESC,Tong_diem_rl DESC, Tong_so_tin_chi_dk DESC, TBCHT10_HB DESC"
                 ' ToTable copies the rows in sorted order, so the report gets a table that is
                 ' already ordered.
-                Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_DeNghi_HocBong", tblData.DefaultView.ToTable().DefaultView, tieude, tieude2, tieude3, "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_DeNghi_HocBong", tblData.DefaultView.ToTable().DefaultView, tieude, tieude2, tieude3, "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
 
             Else
                 Thongbao("Bạn hãy chọn Khoa cần in danh sách của Khoa", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
             Cursor = Cursors.Default
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -138,8 +140,9 @@ Partial Public Class frmEDU_XetHocBong
                 tieude3 = "(Kèm theo Quyết định số:           /QĐ-ĐHMAU ngày ..........tháng......... năm .......... của Hiệu Trưởng trường ĐHMAU)"
                 ' ID_sv is the last key, so students tied on every score keep a fixed order.
                 tblData.DefaultView.Sort = "Ten_he,Ten_khoa,Ten_lop ASC, ID_xep_loai_hb ,TBCHT_HB DESC,Tong_diem_rl DESC, Tong_so_tin_chi_dk DESC, TBCHT10_HB DESC, ID_sv"
-                Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_HocBong_TheoKhoa", tblData.DefaultView, tieude, tieude2, tieude3, "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_HocBong_TheoKhoa", tblData.DefaultView, tieude, tieude2, tieude3, "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
 
             Else
                 Thongbao("Bạn hãy chọn khoa cần in", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -190,8 +193,9 @@ Partial Public Class frmEDU_XetHocBong
                 End If
                 tieude3 = "(Kèm theo Quyết định số:           /QĐ-ĐHMAU ngày ..........tháng......... năm .......... của Hiệu Trưởng trường ĐHMAU)"
                 tblData.DefaultView.Sort = "Ten_khoa,Ten_lop ASC, ID_xep_loai_hb ,TBCHT_HB DESC,Tong_diem_rl DESC, Tong_so_tin_chi_dk DESC, TBCHT10_HB DESC, ID_sv"
-                Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_HocBong_TheoKhoa", tblData.DefaultView, tieude, tieude2, tieude3, "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_HocBong_TheoKhoa", tblData.DefaultView, tieude, tieude2, tieude3, "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
 
             Else
                 Thongbao("Bạn hãy chọn hệ cần in", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -239,8 +243,9 @@ Partial Public Class frmEDU_XetHocBong
             End If
             tieude3 = "(Kèm theo Quyết định số:           /QĐ-ĐHMAU ngày ..........tháng......... năm .......... của Hiệu Trưởng trường ĐHMAU)"
             tblData.DefaultView.Sort = "Ten_khoa,Ten_lop ASC, ID_xep_loai_hb ,TBCHT_HB DESC,Tong_diem_rl DESC, Tong_so_tin_chi_dk DESC, TBCHT10_HB DESC, ID_sv"
-            Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_HocBong_TheoKhoa", tblData.DefaultView, tieude, tieude2, tieude3, "", "", "", "", False)
-            frm.ShowDialog(False, Nothing)
+            Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_HocBong_TheoKhoa", tblData.DefaultView, tieude, tieude2, tieude3, "", "", "", "", False)
+                frm.ShowDialog(False, Nothing)
+            End Using
             Cursor = Cursors.Default
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -284,9 +289,10 @@ Partial Public Class frmEDU_XetHocBong
                 End If
                 tieude3 = "(Kèm theo Quyết định số:           /QĐ-ĐHMAU ngày ..........tháng......... năm .......... của Hiệu Trưởng trường ĐHMAU)"
                 tblData.DefaultView.Sort = "Ten_he,Ten_khoa,Ten_lop ASC, ID_xep_loai_hb ,TBCHT_HB DESC,Tong_diem_rl DESC, Tong_so_tin_chi_dk DESC, TBCHT10_HB DESC, ID_sv"
-                Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_HocBong_TheoKhoa", tblData.DefaultView, tieude, tieude2, tieude3, "", "", "", "", False)
+                Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_HocBong_TheoKhoa", tblData.DefaultView, tieude, tieude2, tieude3, "", "", "", "", False)
 
-                frm.ShowDialog(False, Nothing)
+                    frm.ShowDialog(False, Nothing)
+                End Using
 
 
             Else
@@ -337,13 +343,15 @@ Partial Public Class frmEDU_XetHocBong
                 ' Rows are ordered by program, faculty, class and ranking, with the grade and
                 ' conduct totals highest first.
                 tbl.Sort = "Ten_he,Ten_khoa,Ten_lop ASC ,ID_xep_loai_hb,TBCHT_HB DESC,Tong_diem_rl DESC"
-                Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_HocBong_TheoKhoa", tbl, tieude_1, tieude_2, tieude_3, "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_HocBong_TheoKhoa", tbl, tieude_1, tieude_2, tieude_3, "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 Thongbao("Bạn hãy chọn Quỹ và học kỳ năm học xét học bổng", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
             Cursor = Cursors.Default
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -419,8 +427,9 @@ Partial Public Class frmEDU_XetHocBong
                 End If
                 tbl.Sort = "Ten_he,Ten_khoa,Ten_lop ASC ,ID_xep_loai_hb, TBCHT_HB DESC,Tong_diem_rl DESC"
 
-                Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_ELRAVIA_STU_DanhSachSinhVien_DuHocBong_TheoKhoa", tbl, tieude_1, tieude_2, tieude_3, "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_ELRAVIA_STU_DanhSachSinhVien_DuHocBong_TheoKhoa", tbl, tieude_1, tieude_2, tieude_3, "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 Thongbao("Bạn hãy chọn Quỹ và học kỳ năm học xét học bổng", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
