@@ -48,15 +48,17 @@ Partial Public Class frmEDU_XetHocBong
                 ' by Tong_diem_rl, both from highest to lowest.
                 dtb.Sort = "Ten_he,Ten_khoa,Ten_lop ASC ,TBCHT_HB DESC,Tong_diem_rl DESC"
 
-                Dim frm = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_ELRAVIA_STU_DanhSachSinhVien_HocBong_TheoKhoa", dtb, strTitle, strTitle2, strTitle3, "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_ELRAVIA_STU_DanhSachSinhVien_HocBong_TheoKhoa", dtb, strTitle, strTitle2, strTitle3, "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
 
             Else
                 Thongbao("Bạn hãy chọn học kỳ năm học xét học bổng", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
-            Me.Cursor = Cursors.Default
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -171,15 +173,17 @@ Partial Public Class frmEDU_XetHocBong
                 dt.DefaultView.Sort = "Ten_lop ASC,ID_xep_loai_hb,TBCHT_HB DESC,Tong_diem_rl DESC, Tong_so_tin_chi_dk DESC, TBCHT10_HB DESC"
                 ' ToTable copies the rows in the view's sort order, so the report receives the
                 ' rows already ordered.
-                Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_DeNghi_KhenThuong", dt.DefaultView.ToTable().DefaultView, strTitle, strTitle2, strTitle3, "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_DeNghi_KhenThuong", dt.DefaultView.ToTable().DefaultView, strTitle, strTitle2, strTitle3, "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 Thongbao("Bạn hãy chọn đối tượng phân bổ", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
             End If
-            Me.Cursor = Cursors.Default
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -268,15 +272,17 @@ Partial Public Class frmEDU_XetHocBong
                 End If
                 strTitle3 = "Hệ: " & cmbID_he.Text & " - Khoa: " & cmbID_khoa.Text
 
-                Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_THSL_HocBong", dt.DefaultView, strTitle, strTitle2, strTitle3, "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_DanhSachSinhVien_THSL_HocBong", dt.DefaultView, strTitle, strTitle2, strTitle3, "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 Thongbao("Bạn hãy chọn Khoa cần in danh sách của Khoa", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
             End If
-            Me.Cursor = Cursors.Default
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
 
     End Sub
