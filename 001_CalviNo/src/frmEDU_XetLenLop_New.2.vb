@@ -49,6 +49,7 @@ Partial Public Class frmEDU_XetLenLop_New
         ' Paint event.
         Dim linearBrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90)
         e.Graphics.FillRectangle(linearBrush, 0, 0, Me.Width, Me.Height)
+        linearBrush.Dispose()
     End Sub
 
 
@@ -217,6 +218,7 @@ Partial Public Class frmEDU_XetLenLop_New
                 PrintXtraReport(rptView, False)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -226,8 +228,8 @@ Partial Public Class frmEDU_XetLenLop_New
                 Dim sTieude As String = "THỐNG KÊ DANH SÁCH XÉT CẢNH BÁO" & " ĐẾN HỌC KỲ " & cmbHoc_ky.Text & " NĂM HỌC " & cmbNam_hoc.Text
                 Dim sHD As String = ""
                 Dim clsDanhSachXetLenLop As DanhSachXetLenLop_Bussines = New DanhSachXetLenLop_Bussines()
-                ' CInt throws on an empty semester. The empty Catch below then ends the click with
-                ' no message.
+                ' CInt throws on an empty semester. The Catch below then ends the click with
+                ' the error message.
                 Dim _view As DataView = clsDanhSachXetLenLop.TongHop_LanCanhBao_Lop(CInt(cmbHoc_ky.Text), cmbNam_hoc.Text, trvLop.Get_ID_lop_checked).DefaultView
                 Dim rptView As New rptTongHopKetQuaCanhBao_TheoLop(_view, sTieude, sHD)
                 PrintXtraReport(rptView, False)
@@ -235,6 +237,7 @@ Partial Public Class frmEDU_XetLenLop_New
                 Thongbao("Bạn hãy chọn các lớp cần in báo cáo thống kê!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
