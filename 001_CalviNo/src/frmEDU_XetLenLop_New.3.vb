@@ -297,11 +297,12 @@ Partial Public Class frmEDU_XetLenLop_New
             ' whole DataSource, not just the selected rows.
             If grvDanhSach_CB1.GetSelectedRows.Length = 0 Then Exit Sub
             ' The DataSource must be a DataView. Any other type makes this assignment throw, and
-            ' the empty Catch ends the click with no message.
+            ' the Catch shows the error to the user.
             Dim dvSinhVien As DataView = grvDanhSach_CB1.DataSource
             Dim rpt As New rptMark_DanhSachCanhBao1(dvSinhVien)
             PrintXtraReport(rpt, False)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub btnPrint_CanhBao2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPrint_CanhBao2.ItemClick
@@ -311,12 +312,13 @@ Partial Public Class frmEDU_XetLenLop_New
             Dim rpt As New rptMark_DanhSachCanhBao2(dvSinhVien)
             PrintXtraReport(rpt, False)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub cmdPrint_TH_CanhBao_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles cmdPrint_TH_CanhBao.ItemClick
         Try
             ' The semester text must be a whole number. Empty or non-numeric text throws here, and
-            ' the empty Catch ends the click without a report. For semester 1 the title reads "...
+            ' the Catch shows the error without a report. For semester 1 the title reads "...
             ' HỌC KỲ 1  NĂM HỌC " followed by the year text, with two spaces before NĂM.
             Dim _Hoc_ky As Integer = cmbHoc_ky.Text
             Dim _Nam_hoc As String = cmbNam_hoc.Text
@@ -337,9 +339,11 @@ Partial Public Class frmEDU_XetLenLop_New
             ' Passes the raw combo texts, not the converted _Hoc_ky, to the query.
             Dim dvXetLenLop As DataView = clsDSXetLenLop.TongHop_CanhBao_3Muc(strIDlop_, 0, 0, 0, cmbHoc_ky.Text, cmbNam_hoc.Text, 1, 1).DefaultView
 
-            Dim frm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_DanhSachCanhBao_TheoKhoa", dvXetLenLop, _Tieu_de_1, _Tieu_de_2, "", "", "", "", "", False)
-            frm.ShowDialog(False, Nothing)
+            Using frm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_DanhSachCanhBao_TheoKhoa", dvXetLenLop, _Tieu_de_1, _Tieu_de_2, "", "", "", "", "", False)
+                frm.ShowDialog(False, Nothing)
+            End Using
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 #End Region
@@ -375,9 +379,11 @@ Partial Public Class frmEDU_XetLenLop_New
             ' Keeps only rows whose Ly_do_ky_xet is an empty string. Rows where it is NULL do not
             ' match the filter and are left out too.
             dvXetLenLop.RowFilter = "Ly_do_ky_xet=''"
-            Dim frm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_DanhSachCanhBao_TheoKhoa", dvXetLenLop, _Tieu_de_1, _Tieu_de_2, "", "", "", "", "", False)
-            frm.ShowDialog(False, Nothing)
+            Using frm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_DanhSachCanhBao_TheoKhoa", dvXetLenLop, _Tieu_de_1, _Tieu_de_2, "", "", "", "", "", False)
+                frm.ShowDialog(False, Nothing)
+            End Using
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 #End Region
@@ -422,8 +428,7 @@ Partial Public Class frmEDU_XetLenLop_New
                 Exit Sub
             End If
         Catch ex As Exception
-            ' Unlike most handlers here, export errors are shown to the user rather than
-            ' swallowed.
+            ' Export errors are shown to the user rather than swallowed.
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Exit Sub
         Finally
@@ -452,6 +457,7 @@ Partial Public Class frmEDU_XetLenLop_New
                 Exit Sub
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -462,7 +468,7 @@ Partial Public Class frmEDU_XetLenLop_New
                 If trvLop.Get_ID_lop_checked <> "" Then
                     Dim strHeader As String = "THỐNG KÊ KẾT QUẢ XÉT CẢNH BÁO KẾT QUẢ HỌC TẬP TOÀN TRƯỜNG"
                     ' Reads the semester from SelectedValue, not Text. With no selected value,
-                    ' ToString throws and the empty Catch ends the click.
+                    ' ToString throws and the Catch shows the error.
                     Dim strFooter As String = "HỌC KỲ " & cmbHoc_ky.SelectedValue.ToString & " NĂM HỌC " & cmbNam_hoc.Text
                     Dim clsXetLenLop As New DanhSachXetLenLop_Bussines
 
@@ -477,7 +483,7 @@ Partial Public Class frmEDU_XetLenLop_New
                 End If
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -508,9 +514,11 @@ Partial Public Class frmEDU_XetLenLop_New
             ' Keeps only rows whose Muc_canh_cao3 is an empty string. Rows where it is NULL are
             ' excluded as well.
             dvXetLenLop.RowFilter = "Muc_canh_cao3=''"
-            Dim frm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_DanhSachCanhBao_HocTiep", dvXetLenLop, _Tieu_de_1, _Tieu_de_2, "", "", "", "", "", False)
-            frm.ShowDialog(False, Nothing)
+            Using frm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_DanhSachCanhBao_HocTiep", dvXetLenLop, _Tieu_de_1, _Tieu_de_2, "", "", "", "", "", False)
+                frm.ShowDialog(False, Nothing)
+            End Using
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -533,9 +541,11 @@ Partial Public Class frmEDU_XetLenLop_New
 
             Dim dvXetLenLop As DataView = clsDSXetLenLop.TongHop_CanhBao_3Muc(strIDlop_, 0, 0, 0, cmbHoc_ky.Text, cmbNam_hoc.Text, 1, 1).DefaultView
             ' Same data as the summary print, but sent to the _2Lan report template.
-            Dim frm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_DanhSachCanhBao_TheoKhoa_2Lan", dvXetLenLop, _Tieu_de_1, _Tieu_de_2, "", "", "", "", "", False)
-            frm.ShowDialog(False, Nothing)
+            Using frm As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_DanhSachCanhBao_TheoKhoa_2Lan", dvXetLenLop, _Tieu_de_1, _Tieu_de_2, "", "", "", "", "", False)
+                frm.ShowDialog(False, Nothing)
+            End Using
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
