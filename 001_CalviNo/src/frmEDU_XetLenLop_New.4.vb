@@ -8,7 +8,7 @@ Partial Public Class frmEDU_XetLenLop_New
     Private Sub cmdPrint_DSHocTiep_2Lan_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles cmdPrint_DSHocTiep_2Lan.ItemClick
         Try
             ' Assigning the text to an Integer throws when the semester box is empty or
-            ' non-numeric. The handler then ends without printing or showing a message.
+            ' non-numeric. The handler then shows the error message without printing.
             Dim mintHoc_ky As Integer = cmbHoc_ky.Text
             Dim mstrNam_hoc As String = cmbNam_hoc.Text
             Dim mstrTitle As String = "DANH SÁCH SINH VIÊN " + trvLop.Ten_he.ToUpper + " KHÓA " + CStr(trvLop.Khoa_hoc) + " ĐƯỢC HỌC TIẾP"
@@ -30,9 +30,11 @@ Partial Public Class frmEDU_XetLenLop_New
             ' In a DataView filter, a DBNull compared with '' does not match. Only rows whose
             ' Muc_canh_cao2 is an actual empty string are printed.
             mdvData.RowFilter = "Muc_canh_cao2=''"
-            Dim rpt As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_DanhSachCanhBao_HocTiep_2Lan", mdvData, mstrTitle, mstrSubTitle, "", "", "", "", "", False)
-            rpt.ShowDialog(False, Nothing)
+            Using rpt As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_DanhSachCanhBao_HocTiep_2Lan", mdvData, mstrTitle, mstrSubTitle, "", "", "", "", "", False)
+                rpt.ShowDialog(False, Nothing)
+            End Using
         Catch ex As Exception
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -55,9 +57,11 @@ Partial Public Class frmEDU_XetLenLop_New
             ' As with Muc_canh_cao2, a DBNull Ly_do_ky_xet is excluded. Only an empty string
             ' passes this filter.
             mdvData.RowFilter = "Ly_do_ky_xet=''"
-            Dim rpt As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_DanhSachCanhBao_TheoKhoa_2Lan", mdvData, mstrTitle, mstrSubTitle, "", "", "", "", "", False)
-            rpt.ShowDialog(False, Nothing)
+            Using rpt As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_DanhSachCanhBao_TheoKhoa_2Lan", mdvData, mstrTitle, mstrSubTitle, "", "", "", "", "", False)
+                rpt.ShowDialog(False, Nothing)
+            End Using
         Catch ex As Exception
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -96,8 +100,9 @@ Partial Public Class frmEDU_XetLenLop_New
             Dim mdtPL As New DataTable
             mdtPL = mdvData.ToTable
 
-            Dim rpt As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptMark_ThongKeXetLenLop_TheoKhoaHoc_Lop", mdvData, mstrTitle, mstrSubTitle, mstrDate, "", "", "", "", False)
-            rpt.ShowDialog(False, Nothing)
+            Using rpt As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptMark_ThongKeXetLenLop_TheoKhoaHoc_Lop", mdvData, mstrTitle, mstrSubTitle, mstrDate, "", "", "", "", False)
+                rpt.ShowDialog(False, Nothing)
+            End Using
         Catch ex As Exception
             Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -162,9 +167,11 @@ Partial Public Class frmEDU_XetLenLop_New
                 End Select
             Next
 
-            Dim rpt As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_DHQN_MARK_DanhSachXetKetQuaHocTap", mdt.DefaultView, mstrTitle, mstrSubTitle, mstrDate, "", "", "", "", False)
-            rpt.ShowDialog(False, Nothing)
+            Using rpt As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_DHQN_MARK_DanhSachXetKetQuaHocTap", mdt.DefaultView, mstrTitle, mstrSubTitle, mstrDate, "", "", "", "", False)
+                rpt.ShowDialog(False, Nothing)
+            End Using
         Catch ex As Exception
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -189,9 +196,8 @@ Partial Public Class frmEDU_XetLenLop_New
             Dim mdt As DataTable
             mdt = mdvData.ToTable
 
-            ' Rows are chosen by Lan_canh_bao from 1 to 2, but the labels below come from the
-            ' board's level Lan_canh_bao_hd. A row with Lan_canh_bao 2 and Lan_canh_bao_hd 0 is
-            ' printed as "Bình thường" in both result columns.
+            ' Rows are chosen by Lan_canh_bao from 1 to 2. Ket_qua_hoc_tap is labeled from
+            ' Lan_canh_bao, and Ket_qua_hoc_tap_hd from the board's level Lan_canh_bao_hd.
             mdt.DefaultView.RowFilter = "Lan_canh_bao>=1 and Lan_canh_bao<=2"
             mdt.Columns.Add("Ket_qua_hoc_tap", GetType(String))
             mdt.Columns.Add("Ket_qua_hoc_tap_hd", GetType(String))
@@ -199,7 +205,7 @@ Partial Public Class frmEDU_XetLenLop_New
 
             For i As Integer = 0 To mdt.Rows.Count - 1
                 ' The mapping is the same as in cmdPrint_BXKQ_ItemClick, but it is keyed on
-                ' Lan_canh_bao_hd. Both result columns always get the same text.
+                ' Lan_canh_bao_hd. Ket_qua_hoc_tap is then set from Lan_canh_bao.
                 Select Case mdt.Rows(i)("Lan_canh_bao_hd")
                     Case 0
                         mdt.Rows(i)("Ket_qua_hoc_tap") = "Bình thường"
@@ -218,11 +224,14 @@ Partial Public Class frmEDU_XetLenLop_New
                         mdt.Rows(i)("Ket_qua_hoc_tap_hd") = "Thôi học"
                         mdt.Rows(i)("So_lan_canh_bao") = "2/2"
                 End Select
+                mdt.Rows(i)("Ket_qua_hoc_tap") = Ket_qua_text(mdt.Rows(i)("Lan_canh_bao"))
             Next
 
-            Dim rpt As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_DHQN_MARK_DanhSachXetKetQuaHocTap_HoiDong", mdt.DefaultView, mstrTitle, mstrSubTitle, mstrDate, "", "", "", "", False)
-            rpt.ShowDialog(False, Nothing)
+            Using rpt As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_DHQN_MARK_DanhSachXetKetQuaHocTap_HoiDong", mdt.DefaultView, mstrTitle, mstrSubTitle, mstrDate, "", "", "", "", False)
+                rpt.ShowDialog(False, Nothing)
+            End Using
         Catch ex As Exception
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -273,11 +282,14 @@ Partial Public Class frmEDU_XetLenLop_New
                         mdt.Rows(i)("Ket_qua_hoc_tap_hd") = "Thôi học"
                         mdt.Rows(i)("So_lan_canh_bao") = "2/2"
                 End Select
+                mdt.Rows(i)("Ket_qua_hoc_tap") = Ket_qua_text(mdt.Rows(i)("Lan_canh_bao"))
             Next
 
-            Dim rpt As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_DHQN_MARK_DanhSachXetKetQuaHocTap_HoiDong", mdt.DefaultView, mstrTitle, mstrSubTitle, mstrDate, "", "", "", "", False)
-            rpt.ShowDialog(False, Nothing)
+            Using rpt As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_DHQN_MARK_DanhSachXetKetQuaHocTap_HoiDong", mdt.DefaultView, mstrTitle, mstrSubTitle, mstrDate, "", "", "", "", False)
+                rpt.ShowDialog(False, Nothing)
+            End Using
         Catch ex As Exception
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -424,8 +436,22 @@ Partial Public Class frmEDU_XetLenLop_New
             rpt.PrintingSystem.ExecCommand(DevExpress.XtraPrinting.PrintingSystemCommand.PrintDirect, New Object() {True})
 
         Catch ex As Exception
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
+
+    Private Function Ket_qua_text(ByVal objLan_canh_bao As Object) As String
+        Select Case objLan_canh_bao
+            Case 0
+                Return "Bình thường"
+            Case 1
+                Return "Cảnh báo L1"
+            Case 2
+                Return "Cảnh báo L2"
+            Case Else
+                Return "Thôi học"
+        End Select
+    End Function
 
     Private Sub cmdExportDS_Click(sender As Object, e As System.EventArgs) Handles cmdExportDS.Click
         ' Export runs only when the grid has a data source. Otherwise the user is told there is no
