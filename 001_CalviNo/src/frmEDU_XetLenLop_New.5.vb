@@ -33,6 +33,7 @@ Partial Public Class frmEDU_XetLenLop_New
 
             If (cmbNam_hoc.Text.Trim <> "" And cmbHoc_ky.Text.Trim <> "") Then
                 Dim clsProcessBar As New lorlaVia_ProgressBar
+                Try
 
                 ' Classes and their ID_dt values are paired by position, so both lists must have
                 ' the same order and length.
@@ -152,7 +153,9 @@ Partial Public Class frmEDU_XetLenLop_New
                     Next
                 Next
 
+                Finally
                 clsProcessBar.Close()
+                End Try
 
                 Load_KetQuaXet()
             Else
