@@ -28,7 +28,7 @@ Partial Public Class frmEDU_XetTotNghiep_Nganh2
 
             Dim mBaoCao As New BaoCao()
             Dim dtvSV As DataView = grcTotNghiep.DataSource
-            ' Any error stops the remaining students without a message; those already printed stay
+            ' Any error stops the remaining students and is reported; those already printed stay
             ' printed.
             For i As Integer = 0 To dtvSV.Count - 1
                 Dim clsKQ_XTN As Diem_Bussines
@@ -119,7 +119,7 @@ Partial Public Class frmEDU_XetTotNghiep_Nganh2
                 End If
             Next
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -210,7 +210,7 @@ Partial Public Class frmEDU_XetTotNghiep_Nganh2
             Next
             grcTotNghiep.DataSource = dtDS
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -240,7 +240,7 @@ Partial Public Class frmEDU_XetTotNghiep_Nganh2
             Next
             grcTotNghiep.DataSource = dtDS
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -255,7 +255,7 @@ Partial Public Class frmEDU_XetTotNghiep_Nganh2
 
             PrintXtraReport(bc)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -273,7 +273,7 @@ Partial Public Class frmEDU_XetTotNghiep_Nganh2
             grcTotNghiep.DataSource = dtvDS_SV
 
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
