@@ -139,11 +139,17 @@ Public Class frmEdu_TieuChiXetLenLop
     ''' them. The success message and close come only after every call returns.
     ''' </summary>
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+        For Each txt As Control In New Control() {txtTBCHT_NamXet, txtTBCHT_KyDau, txtTBCHT_Ky_BK, txtTBCHT4, txtTBCHT10, txtTBCHT_2Ky, txtTBCTL_Nam1, txtTBCTL_Nam2, txtTBCTL_Nam3, txtTBCTL_Nam4, txtSo_TC_F, txtTBCMH, txtLan_canh_bao}
+            If Not IsNumeric(txt.Text) Then
+                mdlMsg.Thongbao("Giá trị nhập vào không hợp lệ, vui lòng nhập số!", MsgBoxStyle.Exclamation, "THÔNG BÁO", ContentAlignment.MiddleCenter)
+                txt.Focus()
+                Exit Sub
+            End If
+        Next
         ' Get value
         NamXet_TBCHT_Active = chkTBCHT_NamXet.Checked
         ' The text converts to Double by implicit conversion under the current culture. Text that
-        ' does not parse throws here, after every earlier rule in this sub has already been
-        ' written, and the remaining rules are not saved.
+        ' does not parse is rejected above, before any rule in this sub is written.
         NamXet_TBCHT = txtTBCHT_NamXet.Text
         ' An unchecked rule writes only its Active flag, so the value typed in the box is
         ' discarded and the stored value stays as it was. Ticking the rule again later saves
