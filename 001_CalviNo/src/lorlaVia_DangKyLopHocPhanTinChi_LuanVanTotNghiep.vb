@@ -64,6 +64,7 @@ Public Class lorlaVia_DangKyLopHocPhanTinChi_LuanVanTotNghiep
         Dim mybrush As Brush
         mybrush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(mybrush, 0, 0, Me.Width, Me.Height)
+        mybrush.Dispose()
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
@@ -207,20 +208,21 @@ Public Class lorlaVia_DangKyLopHocPhanTinChi_LuanVanTotNghiep
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Try
-            Dim frm As lorlaVia_TimKiemSinhVien = New lorlaVia_TimKiemSinhVien
-            frm.ShowDialog()
-            ' The search dialog sets Tag to 1 when a student was picked. Any other value, such as
-            ' closing the dialog, leaves ID_sv unchanged.
-            If frm.Tag = 1 Then
-                ID_sv = frm.mID_sv
-                If ID_sv > 0 Then
-                    objSV = New Bussines.ThongTinSinhVien_Bussines(ID_sv, False).ESSThongTinSinhVien
-                    txtMa_sv.Text = objSV.Ma_sv
-                    lblHo_ten.Text = objSV.Ho_ten
-                Else
-                    mdlMsg.Thongbao("Không tìm thấy sinh viên này, nhập lại mã khác", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Using frm As lorlaVia_TimKiemSinhVien = New lorlaVia_TimKiemSinhVien
+                frm.ShowDialog()
+                ' The search dialog sets Tag to 1 when a student was picked. Any other value, such as
+                ' closing the dialog, leaves ID_sv unchanged.
+                If frm.Tag = 1 Then
+                    ID_sv = frm.mID_sv
+                    If ID_sv > 0 Then
+                        objSV = New Bussines.ThongTinSinhVien_Bussines(ID_sv, False).ESSThongTinSinhVien
+                        txtMa_sv.Text = objSV.Ma_sv
+                        lblHo_ten.Text = objSV.Ho_ten
+                    Else
+                        mdlMsg.Thongbao("Không tìm thấy sinh viên này, nhập lại mã khác", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    End If
                 End If
-            End If
+            End Using
         Catch ex As Exception
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
