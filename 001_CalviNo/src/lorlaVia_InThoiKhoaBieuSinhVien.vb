@@ -118,6 +118,8 @@ Public Class lorlaVia_InThoiKhoaBieuSinhVien
             End If
             If mTongTien > 0 Then
                 mSo_tien_nop = Format(mTongTien, "###,###")
+            Else
+                mSo_tien_nop = 0
             End If
             mSo_hoc_trinh = mTongHocTrinh.ToString
             mSo_hoc_trinh_min = So_hoc_trinh_min
@@ -428,9 +430,9 @@ Public Class lorlaVia_InThoiKhoaBieuSinhVien
                                     phong_hoc = dtTKB.Rows(j).Item("Ten_phong").ToString
                                 End If
                             Else
-                                ' A room is left out when its name already occurs anywhere in the
-                                ' joined text, so a room repeated over several slots appears once.
-                                If phong_hoc.IndexOf(dtTKB.Rows(j).Item("Ten_phong").ToString) < 0 Then
+                                ' A room is left out when it is already one of the listed rooms,
+                                ' so a room repeated over several slots appears once.
+                                If Array.IndexOf(phong_hoc.Split(New String() {vbCrLf}, StringSplitOptions.None), dtTKB.Rows(j).Item("Ten_phong").ToString) < 0 Then
                                     phong_hoc += vbCrLf + dtTKB.Rows(j).Item("Ten_phong").ToString
                                 End If
 
@@ -562,6 +564,7 @@ Public Class lorlaVia_InThoiKhoaBieuSinhVien
         ' Angle 90 gives a top-to-bottom gradient over the whole form.
         H_Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(H_Brush, 0, 0, Me.Width, Me.Height)
+        H_Brush.Dispose()
     End Sub
 #End Region
 
@@ -767,22 +770,23 @@ Public Class lorlaVia_InThoiKhoaBieuSinhVien
 #End Region
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Try
-            Dim frmSearch As New lorlaVia_TimKiemSinhVien
-            frmSearch.ShowDialog()
-            ' Only a Tag of 1 from the search form counts as a confirmed choice.
-            If frmSearch.Tag = 1 Then
-                ID_sv = frmSearch.mID_sv
-                If ID_sv > 0 Then
-                    objSV = (New ESS.Bussines.ThongTinSinhVien_Bussines(ID_sv, False)).ESSThongTinSinhVien
-                    ' Setting the text raises TextChanged, which may load the student once before
-                    ' LoadDangKy below.
-                    txtMa_sv.Text = objSV.Ma_sv
-                    mTen_khoa = objSV.Ten_khoa
-                    LoadDangKy()
-                Else
-                    Thongbao("Không tìm thấy sinh viên này, nhập lại mã khác", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Using frmSearch As New lorlaVia_TimKiemSinhVien
+                frmSearch.ShowDialog()
+                ' Only a Tag of 1 from the search form counts as a confirmed choice.
+                If frmSearch.Tag = 1 Then
+                    ID_sv = frmSearch.mID_sv
+                    If ID_sv > 0 Then
+                        objSV = (New ESS.Bussines.ThongTinSinhVien_Bussines(ID_sv, False)).ESSThongTinSinhVien
+                        ' Setting the text raises TextChanged, which may load the student once before
+                        ' LoadDangKy below.
+                        txtMa_sv.Text = objSV.Ma_sv
+                        mTen_khoa = objSV.Ten_khoa
+                        LoadDangKy()
+                    Else
+                        Thongbao("Không tìm thấy sinh viên này, nhập lại mã khác", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    End If
                 End If
-            End If
+            End Using
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
