@@ -379,6 +379,7 @@ Public Class lorlaVia_LopHocPhanTinChi_GanChoLop
         ' Vertical gradient (90 degrees) across the whole form, redrawn on every Paint.
         Dim gbrBg As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(gbrBg, 0, 0, Me.Width, Me.Height)
+        gbrBg.Dispose()
     End Sub
 
     Private Sub lorlaVia_LopTinChiGanLopHanhChinh_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
