@@ -133,12 +133,12 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_TaoLop
             txtTen_lop_tin_chi.Focus()
             Return False
         End If
-        If txtSo_sv_min.Text = "" Then
+        If txtSo_sv_min.Text = "" OrElse Not IsNumeric(txtSo_sv_min.Text) Then
             Thongbao("Bạn phải nhập số sinh viên tối thiểu!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             txtSo_sv_min.Focus()
             Return False
         End If
-        If txtSo_sv_max.Text = "" Then
+        If txtSo_sv_max.Text = "" OrElse Not IsNumeric(txtSo_sv_max.Text) Then
             Thongbao("Bạn phải nhập số sinh viên tối đa!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             txtSo_sv_max.Focus()
             Return False
@@ -164,14 +164,19 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_TaoLop
                 End If
             End If
         End If
-        If txtSo_lop_tc.Text = "" Then
+        If txtSo_lop_tc.Text = "" OrElse Not IsNumeric(txtSo_lop_tc.Text) Then
             Thongbao("Bạn phải nhập số lớp học lý thuyết!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             txtSo_lop_tc.Focus()
             Return False
         End If
-        If txtSo_tiet_tuan.Text = "" Then
+        If txtSo_tiet_tuan.Text = "" OrElse Not IsNumeric(txtSo_tiet_tuan.Text) Then
             Thongbao("Bạn phải nhập số tiết học / tuần!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             txtSo_tiet_tuan.Focus()
+            Return False
+        End If
+        If IsNumeric(txtSo_nhom.Text) AndAlso CDbl(txtSo_nhom.Text) > 0 AndAlso Not IsNumeric(txtSo_tiet_tuan1.Text) Then
+            Thongbao("Bạn phải nhập số tiết học / tuần!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            txtSo_tiet_tuan1.Focus()
             Return False
         End If
         If cmbID_he.SelectedValue = 0 Then
@@ -231,6 +236,8 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_TaoLop
         mID_mon = ID_mon
         mSo_hoc_trinh = So_hoc_trinh
         mID_he = ID_he
+        mKhoa_hoc = khoa_hoc
+        mID_chuyen_nganh = id_chuyen_nganh
         Me.ShowDialog()
     End Sub
 
@@ -318,6 +325,7 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_TaoLop
         'Use the Graphics object to fill the background
         'of the form.
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
 
@@ -555,8 +563,10 @@ Partial Public Class lorlaVia_LopHocPhanTinChi_TaoLop
                     objPhamVi.ID_chuyen_nganh = cmbID_chuyen_nganh.SelectedValue
                     objPhamVi.Khoa_hoc = cmbKhoa_hoc.SelectedValue
                     mclsMonTC.CapNhat_ESSPhamViDangKy(objPhamVi, ID_mon_tc)
+                    Thongbao("Cập nhật thành công thông tin học phần tín chỉ !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Else
+                    Thongbao("Lớp sinh hoạt này đã được đặt cho học kỳ này rồi, hãy đặt tên khác", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 End If
-                Thongbao("Cập nhật thành công thông tin học phần tín chỉ !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
