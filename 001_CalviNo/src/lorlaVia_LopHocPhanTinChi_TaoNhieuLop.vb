@@ -40,6 +40,7 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoNhieuLop
     Private Sub lorlaVia_LopTinChiCreate_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim gbrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90)
         e.Graphics.FillRectangle(gbrush, 0, 0, Me.Width, Me.Height)
+        gbrush.Dispose()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try
@@ -203,17 +204,25 @@ Public Class lorlaVia_LopHocPhanTinChi_TaoNhieuLop
             If IsNumeric(drSrc.Item("So_top").ToString) = True Then
                 If CType(drSrc.Item("So_top").ToString, Integer) > 0 Then
 
+                    Dim objLopLT As ESSLopTinChi = objLopTC
                     For lop_lt As Integer = 1 To CType(drSrc.Item("So_top").ToString, Integer)
-                        ' Practice sections reuse objLopTC, so only ID_lop_lt, STT_lop and the
-                        ' student limits change; dates, So_tiet_tuan, room and staff carry over
-                        ' from the lecture section.
+                        ' Each practice section is a new object; dates, Ca_hoc, So_tiet_tuan,
+                        ' room and staff are copied from the lecture section.
+                        objLopTC = New ESSLopTinChi
+                        objLopTC.ID_mon_tc = objLopLT.ID_mon_tc
+                        objLopTC.Tu_ngay = objLopLT.Tu_ngay
+                        objLopTC.Den_ngay = objLopLT.Den_ngay
+                        objLopTC.Ca_hoc = objLopLT.Ca_hoc
+                        objLopTC.So_tiet_tuan = objLopLT.So_tiet_tuan
+                        objLopTC.ID_phong = objLopLT.ID_phong
+                        objLopTC.ID_cb = objLopLT.ID_cb
                         objLopTC.ID_lop_lt = IDX_Lop_tin_chi
                         objLopTC.STT_lop = lop_lt
                         ' VB "/" gives a Double and CType rounds it to even, so each practice
                         ' section gets a share of the lecture limits: min 20 with So_top 3 gives
                         ' 6.67, so 7; max 50 with So_top 3 gives 16.67, so 17, plus 1 makes 18.
-                        objLopTC.So_sv_min = CType(drSrc.Item("So_sv_min") / drSrc.Item("So_top"), Integer)
-                        objLopTC.So_sv_max = CType(drSrc.Item("So_sv_max") / drSrc.Item("So_top"), Integer) + 1
+                        If IsNumeric(drSrc.Item("So_sv_min").ToString) Then objLopTC.So_sv_min = CType(drSrc.Item("So_sv_min") / drSrc.Item("So_top"), Integer)
+                        If IsNumeric(drSrc.Item("So_sv_max").ToString) Then objLopTC.So_sv_max = CType(drSrc.Item("So_sv_max") / drSrc.Item("So_top"), Integer) + 1
                         ID_lop_tin_chi = mclsMonTC.ThemMoi_ESSLopTinChi(objLopTC)
                         objLopTC.ID_lop_tc = ID_lop_tin_chi
                         mclsMonTC.ESSMonTinChi(idx_mon_tc).dsLopTinChi.Add(objLopTC)
