@@ -56,6 +56,7 @@ Public Class lorlaVia_MoHocKyDangKy
     Private Sub lorlaVia_HocKyDangKyOpen_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim gCaptionBrush As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(gCaptionBrush, 0, 0, Me.Width, Me.Height)
+        gCaptionBrush.Dispose()
     End Sub
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
         ' Tag "0" means cancelled and "1" means a round was chosen. Callers read it after the
