@@ -196,7 +196,7 @@ Partial Class lorlaVia_MonHocRangBuoc
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.DataGridView1)
         Me.Controls.Add(Me.ToolStrip1)
-        Me.Enabled = False
+        Me.Enabled = True
         Me.Font = New System.Drawing.Font("Times New Roman", 10.0!)
         Me.Name = "lorlaVia_MonHocRangBuoc"
         Me.Text = "Rang buộc Học phần"

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Controls come from the designer part, which creates this form disabled.
+''' Controls come from the designer part.
 ''' </summary>
 Public Class lorlaVia_MonHocRangBuoc
 
