@@ -30,7 +30,7 @@ Public Class lorlaVia_NhapDanhSachDangKyTotNghiep_NhapExcel
     Private Sub lorlaVia_NhapDiemExcel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
-        br = Nothing
+        br.Dispose()
     End Sub
 
     Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpen.Click
@@ -71,13 +71,16 @@ Public Class lorlaVia_NhapDanhSachDangKyTotNghiep_NhapExcel
                         rsSheet.MoveNext()
                     End While
                     rsSheet.Close()
+                    conn.Close()
                     ' Loader is restored before index 0 is selected, so the handler runs and loads
                     ' the first sheet at once.
                     Loader = True
                     If Me.cmbChonFile.Items.Count > 0 Then
                         Me.cmbChonFile.SelectedIndex = 0
                     End If
-                Catch
+                Catch ex As Exception
+                    Loader = True
+                    ThongBao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
                 End Try
             End If
             Cursor = Cursors.Default
@@ -90,7 +93,7 @@ Public Class lorlaVia_NhapDanhSachDangKyTotNghiep_NhapExcel
             Cursor = Cursors.WaitCursor
             If xlsFileName.Trim <> "" Then
                 Try
-                    ' Loader stays False until the load succeeds, so clearing cmbCot_ma and
+                    ' Loader stays False while the sheet loads, so clearing cmbCot_ma and
                     ' rebinding the grid do not re-enter this handler.
                     Loader = False
                     grdViewDanhSach.DataSource = Nothing
@@ -105,6 +108,7 @@ Public Class lorlaVia_NhapDanhSachDangKyTotNghiep_NhapExcel
                     Dim dtSource As New DataTable
                     MyCommand.Fill(dtSource)
                     Me.grdViewDanhSach.DataSource = dtSource
+                    cmdFontFile.Enabled = True
                     If dtSource.Columns.Count > 0 Then
                         Dim iCol As Integer
                         For iCol = 0 To dtSource.Columns.Count - 1
@@ -115,7 +119,9 @@ Public Class lorlaVia_NhapDanhSachDangKyTotNghiep_NhapExcel
                         Next
                     End If
                     Loader = True
-                Catch
+                Catch ex As Exception
+                    Loader = True
+                    ThongBao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
                 End Try
             End If
             Cursor = Cursors.Default
@@ -145,12 +151,12 @@ Public Class lorlaVia_NhapDanhSachDangKyTotNghiep_NhapExcel
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+        If cmbCot_ma.Text = "" Then
+            ThongBao("Bạn hạy chọn cột mã sinh viên trong file Excel", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Exit Sub
+        End If
         Try
             Try
-                If cmbCot_ma.Text = "" Then
-                    ThongBao("Bạn hạy chọn cột mã sinh viên trong file Excel", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-                    Exit Sub
-                End If
                 Dim iIDSV As Integer = 0
                 Dim sMa_SV As String = ""
                 Dim col_ma As String = cmbCot_ma.Text

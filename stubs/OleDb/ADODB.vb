@@ -19,6 +19,12 @@ Namespace Global.ADODB
         Public Function OpenSchema(ByVal Schema As SchemaEnum) As Recordset
             Return New Recordset With {.Bang = mConn.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing)}
         End Function
+
+        Public Sub Close()
+            If mConn Is Nothing Then Exit Sub
+            mConn.Close()
+            mConn = Nothing
+        End Sub
     End Class
 
     Public Class Recordset
