@@ -22,6 +22,7 @@ Public Class lorlaVia_PhamViDangKyLop
     Private Sub lorlaVia_PhamViDangKyLop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim mBrushBg As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(mBrushBg, 0, 0, Me.Width, Me.Height)
+        mBrushBg.Dispose()
     End Sub
     Private Sub trvLop_Select() Handles trvLop.TreeNodeSelected_
         Try
@@ -98,6 +99,7 @@ Public Class lorlaVia_PhamViDangKyLop
             grcHocPhan.DataSource = dt1.DefaultView
             Call HienThi_ESSMon_Tin_chi()
         Else
+            grcHocPhan.DataSource = clsMonTC.HienThi_ESStkbPhamViDangKyLopPhanBo_DanhSach(EssToolBarTC1.Ky_dang_ky, mID_dt).DefaultView
             Call trvLop_Select()
         End If
     End Sub
@@ -209,8 +211,8 @@ Public Class lorlaVia_PhamViDangKyLop
                 ' Rebuilt with the current term, so later add and remove calls through clsMonTC
                 ' use this term.
                 clsMonTC = New MonTinChi_Bussines(CInt(EssToolBarTC1.Ky_dang_ky))
-                ' This local hides the field mID_dt and is parsed straight from the tree's list.
-                Dim mID_dt As Integer = CInt(trvLop.ID_dt_list)
+                ' This local hides the field mID_dt; as in trvLop_Select, several programs give 0.
+                Dim mID_dt As Integer = If(trvLop.ID_dt_list.Split(",").Length = 1, CInt(trvLop.ID_dt_list), 0)
                 Dim mWhere As String = "1=1"
                 Dim dv As DataView = clsMonTC.HienThi_ESStkbPhamViDangKyLopPhanBo_DanhSach(EssToolBarTC1.Ky_dang_ky, mID_dt).DefaultView
                 grcHocPhan.DataSource = dv
@@ -260,7 +262,8 @@ Public Class lorlaVia_PhamViDangKyLop
 
                                     End If
                                 Catch ex As Exception
-
+                                    dv.Table.Rows.Remove(r)
+                                    Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                                 End Try
 
 
@@ -275,13 +278,14 @@ Public Class lorlaVia_PhamViDangKyLop
                     Dim monchon As Integer = 0
 
                     For i As Integer = 0 To dv_full_lop.Count - 1
-                        If dv_full_lop(i)("Chon") Then
+                        If IsDBNull(dv_full_lop(i)("Chon")) = False AndAlso dv_full_lop(i)("Chon") Then
                             monchon = CInt(dv_full_lop(i)("ID_mon_tc"))
                             ' dvView is the same view object as dvlop, so each chosen course
                             ' replaces the previous RowFilter.
                             Dim dvView As DataView = dvlop
                             dvView.RowFilter = "ID_mon_tc=" & monchon
                             For k As Integer = 0 To dvView.Count - 1
+                                If CheckExist(dvView(k)("ID_lop_tc"), ID_lop, dv) Then Continue For
                                 Dim r As DataRow
                                 r = dv.Table.NewRow
                                 r("Chon") = False
@@ -298,7 +302,8 @@ Public Class lorlaVia_PhamViDangKyLop
                                         End If
                                     End If
                                 Catch ex As Exception
-
+                                    dv.Table.Rows.Remove(r)
+                                    Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                                 End Try
 
                             Next
@@ -348,7 +353,7 @@ Public Class lorlaVia_PhamViDangKyLop
                             ' The database row is removed before Row.Delete, because a deleted
                             ' DataRow's current values can no longer be read.
                             clsMonTC.Xoa_ESStkbPhamViDangKyLop(dv(j)("ID_lop_tc"), ID_lop)
-                            dv(j).Row.Delete()
+                            If i = a_lop.Length - 1 Then dv(j).Row.Delete()
                         End If
                     End If
                 Next
