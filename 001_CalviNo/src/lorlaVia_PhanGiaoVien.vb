@@ -67,8 +67,9 @@ Public Class lorlaVia_PhanGiaoVien
     End Sub
 
     Private Sub lorlaVia_PhanGiaoVien_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        Using brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub cmbID_bm_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbID_bm.SelectedIndexChanged
@@ -226,6 +227,7 @@ Public Class lorlaVia_PhanGiaoVien
                     ' The payload is ID and name joined by "-", for example 12 gives "12-"
                     ' followed by the name. DoDragDrop returns only after the drag ends.
                     Me.DoDragDrop(Me.ID_cb.ToString + "-" + Me.Ho_ten.ToString, DragDropEffects.Copy)
+                    Me.Drop = False
                 End If
             End If
 
