@@ -73,6 +73,7 @@ Public Class lorlaVia_PhanLoaiHocBongTheoHocPhi
         ' covering the whole form on each paint.
         Dim brBg As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90) 'Tạo Gradient
         e.Graphics.FillRectangle(brBg, 0, 0, Me.Width, Me.Height) 'Vẽ nền Gradient cho Form
+        brBg.Dispose()
     End Sub
 
     Private Sub FillComboBox()
@@ -296,8 +297,8 @@ Public Class lorlaVia_PhanLoaiHocBongTheoHocPhi
         ' Hoc_ky and ID_he go in unquoted as numbers, while Nam_hoc is quoted with single quotes
         ' doubled.
         Dim Dv As DataView = objDanhMuc.DanhMuc_Load("select Nam_hoc,Hoc_ky,Id_he,ngoai_ngan_sach,Nganh2,hoc_lai,mien_giam,Tinh_chat,so_tien,Lop_chat_luong_cao,khoa_hoc,Kinh_te from ACC_MucHocPhiTinChi where 1=1" & _
-                                               IIf(cmbKhoa_hoc.Text = "", "", " AND Khoa_hoc=" & cmbKhoa_hoc.Text) & _
-                                               IIf(cmbHoc_ky.Text = "", "", " AND Hoc_ky=" & cmbHoc_ky.Text) & _
+                                               IIf(cmbKhoa_hoc.Text = "", "", " AND Khoa_hoc=" & CLng(Val(cmbKhoa_hoc.Text))) & _
+                                               IIf(cmbHoc_ky.Text = "", "", " AND Hoc_ky=" & CLng(Val(cmbHoc_ky.Text))) & _
                                                IIf(cmbNam_hoc.Text = "", "", " AND Nam_hoc='" & cmbNam_hoc.Text.Replace("'", "''") & "'") & _
                                               IIf(cmbID_he.Text = "", "", " AND Id_he=" & cmbID_he.SelectedValue)).DefaultView
         ' Columns are added before the view is bound, so each one binds to the query field named
@@ -385,6 +386,7 @@ Public Class lorlaVia_PhanLoaiHocBongTheoHocPhi
                 objPhanLoaiHocBong.ThemMoi_ESSLoaiHocBong(objLoaiHocBong)
             Else
                 Thongbao("Loại học bổng đã tồn tại bạn không thể thêm mới !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
             End If
             Dim dr As DataRow = dv.Table.NewRow
 
@@ -442,12 +444,12 @@ Public Class lorlaVia_PhanLoaiHocBongTheoHocPhi
             SetErrPro(txtSo_tien, ErrorProvider1, "Bạn hãy nhập số tiền là dạng số !", ErrorIconAlignment.MiddleLeft)
             If ctb Is Nothing Then ctb = txtSo_tien
         End If
-        If cmbID_he.SelectedValue < 0 Then
+        If cmbID_he.SelectedValue Is Nothing OrElse cmbID_he.SelectedValue < 0 Then
             SetErrPro(cmbID_he, ErrorProvider1, "Bạn hãy chọn hệ đào tạo !", ErrorIconAlignment.MiddleLeft)
             If ctb Is Nothing Then ctb = cmbID_he
         End If
         'Check loại học bổng
-        If cmbLoai_HB.SelectedValue < 0 Then
+        If cmbLoai_HB.SelectedValue Is Nothing OrElse cmbLoai_HB.SelectedValue < 0 Then
             SetErrPro(cmbLoai_HB, ErrorProvider1, "Bạn hãy chọn loại học bổng !", ErrorIconAlignment.MiddleLeft)
             If ctb Is Nothing Then ctb = cmbLoai_HB
         End If
