@@ -20,8 +20,9 @@ Public Class lorlaVia_SuKienThayDoi
     End Sub
     
     Private Sub lorlaVia__Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim br As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        Using br As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Public Property Thoat() As Boolean
@@ -56,7 +57,7 @@ Public Class lorlaVia_SuKienThayDoi
     End Sub
     ''' <summary>
     ''' Writes into the same objLtc and returns it; if a conversion fails, fields set before it keep
-    ''' their new values.
+    ''' their new values and Nothing is returned.
     ''' </summary>
     Function getValueFromUI() As MellaTra
         Try
@@ -68,6 +69,7 @@ Public Class lorlaVia_SuKienThayDoi
             objLtc.So_tiet_tuan = txtSo_tiet_tuan.Text
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Return Nothing
         End Try
         Return objLtc
     End Function
@@ -91,7 +93,7 @@ Public Class lorlaVia_SuKienThayDoi
     End Function
 
     Private Sub FillComboBox()
-        ' Any failure is swallowed: combos filled before it stay filled, later ones stay empty.
+        ' Any failure is reported: combos filled before it stay filled, later ones stay empty.
         Try
             Dim objDmBussines As New DanhMuc_Bussines
             Dim dt As New DataTable
@@ -102,7 +104,7 @@ Public Class lorlaVia_SuKienThayDoi
             dt = objDmBussines.DanhMuc_Load("PLAN_PhongHoc ORDER BY So_phong", "ID_phong", "So_phong")
             FillCombo(Me.cmbPhong_hoc, dt)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
