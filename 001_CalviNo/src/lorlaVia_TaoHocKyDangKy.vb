@@ -58,6 +58,7 @@ Public Class lorlaVia_TaoHocKyDangKy
     Private Sub lorlaVia_HocKyDangKyAdd_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try
@@ -78,6 +79,8 @@ Public Class lorlaVia_TaoHocKyDangKy
 
                     If Thongbao("Thời gian học kỳ này đã tồn tại bạn có muốn cập nhật thời gian học cho học kỳ này không ?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
                         mcls.CapNhat_ESSHocKyDangKy(odt)
+                    Else
+                        Exit Sub
                     End If
 
                 Else
@@ -186,6 +189,8 @@ Public Class lorlaVia_TaoHocKyDangKy
 
                     If Thongbao("Dữ liệu đợt này đã tạo, bạn có muốn xoá thông tin đợt đăng ký này không ?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
                         mcls.Xoa_ESSHocKyDangKy_DaTonTai(odt)
+                    Else
+                        Exit Sub
                     End If
 
                 Else
