@@ -28,8 +28,9 @@ Public Class lorlaVia_ThemSuKienKhac
     End Sub
 
     Private Sub lorlaVia_ThemSuKienKhac_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Dim myBrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        Using myBrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Close()
