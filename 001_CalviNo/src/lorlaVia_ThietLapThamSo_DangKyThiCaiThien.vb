@@ -12,10 +12,10 @@ Imports ESSConnect
 Imports ESS.Utility.mdlCommon
 
 Public Class lorlaVia_ThietLapThamSo_DangKyThiCaiThien
-    Private mThoat As Boolean
+    Private mThoat As Boolean = True
     ''' <summary>
     ''' True when the dialog was left with the close button and False after a valid save; the caller
-    ''' reads this after the form closes. It starts False.
+    ''' reads this after the form closes. It starts True.
     ''' </summary>
     Public Property Thoat() As Boolean
         Get
@@ -50,6 +50,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyThiCaiThien
         Dim brush As System.Drawing.Brush
         brush = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 #End Region
 #Region "Other"
