@@ -22,6 +22,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyThiCaiThien_DanhSach
             Loader = True
             SetQuyenTruyCap("", cmdAdd, Nothing, cmdDelete)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -32,6 +33,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyThiCaiThien_DanhSach
                                             gBgColor2, _
                                             90.0F)
         e.Graphics.FillRectangle(Brush, 0, 0, Width, Height)
+        Brush.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(sender As System.Object, e As System.EventArgs) Handles cmdAdd.Click
@@ -41,6 +43,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyThiCaiThien_DanhSach
             ' The dialog reopens after a duplicate so the user can change the semester or year.
             ' The loop ends only on a successful insert or when the dialog reports Thoat.
             Do While True
+                frm.Thoat = True
                 frm.ShowDialog()
                 If Not frm.Thoat Then
                     frm.getValueFromUI()
@@ -81,6 +84,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyThiCaiThien_DanhSach
                 Call Reload()
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -111,6 +115,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyThiCaiThien_DanhSach
             cmbNam_hoc.DataSource = Nothing
             FillComboNamhoc(cmbNam_hoc)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
