@@ -35,6 +35,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChiSom_DanhSach
     Private Sub lorlaVia_ThietLapDangKyTinChiList_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim oLinerGradientBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(oLinerGradientBrush, 0, 0, Me.Width, Me.Height)
+        oLinerGradientBrush.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
@@ -110,7 +111,7 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChiSom_DanhSach
                 Reload()
             End If
         Catch ex As Exception
-
+            ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
