@@ -15,18 +15,20 @@ Public Class lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach
     Dim mKy_dang_ky As Integer = 0
     Private Sub lorlaVia_ThietLapDangKyTinChiList_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Try
+            SetQuyenTruyCap(cmdDangKy, cmdAdd, cmdEdit, cmdDelete)
             Reload(0)
             ' Loader turns true only after the first Reload, so toolbar events raised while the
             ' form is loading do not filter a grid that has no data source yet.
             Loader = True
-            SetQuyenTruyCap(cmdDangKy, cmdAdd, cmdEdit, cmdDelete)
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub lorlaVia_ThietLapDangKyTinChiList_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         ' A 90-degree angle runs the gradient from top to bottom across the whole form.
-        Dim gPaint = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(gPaint, 0, 0, Me.Width, Me.Height)
+        Using gPaint = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(gPaint, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try
@@ -105,6 +107,11 @@ RestartThem:
                 Thongbao("Bạn hãy chọn thông tin đăng ký cần xóa !", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Try
+                Reload(0)
+            Catch ex2 As Exception
+            End Try
         End Try
     End Sub
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
