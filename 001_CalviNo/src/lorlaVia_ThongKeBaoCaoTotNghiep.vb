@@ -26,7 +26,7 @@ Public Class lorlaVia_ThongKeBaoCaoTotNghiep
             For i As Integer = 0 To dtv.Count - 1
                 If dtv(i)("Chon") Then
                     SelectString = SelectString & dtv(i)("ID_xet_tot_nghiep") & ","
-                    If Lan_Xet.Contains(dtv(i)("Lan_xet")) = False And Lan_Xet.Contains(dtv(i)("Nam_xet_tot_nghiep")) = False Then
+                    If InStr(TieuDePhu, "Đợt xét " & dtv(i)("Lan_xet") & " - Năm học " & dtv(i)("Nam_xet_tot_nghiep") & "; ") = 0 Then
                         TieuDePhu = TieuDePhu & "Đợt xét " & dtv(i)("Lan_xet") & " - Năm học " & dtv(i)("Nam_xet_tot_nghiep") & "; "
                     End If
                     Lan_Xet = Lan_Xet & dtv(i)("Lan_xet") & ","
