@@ -69,7 +69,7 @@ Public Class lorlaVia_ThongKeKhaoSat
                 cmbKy_dang_ky.SelectedIndex = 0
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -111,7 +111,7 @@ Public Class lorlaVia_ThongKeKhaoSat
                 cmbID_he.SelectedIndex = 0
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     ''' <summary>
@@ -130,8 +130,9 @@ Public Class lorlaVia_ThongKeKhaoSat
             End If
         End If
         Dim ExcelApp As New Excel.Application
-        Dim MyBook As Excel.Workbook
-        Dim MySheet As Excel.Worksheet
+        Dim MyBook As Excel.Workbook = Nothing
+        Dim MySheet As Excel.Worksheet = Nothing
+        Try
         MyBook = ExcelApp.Workbooks.Add
         MySheet = CType(MyBook.ActiveSheet, Excel.Worksheet)
         'Tạo ra bảng nào
@@ -155,15 +156,19 @@ Public Class lorlaVia_ThongKeKhaoSat
         Next
         MySheet.Columns.AutoFit()
         MyBook.SaveAs(MyStr)
-        ' The sheet is released before its workbook, and the workbook before the application. The
-        ' workbook closes without saving again because SaveAs already wrote it.
-        ReleaseObject(MySheet)
-        MyBook.Close(False)
-        ReleaseObject(MyBook)
-        ExcelApp.Quit()
-        ReleaseObject(ExcelApp)
-        ' Lets any remaining COM wrappers be finalized so the Excel process can exit.
-        GC.Collect()
+        Finally
+            ' The sheet is released before its workbook, and the workbook before the application. The
+            ' workbook closes without saving again because SaveAs already wrote it.
+            If MySheet IsNot Nothing Then ReleaseObject(MySheet)
+            If MyBook IsNot Nothing Then
+                MyBook.Close(False)
+                ReleaseObject(MyBook)
+            End If
+            ExcelApp.Quit()
+            ReleaseObject(ExcelApp)
+            ' Lets any remaining COM wrappers be finalized so the Excel process can exit.
+            GC.Collect()
+        End Try
         Thongbao("Xuất file excel thành công (File được lưu tại ổ D với tên " & TenFile & ")!", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
     End Sub
     ''' <summary>
@@ -192,8 +197,8 @@ Public Class lorlaVia_ThongKeKhaoSat
             DataGridView1.Refresh()
             ' The date parts are not padded. Day 5 and month 3 give "53" followed by the
             ' four-digit year.
-            Dim TenFile As String = "DanhSachSinhVienDanhGia_LopTinChi_" & cmbKhoa.Text & Date.Now.Day.ToString & Date.Now.Month.ToString & Date.Now.Year.ToString
-            ExportToExcel(DataGridView1.DataSource, "D:" & TenFile & ".xls", TenFile)
+            Dim TenFile As String = "DanhSachSinhVienDanhGia_LopTinChi_" & cmbLopTinChi.SelectedValue & Date.Now.Day.ToString & Date.Now.Month.ToString & Date.Now.Year.ToString
+            ExportToExcel(DataGridView1.DataSource, "D:\" & TenFile & ".xls", TenFile)
             Call Thongbao("Đã thực hiện tổng hợp thành công.", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
             lblThucHien.Text = "Đã thực hiện xong"
         Else
@@ -230,7 +235,7 @@ Public Class lorlaVia_ThongKeKhaoSat
             DataGridView2.DataSource = dt
             DataGridView2.Refresh()
             Dim TenFile As String = "DanhSachSinhVienDanhGia_Khoa_" & cmbKhoa.Text & Date.Now.Day.ToString & Date.Now.Month.ToString & Date.Now.Year.ToString
-            ExportToExcel(DataGridView2.DataSource, "D:" & TenFile & ".xls", TenFile)
+            ExportToExcel(DataGridView2.DataSource, "D:\" & TenFile & ".xls", TenFile)
             Call Thongbao("Đã thực hiện tổng hợp thành công.", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         Else
             Thongbao("Không có bản ghi nào!", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
