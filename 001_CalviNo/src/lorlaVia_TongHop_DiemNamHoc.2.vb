@@ -109,7 +109,7 @@ Partial Public Class lorlaVia_TongHop_DiemNamHoc
             fg.Cols("TBCTL").Visible = True
             fg.Cols("TBCTL").Width = 80
             fg.Cols("TBCTL").Format = "#0.00"
-            fg.Cols("TBCTL").Caption = "TBCTL H10"
+            fg.Cols("TBCTL").Caption = "TBCTL H4"
             fg.Cols("TBCTL").TextAlign = C1.Win.C1FlexGrid.TextAlignEnum.CenterCenter
 
             fg.Cols("Xep_loai").Visible = True
