@@ -80,10 +80,12 @@ Partial Public Class lorlaVia_TongHop_DiemNamHoc
                         ghi_chu &= dmh2.Ky_hieu & " - " & dmh2.Ten_mon & "; "
 
                         ' Subjects excluded from TBCHT still get their _dynamic header and a note
-                        ' entry but no sub-column dictionary. In this layout
-                        ' ListHeaderDynamicTable can therefore hold fewer entries than there are
-                        ' _dynamic headers.
-                        If dmh2.Khong_tinh_TBCHT Then Continue For
+                        ' entry, and an empty sub-column dictionary, so ListHeaderDynamicTable
+                        ' keeps one entry per _dynamic header.
+                        If dmh2.Khong_tinh_TBCHT Then
+                            ReportModel.ListHeaderDynamicTable.Add(New Generic.Dictionary(Of String, CellReport))
+                            Continue For
+                        End If
 
                         Dim dictHeader As New Generic.Dictionary(Of String, CellReport)
 
@@ -255,9 +257,9 @@ Partial Public Class lorlaVia_TongHop_DiemNamHoc
 
                             Dim dictHeader As New Generic.Dictionary(Of String, CellReport)
                             Dim bienCheck As String = dr("Ky_hieu").ToString & dr("ID_mon").ToString
-                            Dim strMS As String = "MS" & dr("ID_mon").ToString
+                            Dim strM As String = "M" & dr("ID_mon").ToString
 
-                            If dt.Columns.Contains(strMS) Then
+                            If dt.Columns.Contains(strM) Then
                                 dictHeader.Add(bienCheck & dr("ID_mon").ToString & "M", New CellReport(dr("So_hoc_trinh").ToString, 0, "M" & dr("ID_mon").ToString, "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, bienCheck, DevExpress.XtraPrinting.BorderSide.All, 0))
                             End If
                             ReportModel.ListHeaderDynamicTable.Add(dictHeader)
