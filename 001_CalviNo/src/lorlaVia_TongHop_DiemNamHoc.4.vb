@@ -40,8 +40,9 @@ Partial Public Class lorlaVia_TongHop_DiemNamHoc
             End If
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        Finally
+            Cursor = Cursors.Default
         End Try
-        Cursor = Cursors.Default
     End Sub
 
     Private Sub cmdPhanLoai_Mon_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles cmdPhanLoai_Mon.ItemClick
@@ -72,8 +73,9 @@ Partial Public Class lorlaVia_TongHop_DiemNamHoc
             ' Any failure here is reported as the same hint to switch to numeric marks and
             ' recompute, not as the exception text.
             Thongbao("Hãy chọn hiển thị theo điếm số và tổng hợp lại kết quả học tập !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        Finally
+            Cursor = Cursors.Default
         End Try
-        Cursor = Cursors.Default
     End Sub
 #End Region
 
@@ -87,23 +89,23 @@ Partial Public Class lorlaVia_TongHop_DiemNamHoc
         Dim tieude As String = "BẢNG THỐNG KÊ KHỐI LƯỢNG GIẢNG DẠY VÀ HỌC TẬP HỆ " + TreeViewLop.Ten_he.ToUpper
         Dim tieude_2 As String = "NĂM HỌC " + cmbNam_hoc.Text
 
-        Dim frm As TorvoLor.lorlaVia_ReportView
         Dim obj As New Diem_Bussines()
         Dim dtData As DataTable = obj.HienThi_ESSPhanLoaiKetQuaHocTap_KhoiLuongGiangDay(TreeViewLop.ID_he, cmbNam_hoc.Text)
-        frm = New TorvoLor.lorlaVia_ReportView(gobjUser, "rptMark_ThongKeKQHT_KhoiLuongGioGiang", dtData.DefaultView, tieude, tieude_2, "", "", "", "", "", False)
-        frm.ShowDialog(False, Nothing)
+        Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptMark_ThongKeKQHT_KhoiLuongGioGiang", dtData.DefaultView, tieude, tieude_2, "", "", "", "", "", False)
+            frm.ShowDialog(False, Nothing)
+        End Using
     End Sub
 
     Private Sub cmdPrint_THKQHT_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles cmdPrint_THKQHT.ItemClick
         Dim tieude As String = "BẢNG TỔNG KẾT HỌC TẬP HỆ " + TreeViewLop.Ten_he.ToUpper
         Dim tieude_2 As String = "NĂM HỌC " + cmbNam_hoc.Text
 
-        Dim frm As TorvoLor.lorlaVia_ReportView
         Dim obj As New Diem_Bussines()
         ' This uses the same query as the workload report. Only the report template differs.
         Dim dtData As DataTable = obj.HienThi_ESSPhanLoaiKetQuaHocTap_KhoiLuongGiangDay(TreeViewLop.ID_he, cmbNam_hoc.Text)
-        frm = New TorvoLor.lorlaVia_ReportView(gobjUser, "rptMark_ThongKeKQHT", dtData.DefaultView, tieude, tieude_2, "", "", "", "", "", False)
-        frm.ShowDialog(False, Nothing)
+        Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptMark_ThongKeKQHT", dtData.DefaultView, tieude, tieude_2, "", "", "", "", "", False)
+            frm.ShowDialog(False, Nothing)
+        End Using
     End Sub
 
 #End Region
