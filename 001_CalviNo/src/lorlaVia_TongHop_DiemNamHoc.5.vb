@@ -99,9 +99,8 @@ Partial Public Class lorlaVia_TongHop_DiemNamHoc
 
                                 If Not .Khong_tinh_TBCHT Then
                                     ' Subjects flagged Khong_tinh_TBCHT keep their header cell and
-                                    ' note entry but add no group to ListHeaderDynamicTable. In
-                                    ' this layout the number of groups can therefore be smaller
-                                    ' than the number of "_dynamic" headers.
+                                    ' note entry and add an empty group (Else below), so every
+                                    ' "_dynamic" header has its group in ListHeaderDynamicTable.
                                     Dim objDic As New Dictionary(Of String, CellReport)
                                     For j As Integer = 0 To Me.clsDiem.ESSThanhPhanDiem.Count - 1
                                         ' Worked example: ID_mon 12 with component ID 3 gives the
@@ -124,6 +123,8 @@ Partial Public Class lorlaVia_TongHop_DiemNamHoc
                                     objDic.Add("T" & .ID_mon.ToString & "Thi", New CellReport("Thi", 0, "T" & .ID_mon.ToString & "Thi", "", TextAlignment.MiddleCenter, "", BorderSide.None Or BorderSide.Left Or BorderSide.Right Or BorderSide.Top Or BorderSide.Bottom))
                                     objDic.Add("M" & .ID_mon.ToString, New CellReport("TBC", 0, "M" & .ID_mon.ToString, "", TextAlignment.MiddleCenter, "", BorderSide.None Or BorderSide.Left Or BorderSide.Right Or BorderSide.Top Or BorderSide.Bottom))
                                     ReportModel.ListHeaderDynamicTable.Add(objDic)
+                                Else
+                                    ReportModel.ListHeaderDynamicTable.Add(New Dictionary(Of String, CellReport))
                                 End If
                             End With
                         End If
@@ -265,8 +266,8 @@ Partial Public Class lorlaVia_TongHop_DiemNamHoc
 
                             Dim objDic As New Dictionary(Of String, CellReport)
                             Dim dickey As String = dr("Ky_hieu").ToString & dr("ID_mon").ToString
-                            Dim MSdicValue As String = "MS" & dr("ID_mon").ToString
-                            If dt.Columns.Contains(MSdicValue) Then 'Nếu tên cột tồn tại trong table
+                            Dim MdicValue As String = "M" & dr("ID_mon").ToString
+                            If dt.Columns.Contains(MdicValue) Then 'Nếu tên cột tồn tại trong table
                                 objDic.Add(dickey & dr("ID_mon").ToString & "M", New CellReport(dr("So_hoc_trinh").ToString(), 0, "M" & dr("ID_mon").ToString, "", TextAlignment.MiddleCenter, dickey, BorderSide.None Or BorderSide.Left Or BorderSide.Right Or BorderSide.Top Or BorderSide.Bottom))
                             End If
                             ReportModel.ListHeaderDynamicTable.Add(objDic)
