@@ -87,9 +87,9 @@ Partial Public Class lorlaVia_TongHop_DiemNamHoc
                             TorvoLor.ReportModel.HeaderTable.Add("_dynamic" & objMonHoc.ID_mon.ToString, New TorvoLor.CellReport(objMonHoc.Ten_mon, 0, "", "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, objMonHoc.Ky_hieu, DevExpress.XtraPrinting.BorderSide.All, 90))
                             ghichu = ghichu & objMonHoc.Ky_hieu & " - " & objMonHoc.Ten_mon & "; "
                             ' A subject with Khong_tinh_TBCHT still gets its header and note. It
-                            ' adds nothing to ListHeaderDynamicTable, though. In this branch the
-                            ' headers and the dynamic lists are therefore not one to one. The
-                            ' grade-scale branches always add one arrDiem per subject.
+                            ' adds an empty entry to ListHeaderDynamicTable, so the headers and the
+                            ' dynamic lists stay one to one. The grade-scale branches likewise add
+                            ' one arrDiem per subject.
                             If objMonHoc.Khong_tinh_TBCHT = False Then
                                 Dim arrDiem As New Dictionary(Of String, TorvoLor.CellReport)
                                 For k As Integer = 0 To clsDiem.ESSThanhPhanDiem.Count - 1
@@ -112,6 +112,8 @@ Partial Public Class lorlaVia_TongHop_DiemNamHoc
                                 arrDiem.Add("T" & objMonHoc.ID_mon.ToString & "Thi", New TorvoLor.CellReport("Thi", 0, "T" & objMonHoc.ID_mon.ToString & "Thi", "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, "", DevExpress.XtraPrinting.BorderSide.All, 0))
                                 arrDiem.Add("M" & objMonHoc.ID_mon.ToString, New TorvoLor.CellReport("TBC", 0, "M" & objMonHoc.ID_mon.ToString, "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, "", DevExpress.XtraPrinting.BorderSide.All, 0))
                                 TorvoLor.ReportModel.ListHeaderDynamicTable.Add(arrDiem)
+                            Else
+                                TorvoLor.ReportModel.ListHeaderDynamicTable.Add(New Dictionary(Of String, TorvoLor.CellReport))
                             End If
                             objMonHoc = Nothing
                         End If
@@ -285,8 +287,8 @@ Partial Public Class lorlaVia_TongHop_DiemNamHoc
                             ghichu = ghichu & row("Ky_hieu").ToString & " - " & row("Ten_mon").ToString & "; "
                         Next
                     Else
-                        ' This branch runs only when none of the three boxes is checked. It tests
-                        ' for "MS<ID_mon>" but binds the cell to "M<ID_mon>".
+                        ' This branch runs only when none of the three boxes is checked. It binds
+                        ' the cell to "M<ID_mon>".
                         For Each row As DataRow In dtMonHoc.Rows
                             TorvoLor.ReportModel.HeaderTable.Add("_dynamic" & row("ID_mon").ToString,
                                                                    New TorvoLor.CellReport(IIf(chkMonhoc.Checked = True,
@@ -296,8 +298,8 @@ Partial Public Class lorlaVia_TongHop_DiemNamHoc
                                                                                            DevExpress.XtraPrinting.TextAlignment.MiddleCenter, row("Ky_hieu"), DevExpress.XtraPrinting.BorderSide.All, 90))
                             Dim arrDiem As New Dictionary(Of String, TorvoLor.CellReport)
                             Dim ky_hieu As String = row("Ky_hieu").ToString & row("ID_mon").ToString
-                            Dim MS As String = "MS" & row("ID_mon").ToString
-                            If s.Columns.Contains(MS) Then
+                            Dim M As String = "M" & row("ID_mon").ToString
+                            If s.Columns.Contains(M) Then
                                 arrDiem.Add(ky_hieu & row("ID_mon").ToString & "M", New TorvoLor.CellReport(row("So_hoc_trinh").ToString, 0, "M" & row("ID_mon").ToString, "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, ky_hieu, DevExpress.XtraPrinting.BorderSide.All, 0))
                             End If
                             TorvoLor.ReportModel.ListHeaderDynamicTable.Add(arrDiem)
