@@ -14,6 +14,7 @@ Public Class lorlaVia_TongHop_DiemRenLuyenNam
         ' The angle of 90 degrees runs the gradient top to bottom across the whole form.
         oBrush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(oBrush, 0, 0, Width, Height)
+        oBrush.Dispose()
     End Sub
     Private Sub trvLop_Select() Handles trvLop.TreeNodeSelected_
         ' A selection that yields an empty class list leaves ID_lops unchanged, so the previous
@@ -27,7 +28,7 @@ Public Class lorlaVia_TongHop_DiemRenLuyenNam
             ' The combo box is a DropDownList, so the year text is a listed value, or empty when
             ' none is chosen.
             dv = objxldiem.TongHop_DiemRenLuyenNam(cmbNam_hoc.Text).DefaultView
-            dv.AllowDelete = False : dv.AllowEdit = False : dv.AllowEdit = False
+            dv.AllowDelete = False : dv.AllowEdit = False : dv.AllowNew = False
             grcDanhSach.DataSource = dv
             grvDanhSach.ViewCaption = "BẢNG THỐNG KÊ ĐIỂM RÈN LUYỆN THEO NĂM - TỔNG: " & dv.Count & " SINH VIÊN"
         Catch ex As Exception
@@ -43,10 +44,12 @@ Public Class lorlaVia_TongHop_DiemRenLuyenNam
             Dim strTieude As String = ""
 
             strTieude = "BẢNG ĐIỂM RÈN LUYỆN NĂM HỌC"
-            Dim vptb As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_BangDiemRenLuyen_Nam", dv, strTieude, "", "", "", "", "", "", False)
-            vptb.ShowDialog(False, Nothing)
+            Using vptb As New TorvoLor.lorlaVia_ReportView(gobjUser, "rptSTU_BangDiemRenLuyen_Nam", dv, strTieude, "", "", "", "", "", "", False)
+                vptb.ShowDialog(False, Nothing)
+            End Using
             Cursor = Cursors.Default
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
