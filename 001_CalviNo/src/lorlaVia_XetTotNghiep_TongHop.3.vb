@@ -198,8 +198,9 @@ Partial Public Class lorlaVia_XetTotNghiep_TongHop
             ' choose students.
             If arrDataSource.Count > 0 Then
                 ' Both transcript layouts open this same report with the lists built above.
-                Dim obj As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_ELNONO_MARK_BangDiemSinhVien_TotNghiep_CaoHoc_CapLai", arrDataSource, arrListTitleName, arrParamName1, arrParamValue1, arrParamName2, arrParamValue2, arrParamName3, arrParamValue3, False)
-                obj.ShowDialog(False, Nothing)
+                Using obj As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_ELNONO_MARK_BangDiemSinhVien_TotNghiep_CaoHoc_CapLai", arrDataSource, arrListTitleName, arrParamName1, arrParamValue1, arrParamName2, arrParamValue2, arrParamName3, arrParamValue3, False)
+                    obj.ShowDialog(False, Nothing)
+                End Using
             Else
                 mdlMsg.Thongbao("Bạn phải chọn Sinh viên để xem và in !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Return
@@ -371,8 +372,9 @@ Partial Public Class lorlaVia_XetTotNghiep_TongHop
             Next
             ' When nothing is ticked, only the message is shown.
             If arrDataSource.Count > 0 Then
-                Dim obj As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_ELNONO_MARK_BangDiemSinhVien_TotNghiep_CaoHoc_CapLai", arrDataSource, arrListTitleName, arrParamName1, arrParamValue1, arrParamName2, arrParamValue2, arrParamName3, arrParamValue3, False)
-                obj.ShowDialog(False, Nothing)
+                Using obj As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_ELNONO_MARK_BangDiemSinhVien_TotNghiep_CaoHoc_CapLai", arrDataSource, arrListTitleName, arrParamName1, arrParamValue1, arrParamName2, arrParamValue2, arrParamName3, arrParamValue3, False)
+                    obj.ShowDialog(False, Nothing)
+                End Using
             Else
                 mdlMsg.Thongbao("Bạn phải chọn Sinh viên để xem và in !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Return
@@ -416,8 +418,9 @@ Partial Public Class lorlaVia_XetTotNghiep_TongHop
                 Dim dt_return As DataTable = dtSource.Table.Copy()
                 ' Unlike the transcript buttons, this list gets the whole bound view, ticked or
                 ' not. It shows every row currently in the DataView.
-                Dim obj As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_ELNONO_MARK_TongHopDanhSachSinhVien_TotNghiep", dtSource, header_txt, header_left, "", "", "", "", "", False)
-                obj.ShowDialog(False, Nothing)
+                Using obj As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_ELNONO_MARK_TongHopDanhSachSinhVien_TotNghiep", dtSource, header_txt, header_left, header_right, "", "", "", "", False)
+                    obj.ShowDialog(False, Nothing)
+                End Using
             End If
             Me.Cursor = Cursors.Default
         Catch ex As Exception
