@@ -14,9 +14,10 @@ Public Class rptBangTotNghiep_B5
 
         ' Add any initialization after the InitializeComponent() call.
         Me.DataSource = dv
-        ' Only the first row's Ngay_QD dates every page, so dv must hold at least one row. A
-        ' DBNull value gives "" through ToString, and then today's date is used instead.
-        If dv(0)("Ngay_QD").ToString <> "" Then
+        If dv Is Nothing Then Exit Sub
+        ' Only the first row's Ngay_QD dates every page. An empty view or a DBNull value, which
+        ' gives "" through ToString, uses today's date instead.
+        If dv.Count > 0 AndAlso dv(0)("Ngay_QD").ToString <> "" Then
 
             'format ngày tháng năm bang việt
             Me.Ngay.Text = IIf(CDate(dv(0)("Ngay_QD")).Day > 9, CDate(dv(0)("Ngay_QD")).Day.ToString, "0" & CDate(dv(0)("Ngay_QD")).Day.ToString)
@@ -59,10 +60,10 @@ Public Class rptBangTotNghiep_B5
             'end
             AddDataBinding(Ngay, Me.DataSource, Ngay.Text, "Ngay", "")
             AddDataBinding(Thang, Me.DataSource, Thang.Text, "Thang", "")
-            AddDataBinding(Nam, Me.DataSource, Now.Year.ToString, "Nam", "")
+            AddDataBinding(Nam, Me.DataSource, Nam.Text, "Nam", "")
             AddDataBinding(Ngay_en, Me.DataSource, Ngay_en.Text, "Ngay_en", "")
             AddDataBinding(Thang_en, Me.DataSource, Thang_en.Text, "Thang_en", "")
-            AddDataBinding(Nam_en, Me.DataSource, Now.Year.ToString, "Nam_en", "")
+            AddDataBinding(Nam_en, Me.DataSource, Nam_en.Text, "Nam_en", "")
         Else
             'format ngày tháng năm bang việt
             Me.Ngay.Text = IIf(Now.Day > 9, Now.Day.ToString, "0" & Now.Day.ToString)
