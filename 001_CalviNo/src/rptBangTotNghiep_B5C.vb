@@ -6,7 +6,7 @@ Public Class rptBangTotNghiep_B5C
         Me.DataSource = dv
         ' Only the first row's Ngay_QD is read, so every certificate in this view prints the same
         ' decision date. A DBNull value also gives "" here and falls through to today's date.
-        If dv.Item(0)("Ngay_QD").ToString() <> "" Then
+        If dv IsNot Nothing AndAlso dv.Count > 0 AndAlso dv.Item(0)("Ngay_QD").ToString() <> "" Then
             ' Pads single-digit values to two places, e.g. day 6 prints "06" and day 12 prints
             ' "12".
             Ngay.Text = IIf(CDate(dv.Item(0)("Ngay_QD")).Day > 9, CDate(dv.Item(0)("Ngay_QD")).Day.ToString, "0" + CDate(dv.Item(0)("Ngay_QD")).Day.ToString)
