@@ -4,9 +4,9 @@ Public Class rptBangTotNghiep_B5E
     Sub New(Optional ByVal dv As DataView = Nothing)
         InitializeComponent()
         Me.DataSource = dv
-        ' Only the first row's Ngay_QD dates every diploma in the view. An empty or DBNull value
-        ' gives "" here, so today's date is used instead.
-        If dv(0)("Ngay_QD").ToString <> "" Then
+        ' Only the first row's Ngay_QD dates every diploma in the view. A missing or empty view, or
+        ' an empty or DBNull value, uses today's date instead.
+        If dv IsNot Nothing AndAlso dv.Count > 0 AndAlso dv(0)("Ngay_QD").ToString <> "" Then
 
             ' Pads to two digits, so the 6th prints as "06" and the 12th as "12".
             Ngay.Text = IIf(CDate(dv(0)("Ngay_QD")).Day > 9, CDate(dv(0)("Ngay_QD")).Day.ToString, "0" + CDate(dv(0)("Ngay_QD")).Day.ToString)
