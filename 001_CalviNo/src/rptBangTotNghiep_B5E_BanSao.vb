@@ -8,12 +8,12 @@ Imports DevExpress.XtraReports.UI
 Public Class rptBangTotNghiep_B5E_BanSao
     Sub New(Optional ByVal dv As DataView = Nothing)
         InitializeComponent()
-        ' The constructor reads dv(0) right after this, so the view must hold at least one row
-        ' with a Ngay_QD column. The first row's date is used for every page.
+        ' The constructor reads dv(0) right after this when the view holds a row, which needs a
+        ' Ngay_QD column. The first row's date is used for every page.
         Me.DataSource = dv
         ' Vietnamese
 
-        If dv(0).Item("Ngay_QD").ToString <> "" Then
+        If dv IsNot Nothing AndAlso dv.Count > 0 AndAlso dv(0).Item("Ngay_QD").ToString <> "" Then
             ' Pads to two digits: day 6 gives "06", day 12 stays "12".
             Ngay.Text = IIf(CDate(dv(0).Item("Ngay_QD")).Day > 9, CDate(dv(0).Item("Ngay_QD")).Day.ToString(), "0" & CDate(dv(0).Item("Ngay_QD")).Day.ToString())
             Thang.Text = IIf(CDate(dv(0).Item("Ngay_QD")).Month > 9, CDate(dv(0).Item("Ngay_QD")).Month.ToString(), "0" & CDate(dv(0).Item("Ngay_QD")).Month.ToString())
@@ -51,8 +51,8 @@ Public Class rptBangTotNghiep_B5E_BanSao
             End Select
             Nam_en.Text = CDate(dv(0).Item("Ngay_QD")).Year.ToString()
         Else
-            ' An empty or DBNull Ngay_QD falls back to today's date, with the same padding and
-            ' month names.
+            ' A missing or empty view or an empty or DBNull Ngay_QD falls back to today's date, with
+            ' the same padding and month names.
             Ngay.Text = IIf(Date.Now.Day > 9, Date.Now.Day.ToString(), "0" & Date.Now.Day.ToString())
             Thang.Text = IIf(Date.Now.Month > 9, Date.Now.Month.ToString(), "0" & Date.Now.Month.ToString())
             Nam.Text = Date.Now.Year.ToString()
