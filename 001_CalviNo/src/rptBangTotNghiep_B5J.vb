@@ -10,7 +10,7 @@ Public Class rptBangTotNghiep_B5J
 
         ' The decision date comes from the first row only and is printed on every page. A null or
         ' empty Ngay_QD prints today's date instead.
-        If dv(0)("Ngay_QD").ToString <> "" Then
+        If dv IsNot Nothing AndAlso dv.Count > 0 AndAlso dv(0)("Ngay_QD").ToString <> "" Then
 
             ' Pads to two digits: day 6 prints "06", day 12 prints "12".
             Me.Ngay.Text = IIf(CDate(dv(0)("Ngay_QD")).Day > 9, CDate(dv(0)("Ngay_QD")).Day.ToString, "0" & CDate(dv(0)("Ngay_QD")).Day.ToString)
