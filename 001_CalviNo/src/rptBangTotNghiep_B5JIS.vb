@@ -7,7 +7,7 @@ Public Class rptBangTotNghiep_B5JIS
         ' Binding reads Me.DataSource, so the view has to be assigned before Binding is called.
         Me.DataSource = dv
         ' Add any initialization after the InitializeComponent() call.
-        If dv(0)("Ngay_QD").ToString <> "" Then
+        If dv IsNot Nothing AndAlso dv.Count > 0 AndAlso dv(0)("Ngay_QD").ToString <> "" Then
             ' Pads to two digits, so day 6 gives "06" and day 12 gives "12".
             Ngay.Text = IIf(CDate(dv(0)("Ngay_QD")).Day > 9, CDate(dv(0)("Ngay_QD")).Day.ToString, "0" & CDate(dv(0)("Ngay_QD")).Day.ToString)
             Thang.Text = IIf(CDate(dv(0)("Ngay_QD")).Month > 9, CDate(dv(0)("Ngay_QD")).Month.ToString, "0" & CDate(dv(0)("Ngay_QD")).Month.ToString)
