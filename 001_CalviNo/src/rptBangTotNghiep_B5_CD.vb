@@ -7,10 +7,11 @@ Public Class rptBangTotNghiep_B5_CD
 		MyBase.New
         InitializeComponent()
         Me.DataSource = dv
+        If dv Is Nothing Then Exit Sub
 
         ' Only the first row's decision date is read, so every page in the view prints the same
-        ' date. A null cell gives an empty string here, which falls back to today.
-        If dv(0)("Ngay_QD").ToString <> "" Then
+        ' date. An empty view or a null cell, which gives an empty string here, falls back to today.
+        If dv.Count > 0 AndAlso dv(0)("Ngay_QD").ToString <> "" Then
             ' Days below 10 get a leading zero to fill two digits: 5 becomes "05", 18 stays "18".
             ' The month below follows the same rule.
             Me.Ngay.Text = CType(IIf((CDate(dv(0)("Ngay_QD")).Day > 9), CDate(dv(0)("Ngay_QD")).Day.ToString, ("0" + CDate(dv(0)("Ngay_QD")).Day.ToString)), String)
