@@ -11,16 +11,17 @@ Imports DevExpress.XtraEditors
 Public Class rptBangTotNghiep_B5_DH
     Inherits DevExpress.XtraReports.UI.XtraReport
     ''' <summary>
-    ''' dv(0) is read right away, so the view must hold at least one row.
+    ''' With no view, the constructor stops once DataSource is set, so no binding is made.
     ''' </summary>
     Public Sub New(Optional ByVal dv As DataView = Nothing)
         MyBase.New()
 
         Me.InitializeComponent()
         Me.DataSource = dv
-        ' Only the first row's Ngay_QD sets the date for every diploma in the view; a null or
-        ' empty value falls back to today's date.
-        If dv(0)("Ngay_QD").ToString() <> "" Then
+        If dv Is Nothing Then Exit Sub
+        ' Only the first row's Ngay_QD sets the date for every diploma in the view; an empty view
+        ' or a null or empty value falls back to today's date.
+        If dv.Count > 0 AndAlso dv(0)("Ngay_QD").ToString() <> "" Then
 
             ' Day and month are padded to two digits, e.g. 7 gives "07" and 18 stays "18".
             Me.Ngay.Text = IIf(CDate(dv(0)("Ngay_QD")).Day > 9, CDate(dv(0)("Ngay_QD")).Day.ToString, "0" & CDate(dv(0)("Ngay_QD")).Day.ToString)
