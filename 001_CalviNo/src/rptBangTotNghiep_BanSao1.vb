@@ -9,9 +9,9 @@ Public Class rptBangTotNghiep_BanSao1
         InitializeComponent()
 
         Me.DataSource = dv
-        ' dv must hold at least one row even though it defaults to Nothing. Only row 0's Ngay_QD
-        ' sets the signing date, and an empty or null value falls back to today.
-        If dv(0).Item("Ngay_QD").ToString <> "" Then
+        ' Only row 0's Ngay_QD sets the signing date, and a missing or empty view or an empty or
+        ' null value falls back to today.
+        If dv IsNot Nothing AndAlso dv.Count > 0 AndAlso dv(0).Item("Ngay_QD").ToString <> "" Then
             ' Pads to two digits, so day 5 prints "05" and day 12 prints "12".
             Ngay.Text = IIf(CDate(dv(0).Item("Ngay_QD")).Day > 9, CDate(dv(0).Item("Ngay_QD")).Day.ToString, "0" & CDate(dv(0).Item("Ngay_QD")).Day.ToString)
             Thang.Text = IIf(CDate(dv(0).Item("Ngay_QD")).Month > 9, CDate(dv(0).Item("Ngay_QD")).Month.ToString, "0" & CDate(dv(0).Item("Ngay_QD")).Month.ToString)
