@@ -9,9 +9,9 @@ Public Class rptBangTotNghiep_BanSao_New
     Public Sub New(Optional ByVal dv As DataView = Nothing)
         InitializeComponent()
         Me.DataSource = dv
-        ' The decision date is taken from the first row only and printed on every diploma, so dv
-        ' needs at least one row. An empty Ngay_QD, DBNull included, falls back to today's date.
-        If dv(0)("Ngay_QD").ToString() <> "" Then
+        ' The decision date is taken from the first row only and printed on every diploma. A missing
+        ' or empty view, or an empty Ngay_QD, DBNull included, falls back to today's date.
+        If dv IsNot Nothing AndAlso dv.Count > 0 AndAlso dv(0)("Ngay_QD").ToString() <> "" Then
             ' Pads to two digits, so day 6 prints "06" and day 12 prints "12".
             Ngay.Text = IIf(CDate(dv(0)("Ngay_QD")).Day > 9, CDate(dv(0)("Ngay_QD")).Day.ToString, "0" & CDate(dv(0)("Ngay_QD")).Day.ToString)
             Thang.Text = IIf(CDate(dv(0)("Ngay_QD")).Month > 9, CDate(dv(0)("Ngay_QD")).Month.ToString, "0" & CDate(dv(0)("Ngay_QD")).Month.ToString)
