@@ -10,8 +10,8 @@ Public Class rptBangTotNghiep_CaoDang
         InitializeComponent()
         Me.DataSource = dv
         ' Only row 0's Ngay_QD sets the signing date, so every page printed from this view shows
-        ' the same date. The view needs at least one row.
-        If dv.Item(0).Item("Ngay_QD").ToString <> "" Then
+        ' the same date. A missing or empty view prints today's date.
+        If dv IsNot Nothing AndAlso dv.Count > 0 AndAlso dv.Item(0).Item("Ngay_QD").ToString <> "" Then
             ' Pads to two digits: day 6 gives "06", day 12 gives "12".
             Ngay.Text = IIf(CDate(dv.Item(0).Item("Ngay_QD")).Day > 9, CDate(dv.Item(0).Item("Ngay_QD")).Day.ToString, "0" + CDate(dv.Item(0).Item("Ngay_QD")).Day.ToString)
             Thang.Text = IIf(CDate(dv.Item(0).Item("Ngay_QD")).Month > 9, CDate(dv.Item(0).Item("Ngay_QD")).Month.ToString, "0" + CDate(dv.Item(0).Item("Ngay_QD")).Month.ToString)
