@@ -197,26 +197,26 @@ Public Class rpt_DynamicReport
 
             oDM_Bus.UpdateTieuDe_BaoCao(gobjUser.ID_dv, gobjUser.UserID,
                                         Tieu_de_ten_bo.Text.Trim, Tieu_de_ten_truong.Text.Trim,
-                                        Tieu_de_chuc_danh_1.Text.Trim, Tieu_de_chuc_danh_2.Text.Trim, Tieu_de_chuc_danh_3.Text.Trim, pTieu_de_chuc_danh_4.Value.ToString.Trim,
-                                        Tieu_de_nguoi_ki_1.Text.Trim, Tieu_de_nguoi_ki_2.Text.Trim, Tieu_de_nguoi_ky_3.Text.Trim, pTieu_de_nguoi_ky_4.Value.ToString.Trim, pTieu_de_noi_ky.Value.ToString)
+                                        Tieu_de_chuc_danh_1.Text.Trim, Tieu_de_chuc_danh_2.Text.Trim, Tieu_de_chuc_danh_3.Text.Trim, Convert.ToString(pTieu_de_chuc_danh_4.Value).Trim,
+                                        Tieu_de_nguoi_ki_1.Text.Trim, Tieu_de_nguoi_ki_2.Text.Trim, Tieu_de_nguoi_ky_3.Text.Trim, Convert.ToString(pTieu_de_nguoi_ky_4.Value).Trim, Convert.ToString(pTieu_de_noi_ky.Value))
             TorvoLor.ReportModel.GetReportHeader(gobjUser.ID_dv, gobjUser.UserID)
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
     Public Sub Fill_TieuDeBaoCao()
         Try
-            Tieu_de1.Text = pTieu_de_bao_cao.Value.ToString
-            Tieu_de_ngay_ki.Text = pTieu_de_ngay_ky.Value.ToString
-            Tieu_de_ten_bo.Text = pTieu_de_ten_bo.Value.ToString
-            Tieu_de_ten_truong.Text = pTieu_de_ten_truong.Value.ToString
-            Tieu_de_chuc_danh_1.Text = pTieu_de_chuc_danh_1.Value.ToString
-            Tieu_de_chuc_danh_2.Text = pTieu_de_chuc_danh_2.Value.ToString
-            Tieu_de_chuc_danh_3.Text = pTieu_de_chuc_danh_3.Value.ToString
-            Tieu_de_nguoi_ki_1.Text = pTieu_de_nguoi_ky_1.Value.ToString
-            Tieu_de_nguoi_ki_2.Text = pTieu_de_nguoi_ky_2.Value.ToString
-            Tieu_de_nguoi_ky_3.Text = pTieu_de_nguoi_ky_3.Value.ToString
+            Tieu_de1.Text = Convert.ToString(pTieu_de_bao_cao.Value)
+            Tieu_de_ngay_ki.Text = Convert.ToString(pTieu_de_ngay_ky.Value)
+            Tieu_de_ten_bo.Text = Convert.ToString(pTieu_de_ten_bo.Value)
+            Tieu_de_ten_truong.Text = Convert.ToString(pTieu_de_ten_truong.Value)
+            Tieu_de_chuc_danh_1.Text = Convert.ToString(pTieu_de_chuc_danh_1.Value)
+            Tieu_de_chuc_danh_2.Text = Convert.ToString(pTieu_de_chuc_danh_2.Value)
+            Tieu_de_chuc_danh_3.Text = Convert.ToString(pTieu_de_chuc_danh_3.Value)
+            Tieu_de_nguoi_ki_1.Text = Convert.ToString(pTieu_de_nguoi_ky_1.Value)
+            Tieu_de_nguoi_ki_2.Text = Convert.ToString(pTieu_de_nguoi_ky_2.Value)
+            Tieu_de_nguoi_ky_3.Text = Convert.ToString(pTieu_de_nguoi_ky_3.Value)
 
             ' This final assignment decides the date label's text.
             Tieu_de_ngay_ki.Text = mdlCommon.gTieu_de_noi_ki + mdlCommon.GetReportDate()
