@@ -6,6 +6,10 @@ Public Class rptMARK_BangDiemSinhVien_Sub_KyNam
     Public Sub New()
         MyBase.New()
         InitializeComponent()
+        ' Rows that share a ThongTin_Ky value form one semester group, with its own header and
+        ' footer.
+        Dim ngroup As New DevExpress.XtraReports.UI.GroupField("ThongTin_Ky")
+        Me.GroupHeader1.GroupFields.Add(ngroup)
     End Sub
 
     ''' <summary>
@@ -28,10 +32,4 @@ Public Class rptMARK_BangDiemSinhVien_Sub_KyNam
         Footer_ky.DataBindings.Add("Text", Me.DataSource, "ThongTin_Diem")
     End Sub
 
-    Private Sub GroupHeader1_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles GroupHeader1.BeforePrint
-        ' Rows that share a ThongTin_Ky value form one semester group, with its own header and
-        ' footer.
-        Dim ngroup As New DevExpress.XtraReports.UI.GroupField("ThongTin_Ky")
-        Me.GroupHeader1.GroupFields.Add(ngroup)
-    End Sub
 End Class
