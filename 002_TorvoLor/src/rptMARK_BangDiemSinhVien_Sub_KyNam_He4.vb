@@ -21,6 +21,9 @@ Public Class rptMARK_BangDiemSinhVien_Sub_KyNam_He4
         Diem_so_max.DataBindings.Add("Text", DataSource, "Diem_so_max", "{0:n1}")
         Header_ky.DataBindings.Add("Text", DataSource, "ThongTin_Ky")
         Footer_ky.DataBindings.Add("Text", DataSource, "ThongTin_Diem")
+        If GroupHeader1.GroupFields.Count = 0 Then
+            GroupHeader1.GroupFields.Add(New GroupField("ThongTin_Ky"))
+        End If
 
     End Sub
 
@@ -29,6 +32,8 @@ Public Class rptMARK_BangDiemSinhVien_Sub_KyNam_He4
         ' courses.
         Dim groupField1 As New GroupField("ThongTin_Ky")
 
-        GroupHeader1.GroupFields.Add(groupField1)
+        If GroupHeader1.GroupFields.Count = 0 Then
+            GroupHeader1.GroupFields.Add(groupField1)
+        End If
     End Sub
 End Class
