@@ -166,11 +166,4 @@ Partial Public Class rptMark_ThongKeXetLenLop_TheoKhoaHoc_Lop
 
     End Sub
 
-    Private Sub GroupHeader1_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles GroupHeader1.BeforePrint
-        ' The group field name must match the data source column that the Khoa_hoc cell is bound
-        ' to, otherwise rows are not grouped by cohort.
-        Dim group As GroupField = New GroupField("Khoa_hoc")
-        Me.GroupHeader1.GroupFields.Add(group)
-    End Sub
-
 End Class
