@@ -124,29 +124,4 @@ Partial Public Class rptPLAN_ThongKeSinhVienDangKyTinChi
 
 
     End Sub
-
-    ''' <summary>
-    ''' The four headers group on Ten_he, Ten_khoa, Khoa_hoc and Ten_lop, the same column names
-    ''' bound in binding, so a column renamed there must be renamed in these handlers too.
-    ''' </summary>
-    Private Sub GroupHeader1_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles GroupHeader1.BeforePrint
-        Dim groupTenHe As DevExpress.XtraReports.UI.GroupField = New DevExpress.XtraReports.UI.GroupField("Ten_he")
-        GroupHeader1.GroupFields.Add(groupTenHe)
-    End Sub
-
-    Private Sub GroupHeader2_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles GroupHeader2.BeforePrint
-        Dim groupTenKhoa As DevExpress.XtraReports.UI.GroupField = New DevExpress.XtraReports.UI.GroupField("Ten_khoa")
-        GroupHeader2.GroupFields.Add(groupTenKhoa)
-    End Sub
-
-    Private Sub GroupHeader3_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles GroupHeader3.BeforePrint
-        Dim groupkhoahoc As DevExpress.XtraReports.UI.GroupField = New DevExpress.XtraReports.UI.GroupField("Khoa_hoc")
-        GroupHeader3.GroupFields.Add(groupkhoahoc)
-
-    End Sub
-    Private Sub GroupHeader4_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles GroupHeader4.BeforePrint
-        Dim groupTenlop As DevExpress.XtraReports.UI.GroupField = New DevExpress.XtraReports.UI.GroupField("Ten_lop")
-        GroupHeader4.GroupFields.Add(groupTenlop)
-
-    End Sub
 End Class
