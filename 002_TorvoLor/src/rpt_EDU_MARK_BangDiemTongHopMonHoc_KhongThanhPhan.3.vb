@@ -2,9 +2,13 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc_KhongThanhPhan
     Inherits DevExpress.XtraReports.UI.XtraReport
 
     ''' <summary>
-    ''' Rows are numbered by counting Detail prints. Only this handler changes count, and an Integer
-    ''' field starts at 0, so the first row shows 1.
+    ''' Rows are numbered by counting Detail prints. count is set back to 0 each time the report
+    ''' starts building its document, so the first row shows 1.
     ''' </summary>
+    Private Sub ResetRowCount(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+        count = 0
+    End Sub
+
     Private Sub Detail_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Detail.BeforePrint
         count += 1
         TT.Text = count
