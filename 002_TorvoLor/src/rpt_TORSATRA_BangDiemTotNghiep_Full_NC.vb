@@ -96,11 +96,11 @@ Partial Public Class rpt_TORSATRA_BangDiemTotNghiep_Full_NC
         Me.Chuyen_nganh.Text = dtMain.Rows(0)("Chuyen_nganh").ToString
 
         'Du lieu bang tong hop toan khoa
-        Me.zTBCTH1.Text = Format(dtMain.Rows(0)("TBCHT_TK"), "{0:n2}")
-        Me.zSo_hoc_trinh.Text = Format(dtMain.Rows(0)("Tong_so_TC_TK"), "{0:n1}")
+        Me.zTBCTH1.Text = String.Format("{0:n2}", dtMain.Rows(0)("TBCHT_TK"))
+        Me.zSo_hoc_trinh.Text = String.Format("{0:n1}", dtMain.Rows(0)("Tong_so_TC_TK"))
         'Du lieu ve do an tot nghiep
-        Me.TBCHT_DA.Text = Format(dtMain.Rows(0)("TBCHT_DA"), "{0:n2}")
-        Me.TBCHT.Text = Format(dtMain.Rows(0)("TBCHT10"), "{0:n2}")
+        Me.TBCHT_DA.Text = String.Format("{0:n2}", dtMain.Rows(0)("TBCHT_DA"))
+        Me.TBCHT.Text = String.Format("{0:n2}", dtMain.Rows(0)("TBCHT10"))
         Me.Xep_loai_tn.Text = dtMain.Rows(0)("Xep_loai").ToString
         Me.Ten_de_tai.Text = dtMain.Rows(0)("Ten_de_tai").ToString
         Me.Ghi_chu_tot_nghiep.Text = dtMain.Rows(0)("Ghi_chu_tot_nghiep").ToString
