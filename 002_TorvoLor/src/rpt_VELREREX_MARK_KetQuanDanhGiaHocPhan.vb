@@ -63,6 +63,7 @@ Partial Public Class rpt_VELREREX_MARK_KetQuanDanhGiaHocPhan
     ByVal Tieu_de1 As String, ByVal Tieu_de2 As String, ByVal HienThi_GhiChu As Boolean)
         InitializeComponent()
 
+        Me.Tieu_de_ten_bo.Text = Tieu_de_ten_bo
         Me.Tieu_de_ten_truong.Text = Tieu_de_ten_truong
         Me.Tieu_de_phong_ban.Text = Tieu_de_phong_ban
 
@@ -126,9 +127,13 @@ Partial Public Class rpt_VELREREX_MARK_KetQuanDanhGiaHocPhan
 #Region "Event"
     ''' <summary>
     ''' Numbers each detail row as it prints, so row numbers follow print order rather than any
-    ''' field in the data source. The counter is never reset, so rendering the same report instance
-    ''' again continues from the last number instead of starting at 1.
+    ''' field in the data source. The counter is reset each time the report is rendered, so every
+    ''' rendering of the same report instance starts at 1.
     ''' </summary>
+    Private Sub Report_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+        count = 0
+    End Sub
+
     Private Sub Detail_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Detail.BeforePrint
         count = count + 1
         Me.TT.Text = CStr(count)
