@@ -444,9 +444,9 @@ Public Class TreeViewMonTinChi
                 Sql = "SELECT Ky_dang_ky, Dot  AS Ten_dot_dk FROM PLAN_HocKyDangKy_TC  ORDER BY Dot"
             End If
             dtLop = objDanhMuc.DanhMuc_Load(Sql)
-            ' When no rounds are found, the combo keeps its previous items.
+            ' When no rounds are found, the combo is left empty.
+            FillCombo(cmbKy_dang_ky, dtLop)
             If dtLop.Rows.Count > 0 Then
-                FillCombo(cmbKy_dang_ky, dtLop)
                 ' Prefers the round given at startup over the first in the list. _Ky_dang_ky is
                 ' never cleared, so every refill tries that round again.
                 If _Ky_dang_ky > 0 Then

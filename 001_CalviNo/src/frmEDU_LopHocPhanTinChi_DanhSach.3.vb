@@ -97,6 +97,7 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
         Dim linGrBrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), _
                                         gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(linGrBrush, 0, 0, Me.Width, Me.Height)
+        linGrBrush.Dispose()
     End Sub
     '-----------------------------------------------------------------------------------------------
     Private Sub cmbKy_dang_ky_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -123,9 +124,9 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
             Dim mID_mon_tc As Integer = 0
             Dim mID_mon As Integer = 0
             Dim mBoMon As Integer = 0
-            mID_mon_tc = objview(grvHocPhanTC.FocusedRowHandle).Item("ID_mon_tc")
-            mID_mon = objview(grvHocPhanTC.FocusedRowHandle).Item("ID_mon")
-            sTen_mon = objview(grvHocPhanTC.FocusedRowHandle).Item("Ten_mon")
+            mID_mon_tc = objview(grvHocPhanTC.GetDataSourceRowIndex(grvHocPhanTC.FocusedRowHandle)).Item("ID_mon_tc")
+            mID_mon = objview(grvHocPhanTC.GetDataSourceRowIndex(grvHocPhanTC.FocusedRowHandle)).Item("ID_mon")
+            sTen_mon = objview(grvHocPhanTC.GetDataSourceRowIndex(grvHocPhanTC.FocusedRowHandle)).Item("Ten_mon")
             Dim objMonHoc As New Bussines.MonHoc_Bussines
             ' Only lecturers of the course's department are offered in the lecturer lookup.
             mBoMon = objMonHoc.GetMonHoc(mID_mon).ID_bm

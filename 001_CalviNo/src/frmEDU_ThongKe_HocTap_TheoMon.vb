@@ -152,6 +152,7 @@ Public Class frmEDU_ThongKe_HocTap_TheoMon
         ' repaint.
         Dim mybrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(mybrush, 0, 0, Me.Width, Me.Height)
+        mybrush.Dispose()
     End Sub
     ''' <summary>
     ''' Creates a fresh business object and rebinds the course list. The DefaultView binding is what
@@ -331,8 +332,9 @@ Lap:
                 Dim myDataView As DataView = objMonHoc_bll.ThongKe_MonChuan_DauRa_TOEIC(mID_mon, Me.txtTuDiem_TOEIC.Text.Trim, trvLop.Get_ID_lop_checked).DefaultView
                 ' Empty strings fill the report parameters this report does not use. The TOEIC
                 ' report leaves the level name blank.
-                Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_ThongKeDiem_Mon_TheoLop", myDataView, vTitleRpt, vSubTitleRpt, "", "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_ThongKeDiem_Mon_TheoLop", myDataView, vTitleRpt, vSubTitleRpt, "", "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 ThongBao("Bạn hãy chọn các lớp cần in báo cáo thống kê!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
@@ -371,8 +373,9 @@ Lap:
                 ' Same business call as the TOEIC print. Only the threshold text differs, so the
                 ' course pass mark flows through the TOEIC-named query.
                 Dim myDataView As DataView = objMonHoc_bll.ThongKe_MonChuan_DauRa_TOEIC(mID_mon, Me.txtTuDiem.Text.Trim, trvLop.Get_ID_lop_checked).DefaultView
-                Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_ThongKeDiem_Mon_TheoLop", myDataView, vTitleRpt, vSubTitleRpt, vTenHe, "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_ThongKeDiem_Mon_TheoLop", myDataView, vTitleRpt, vSubTitleRpt, vTenHe, "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 ThongBao("Bạn hãy chọn các lớp cần in báo cáo thống kê!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub

@@ -48,6 +48,7 @@ Public Class frmEDU_ToChucThi_DongTuiTuDong_TheoPhong
         ' gBgColor2 at the bottom, on every Paint.
         Dim mGrBrush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(mGrBrush, 0, 0, Me.Width, Me.Height)
+        mGrBrush.Dispose()
     End Sub
 
     ''' <summary>
@@ -536,8 +537,9 @@ Public Class frmEDU_ToChucThi_DongTuiTuDong_TheoPhong
 
             ' If every envelope was skipped or none exist, no report window opens.
             If arrTable.Count > 0 Then
-                Dim frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_OBVIRIO_MARK_ToChucThi_BangDiemTuiPhach", arrTable, arrHeading1, arrHeading2, arrHeading3, arrHeading4, arrHeading5, arrHeading6, arrHeading7, False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_OBVIRIO_MARK_ToChucThi_BangDiemTuiPhach", arrTable, arrHeading1, arrHeading2, arrHeading3, arrHeading4, arrHeading5, arrHeading6, arrHeading7, False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 Return
             End If
@@ -656,8 +658,9 @@ Public Class frmEDU_ToChucThi_DongTuiTuDong_TheoPhong
             Next
 
             If arrTable.Count > 0 Then
-                Dim frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_OBVIRIO_MARK_ToChucThi_BangSBD_Phach", arrTable, arrHeading1, arrHeading2, arrHeading3, arrHeading4, arrHeading5, arrHeading6, arrHeading7, False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_OBVIRIO_MARK_ToChucThi_BangSBD_Phach", arrTable, arrHeading1, arrHeading2, arrHeading3, arrHeading4, arrHeading5, arrHeading6, arrHeading7, False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 Return
             End If
@@ -781,8 +784,9 @@ Public Class frmEDU_ToChucThi_DongTuiTuDong_TheoPhong
             Next
 
             If arrTable.Count > 0 Then
-                Dim frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_OBVIRIO_MARK_ToChucThi_BangSBD_PhongThi", arrTable, arrHeading1, arrHeading2, arrHeading3, arrHeading4, arrHeading5, arrHeading6, arrHeading7, False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_OBVIRIO_MARK_ToChucThi_BangSBD_PhongThi", arrTable, arrHeading1, arrHeading2, arrHeading3, arrHeading4, arrHeading5, arrHeading6, arrHeading7, False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 Return
             End If
@@ -935,8 +939,9 @@ Public Class frmEDU_ToChucThi_DongTuiTuDong_TheoPhong
             If arrTable.Count > 0 Then
                 ' The M1.2 print uses the same report file. This M1.1 version puts the envelope
                 ' number in Line3 and the room in Line5.
-                Dim frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_ToChucThi_BangDiemTuiPhach", arrTable, arrHeading1, arrHeading2, arrHeading3, arrHeading4, arrHeading5, arrHeading6, arrHeading7, False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_ToChucThi_BangDiemTuiPhach", arrTable, arrHeading1, arrHeading2, arrHeading3, arrHeading4, arrHeading5, arrHeading6, arrHeading7, False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 Return
             End If
@@ -1037,8 +1042,9 @@ Public Class frmEDU_ToChucThi_DongTuiTuDong_TheoPhong
 
             If arrTable.Count > 0 Then
                 ' This report file takes one row per paper with the student details.
-                Dim frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_ToChucThi_BangDiemTuiPhachM2", arrTable, arrHeading1, arrHeading2, arrHeading3, arrHeading4, arrHeading5, arrHeading6, arrHeading7, False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_ToChucThi_BangDiemTuiPhachM2", arrTable, arrHeading1, arrHeading2, arrHeading3, arrHeading4, arrHeading5, arrHeading6, arrHeading7, False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 Return
             End If
@@ -1146,8 +1152,9 @@ Public Class frmEDU_ToChucThi_DongTuiTuDong_TheoPhong
             Next
 
             If arrTable.Count > 0 Then
-                Dim frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_ToChucThi_BangDiemTuiPhach", arrTable, arrHeading1, arrHeading2, arrHeading3, arrHeading4, arrHeading5, arrHeading6, arrHeading7, False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_ToChucThi_BangDiemTuiPhach", arrTable, arrHeading1, arrHeading2, arrHeading3, arrHeading4, arrHeading5, arrHeading6, arrHeading7, False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 Return
             End If

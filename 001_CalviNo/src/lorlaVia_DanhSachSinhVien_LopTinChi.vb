@@ -46,6 +46,7 @@ Public Class lorlaVia_DanhSachSinhVien_LopTinChi
         ' repainted on every Paint.
         Dim mgr As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(mgr, 0, 0, Me.Width, Me.Height)
+        mgr.Dispose()
     End Sub
     ''' <summary>
     ''' Runs on every tree selection and after each delete, transfer, import or filter change, so
@@ -125,8 +126,9 @@ Public Class lorlaVia_DanhSachSinhVien_LopTinChi
                 dt.Rows(i)("Hoc_ky") = trvLopTinChi.Hoc_ky
                 dt.Rows(i)("Nam_hoc") = trvLopTinChi.Nam_hoc
             Next
-            Dim Rep As New lorlaVia_ReportView(gobjUser, "rptPLAN_DanhSachLopTinChi", dt.DefaultView, sTieude, "", "", "", "", "", "", False)
-            Rep.ShowDialog(False, Nothing)
+            Using Rep As New lorlaVia_ReportView(gobjUser, "rptPLAN_DanhSachLopTinChi", dt.DefaultView, sTieude, "", "", "", "", "", "", False)
+                Rep.ShowDialog(False, Nothing)
+            End Using
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -316,8 +318,9 @@ Public Class lorlaVia_DanhSachSinhVien_LopTinChi
                     ' The whole title, including the class and course names, is upper-cased after
                     ' it is assembled.
                     sTieude = sTieude.ToUpper
-                    Dim Rep As New lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_BangDiemDanh", dt.DefaultView, sTieude, sHe_DT, "", "", "", "", "", False)
-                    Rep.ShowDialog(False, Nothing)
+                    Using Rep As New lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_BangDiemDanh", dt.DefaultView, sTieude, sHe_DT, "", "", "", "", "", False)
+                        Rep.ShowDialog(False, Nothing)
+                    End Using
                 End If
             Else
                 Thongbao("Bạn phải chọn học phần trước", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -404,8 +407,9 @@ Public Class lorlaVia_DanhSachSinhVien_LopTinChi
                 ' The new table's own view starts unfiltered. ToTable has already dropped the rows
                 ' excluded by the ID_bien_lai filter.
                 dt.DefaultView.RowFilter = ""
-                Dim Rep As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_KetQuaThucTap", dt.DefaultView, sTieude, sThoi_gian, sChu_tri, sThu_ky, sHien_dien, sKhong_hien_dien, sVang_mat_cp, False)
-                Rep.ShowDialog(False, Nothing)
+                Using Rep As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_KetQuaThucTap", dt.DefaultView, sTieude, sThoi_gian, sChu_tri, sThu_ky, sHien_dien, sKhong_hien_dien, sVang_mat_cp, False)
+                    Rep.ShowDialog(False, Nothing)
+                End Using
             Else
                 Thongbao("Bạn phải chọn học phần trước", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
@@ -523,8 +527,9 @@ Public Class lorlaVia_DanhSachSinhVien_LopTinChi
                 ' The checked-list is non-empty here, and Split returns at least one entry, so at
                 ' least one section is always added.
                 If dssTieude.Count > 0 Then
-                    Dim Rep As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_KetQuaThucTap", dssTieude, dssThoi_gian, dssChu_tri, dssThu_ky, dssHien_dien, dssKhong_hien_dien, dssVang_mat_cp, dssNo_hoc_phi, False)
-                    Rep.ShowDialog(False, Nothing)
+                    Using Rep As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_KetQuaThucTap", dssTieude, dssThoi_gian, dssChu_tri, dssThu_ky, dssHien_dien, dssKhong_hien_dien, dssVang_mat_cp, dssNo_hoc_phi, False)
+                        Rep.ShowDialog(False, Nothing)
+                    End Using
                 Else
                     Exit Sub
                 End If
@@ -617,8 +622,9 @@ Public Class lorlaVia_DanhSachSinhVien_LopTinChi
                     dssNo_hoc_phi.Add("")
                 Next
                 If dssTieude.Count > 0 Then
-                    Dim Rep As New lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_BangDiemDanh", dssTieude, dssThoi_gian, dssChu_tri, dssThu_ky, dssHien_dien, dssKhong_hien_dien, dssVang_mat_cp, dssNo_hoc_phi, False)
-                    Rep.ShowDialog(False, Nothing)
+                    Using Rep As New lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_BangDiemDanh", dssTieude, dssThoi_gian, dssChu_tri, dssThu_ky, dssHien_dien, dssKhong_hien_dien, dssVang_mat_cp, dssNo_hoc_phi, False)
+                        Rep.ShowDialog(False, Nothing)
+                    End Using
                 Else
                     Exit Sub
                 End If
@@ -941,8 +947,9 @@ Public Class lorlaVia_DanhSachSinhVien_LopTinChi
                     dssNo_hoc_phi.Add("")
                 Next
                 If dssTieude.Count > 0 Then
-                    Dim Rep As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_KetQuaThucTap", dssTieude, dssThoi_gian, dssChu_tri, dssThu_ky, dssHien_dien, dssKhong_hien_dien, dssVang_mat_cp, dssNo_hoc_phi, False)
-                    Rep.ShowDialog(False, Nothing)
+                    Using Rep As New lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_KetQuaThucTap", dssTieude, dssThoi_gian, dssChu_tri, dssThu_ky, dssHien_dien, dssKhong_hien_dien, dssVang_mat_cp, dssNo_hoc_phi, False)
+                        Rep.ShowDialog(False, Nothing)
+                    End Using
                 Else
                     Exit Sub
                 End If
@@ -1038,8 +1045,9 @@ Public Class lorlaVia_DanhSachSinhVien_LopTinChi
                     dssNo_hoc_phi.Add("")
                 Next
                 If dssTieude.Count > 0 Then
-                    Dim Rep As New lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_BangDiemDanh", dssTieude, dssThoi_gian, dssChu_tri, dssThu_ky, dssHien_dien, dssKhong_hien_dien, dssVang_mat_cp, dssNo_hoc_phi, False)
-                    Rep.ShowDialog(False, Nothing)
+                    Using Rep As New lorlaVia_ReportView(gobjUser, "rpt_TORSATRA_MARK_BangDiemDanh", dssTieude, dssThoi_gian, dssChu_tri, dssThu_ky, dssHien_dien, dssKhong_hien_dien, dssVang_mat_cp, dssNo_hoc_phi, False)
+                        Rep.ShowDialog(False, Nothing)
+                    End Using
                 Else
                     Exit Sub
                 End If
@@ -1175,8 +1183,9 @@ Public Class lorlaVia_DanhSachSinhVien_LopTinChi
                     dssNo_hoc_phi.Add("")
                 Next
                 If dssTieude.Count > 0 Then
-                    Dim Rep As New lorlaVia_ReportView(gobjUser, "rptPLAN_DanhSachLopTinChi", dssTieude, dssThoi_gian, dssChu_tri, dssThu_ky, dssHien_dien, dssKhong_hien_dien, dssVang_mat_cp, dssNo_hoc_phi, False)
-                    Rep.ShowDialog(False, Nothing)
+                    Using Rep As New lorlaVia_ReportView(gobjUser, "rptPLAN_DanhSachLopTinChi", dssTieude, dssThoi_gian, dssChu_tri, dssThu_ky, dssHien_dien, dssKhong_hien_dien, dssVang_mat_cp, dssNo_hoc_phi, False)
+                        Rep.ShowDialog(False, Nothing)
+                    End Using
                 Else
                     Exit Sub
                 End If

@@ -75,6 +75,7 @@ Public Class lorlaVia_NhapLopTinChiTuExcel
                                         New Rectangle(0, 0, Width, Height), _
                                         gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(oBrush, 0, 0, Width, Height)
+        oBrush.Dispose()
     End Sub
     Private Sub cmdOpen_Click(ByVal sender As System.Object, _
                               ByVal e As System.EventArgs) Handles cmdOpen.Click
@@ -86,7 +87,7 @@ Public Class lorlaVia_NhapLopTinChiTuExcel
         If dlgOpenFile.ShowDialog = Windows.Forms.DialogResult.OK Then
             Me.Cursor = Cursors.WaitCursor
             xlsFileName = dlgOpenFile.FileName
-            ' Any failure to open the file is ignored and leaves the sheet list empty.
+            ' A failure to open the file is shown and leaves the sheet list empty.
             Try
                 cmbChonFile.Items.Clear()
                 ' The ACE 12.0 provider reads both .xls and .xlsx. HDR=YES makes the first row the
@@ -98,13 +99,14 @@ Public Class lorlaVia_NhapLopTinChiTuExcel
                 ' Worksheet names come back with a trailing $, e.g. Sheet1$, and are used
                 ' unchanged as table names.
                 Dim tbl As DataTable = ConnXLS.GetOleDbSchemaTable(OleDb.OleDbSchemaGuid.Tables, Nothing)
+                ConnXLS.Close()
                 If tbl.Rows.Count > 0 Then
                     FillCombo(cmbChonFile, tbl, "TABLE_NAME", "TABLE_NAME")
                 End If
                 ' Selecting the first sheet fires the sheet handler, which loads the preview.
                 If cmbChonFile.Items.Count > 0 Then cmbChonFile.SelectedIndex = 0
             Catch ex As Exception
-
+                Thongbao(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
             End Try
             Me.Cursor = Cursors.Default
         End If
@@ -120,7 +122,7 @@ Public Class lorlaVia_NhapLopTinChiTuExcel
         If (xlsFileName.Trim <> "") Then
             Try
                 ' Loader is cleared while the grid is rebound, so events raised meanwhile are
-                ' ignored. It is set again only after the read succeeds.
+                ' ignored. It is set again when the read ends.
                 Loader = False
                 grdViewDaTa.DataSource = Nothing
                 Dim ConnXLS As New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;" & _
@@ -160,6 +162,7 @@ Public Class lorlaVia_NhapLopTinChiTuExcel
                 grdViewDaTa.DataSource = myView
                 Loader = True
             Catch ex As Exception
+                Loader = True
                 Thongbao(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
             End Try
         End If

@@ -25,6 +25,7 @@ Public Class lorlaVia_PhanLoaiHocBong
         ' gBgColor2 at the bottom.
         Dim BackBrush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(BackBrush, 0, 0, Me.Width, Me.Height)
+        BackBrush.Dispose()
     End Sub
 
     Private Sub ReloadDataGridView()

@@ -32,6 +32,7 @@ Public Class lorlaVia_ThongKeDangKyTinChi_
     Private Sub lorlaVia_ThongKeDangKyTinChi__Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
         Dim br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
     Private Sub trvLop_Select() Handles trvLop.TreeNodeSelected_

@@ -211,8 +211,9 @@ Partial Public Class lorlaVia_XetTotNghiep_TongHop
             ' When nothing was ticked, or every ticked row was skipped, a prompt to select a
             ' student is shown and no viewer opens.
             If l_arrListSource.Count > 0 Then
-                Dim frm As New lorlaVia_ReportView(gobjUser, "rpt_HVBC_MARK_BangDiemSinhVien_TotNghiep_CaoHoc_New", l_arrListSource, l_arrListTitle, l_arrListCaption1, l_arrListCaption2, l_arrListCaption3, l_arrListCaption4, l_arrListCaption5, l_arrListCaption6, False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New lorlaVia_ReportView(gobjUser, "rpt_HVBC_MARK_BangDiemSinhVien_TotNghiep_CaoHoc_New", l_arrListSource, l_arrListTitle, l_arrListCaption1, l_arrListCaption2, l_arrListCaption3, l_arrListCaption4, l_arrListCaption5, l_arrListCaption6, False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 Thongbao("Bạn phải chọn Sinh viên để xem và in !", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
@@ -398,8 +399,9 @@ Partial Public Class lorlaVia_XetTotNghiep_TongHop
 
             ' Only this layout name differs from the other handler.
             If l_arrListSource.Count > 0 Then
-                Dim frm As New lorlaVia_ReportView(gobjUser, "rpt_HVBC_MARK_BangDiemSinhVien_TotNghiep_CaoHoc_New_CN", l_arrListSource, l_arrListTitle, l_arrListCaption1, l_arrListCaption2, l_arrListCaption3, l_arrListCaption4, l_arrListCaption5, l_arrListCaption6, False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New lorlaVia_ReportView(gobjUser, "rpt_HVBC_MARK_BangDiemSinhVien_TotNghiep_CaoHoc_New_CN", l_arrListSource, l_arrListTitle, l_arrListCaption1, l_arrListCaption2, l_arrListCaption3, l_arrListCaption4, l_arrListCaption5, l_arrListCaption6, False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             Else
                 Thongbao("Bạn phải chọn Sinh viên để xem và in !", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub

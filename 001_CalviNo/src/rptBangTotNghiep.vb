@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class rptBangTotNghiep
     ''' <summary>
-    ''' The view must hold at least one row, because its first row is read before binding.
+    ''' The first row of the view is read before binding; an empty view dates the diplomas today.
     ''' </summary>
     Sub New(Optional ByVal dv As DataView = Nothing)
 
@@ -13,9 +13,10 @@ Public Class rptBangTotNghiep
 
         ' Add any initialization after the InitializeComponent() call.
         Me.DataSource = dv
-        ' Only the first row's Ngay_QD dates every diploma in the batch. A DBNull or empty value
-        ' falls back to today's date.
-        If dv(0)("Ngay_QD").ToString <> "" Then
+        If dv Is Nothing Then Exit Sub
+        ' Only the first row's Ngay_QD dates every diploma in the batch. An empty view or a DBNull
+        ' or empty value falls back to today's date.
+        If dv.Count > 0 AndAlso dv(0)("Ngay_QD").ToString <> "" Then
             ' Pads to two digits, so day 6 prints "06" and day 12 prints "12".
             Ngay.Text = IIf(CDate(dv(0)("Ngay_QD")).Day > 9, CDate(dv(0)("Ngay_QD")).Day.ToString, "0" + CDate(dv(0)("Ngay_QD")).Day.ToString)
             Thang.Text = IIf(CDate(dv(0)("Ngay_QD")).Month > 9, CDate(dv(0)("Ngay_QD")).Month.ToString, "0" + CDate(dv(0)("Ngay_QD")).Month.ToString)

@@ -82,10 +82,10 @@ Partial Public Class rpt_TORSATRA_BangDiemTotNghiep_Full_NC3Nam
         Chuyen_nganh.Text = dtMain.Rows(0).Item("Chuyen_nganh").ToString
         ' Label and column names differ here: zTBCTH1 shows TBCHT_TK, zSo_hoc_trinh shows
         ' Tong_so_TC_TK, and TBCHT shows TBCHT10.
-        zTBCTH1.Text = Format(dtMain.Rows(0).Item("TBCHT_TK"), "{0:n2}")
-        zSo_hoc_trinh.Text = Format(dtMain.Rows(0).Item("Tong_so_TC_TK"), "{0:n1}")
-        TBCHT_DA.Text = Format(dtMain.Rows(0).Item("TBCHT_DA"), "{0:n2}")
-        TBCHT.Text = Format(dtMain.Rows(0).Item("TBCHT10"), "{0:n2}")
+        zTBCTH1.Text = String.Format("{0:n2}", dtMain.Rows(0).Item("TBCHT_TK"))
+        zSo_hoc_trinh.Text = String.Format("{0:n1}", dtMain.Rows(0).Item("Tong_so_TC_TK"))
+        TBCHT_DA.Text = String.Format("{0:n2}", dtMain.Rows(0).Item("TBCHT_DA"))
+        TBCHT.Text = String.Format("{0:n2}", dtMain.Rows(0).Item("TBCHT10"))
         Xep_loai_tn.Text = dtMain.Rows(0).Item("Xep_loai").ToString
         Ten_de_tai.Text = dtMain.Rows(0).Item("Ten_de_tai").ToString
         Ghi_chu_tot_nghiep.Text = dtMain.Rows(0).Item("Ghi_chu_tot_nghiep").ToString

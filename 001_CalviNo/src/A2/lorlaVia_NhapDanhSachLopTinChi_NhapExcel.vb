@@ -42,6 +42,7 @@ Public Class lorlaVia_NhapDanhSachLopTinChi_NhapExcel
         For Each r As DataRow In cn.GetOleDbSchemaTable(OleDbSchemaGuid.Tables, Nothing).Rows
             cmbChonFile.Items.Add(r("TABLE_NAME").ToString)
         Next
+        cn.Close()
         Loader = True
         If cmbChonFile.Items.Count > 0 Then cmbChonFile.SelectedIndex = 0
     End Sub
@@ -62,6 +63,7 @@ Public Class lorlaVia_NhapDanhSachLopTinChi_NhapExcel
             Dim cn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & xlsFileName & ";Extended Properties=""Excel 12.0;HDR=YES;""")
             Dim dt As New DataTable
             Call New OleDbDataAdapter("SELECT * FROM [" & cmbChonFile.Text & "]", cn).Fill(dt)
+            cn.Close()
             grdViewDanhSach.DataSource = dt
             cmbCot_ma.Items.Clear()
             For Each c As DataColumn In dt.Columns

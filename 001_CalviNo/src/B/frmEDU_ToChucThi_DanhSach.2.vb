@@ -132,6 +132,7 @@ Partial Public Class frmEDU_ToChucThi_DanhSach
     Private Sub frmEDU_ToChucThi_DanhSach_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim oBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+        oBrush.Dispose()
     End Sub
 
     ''' <summary>The term's value is "Hoc_ky|Nam_hoc"; its periods follow the programme.</summary>
@@ -325,8 +326,9 @@ Partial Public Class frmEDU_ToChucThi_DanhSach
                 sHead3 = "Môn: " & mTen_mon & " - Lần thi: " & mLan_thi & " - Đợt thi: " & mDot_thi & " - Ngày thi: " & mNgay_thi & If(Theo_phong, " - Phòng: " & mPhong_thi, "")
             End If
             dv.Sort = "Ten_mon, Lan_thi, Dot_thi, Ten_phong, So_bao_danh"
-            Dim frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, Ten_bao_cao, dv, Tieu_de, sHead2, sHead3, "", "", "", "", False)
-            frm.ShowDialog(False, Nothing)
+            Using frm As TorvoLor.lorlaVia_ReportView = New TorvoLor.lorlaVia_ReportView(gobjUser, Ten_bao_cao, dv, Tieu_de, sHead2, sHead3, "", "", "", "", False)
+                frm.ShowDialog(False, Nothing)
+            End Using
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

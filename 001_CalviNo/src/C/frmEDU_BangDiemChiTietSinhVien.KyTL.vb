@@ -45,8 +45,9 @@ Partial Public Class frmEDU_BangDiemChiTietSinhVien
                 For i As Integer = 0 To dvThongTin.Count - 1
                     dvThongTin(i)("TT") = i + 1
                 Next
-                Dim frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_TheoKy", dvThongTin, "KẾT QUẢ HỌC TẬP", "", "", "", "", "", "", False)
-                frm.ShowDialog(False, Nothing)
+                Using frm As New TorvoLor.lorlaVia_ReportView(gobjUser, "rpt_VELREREX_MARK_BangDiemSinhVien_TheoKy", dvThongTin, "KẾT QUẢ HỌC TẬP", "", "", "", "", "", "", False)
+                    frm.ShowDialog(False, Nothing)
+                End Using
             End If
         Catch ex As Exception
             Thongbao("Lỗi khi in bảng điểm sinh viên, thông tin lỗi: " & ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
