@@ -93,6 +93,29 @@ Namespace A1
         End Sub
 
         <Fact>
+        Public Sub A5_TaoMotHocPhan_ThieuSoTietNhom_KhongGhiGi()
+            Dim f = d.MoKeHoach()
+            A2.DuLieuA2.TraLoi(Of lorlaVia_LopHocPhanTinChi_TaoLop)(Sub() f.cmdAdd_One_HPTC.PerformClick(),
+                Function(dlg)
+                    dlg.cmbID_nganh.SelectedValue = d.ID_nganh
+                    Dim dv As DataView = dlg.grvHocPhanTC.DataSource
+                    Dim i As Integer = dv.Cast(Of DataRowView).ToList.FindIndex(Function(x) CInt(x("ID_mon")) = d.ID_mon2)
+                    Dim g As DataGridView = dlg.grcHocPhanTC.Controls.OfType(Of DataGridView).First
+                    g.CurrentCell = g.Rows(i).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                    dlg.txtTen_lop_tin_chi.Text = "Z" & d.Ma : dlg.txtSo_lop_tc.Text = "1" : dlg.txtSo_nhom.Text = "2" : dlg.txtSo_tiet_tuan1.Text = ""
+                    Try
+                        dlg.cmdAdd.PerformClick()
+                    Catch ex As InvalidCastException
+                        ' Without the check the empty period count fails only after the course is written.
+                    End Try
+                    dlg.Close()
+                    Return False
+                End Function)
+            Assert.True(0 = DuLieuA1.Dem("SELECT COUNT(*) FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=? AND Ky_hieu_lop_tc=?", d.Ky, "Z" & d.Ma), mdlMsg.ThongbaoCuoi)
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub A6_CapNhatPhamVi()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "E", 1)
             Dim f = d.MoKeHoach()
@@ -184,6 +207,19 @@ Namespace A1
         End Sub
 
         <Fact>
+        Public Sub A11_NgoaiDotHoc_KhongGhiDongNao()
+            Dim tc As Integer = d.HocPhan(d.ID_mon, "H", 2)
+            Dim f = MoHocPhan(tc)
+            Dim dv As DataView = f.grvLopTinChiLT_List.DataSource
+            dv(0)("So_sv_max") = 66 : dv(1)("Den_ngay") = d.Den_ngay.AddDays(1)
+            f.cmdSave_LTC.PerformClick()
+            Assert.Equal(0, DuLieuA1.Dem("SELECT COUNT(*) FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=? AND So_sv_max=66", tc))
+            f.cmdXoa_ESSPHLT.PerformClick()
+            Assert.Equal(0, DuLieuA1.Dem("SELECT COUNT(*) FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=? AND So_sv_max=66", tc))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub A12_ThemVaXoaCapTiet()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "C", 1)
             Dim f = MoHocPhan(tc)
@@ -238,6 +274,25 @@ Namespace A1
             Assert.Equal(38, DuLieuA1.Dem("SELECT Con_trong FROM PLAN_LopTinChi_TC WHERE ID_lop_tc=?", lop))
             f.SimpleButton2.PerformClick()
             Assert.Equal(sv1, DuLieuA1.Dem("SELECT ID_sv FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=?", lop))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub A22_HocPhanKhoa_KhongSuaDuoc()
+            Dim tc As Integer = d.HocPhan(d.ID_mon, "D", 1)
+            Dim f = d.MoKeHoach()
+            CType(f.grvHocPhanTC.DataSource, DataView)(0)("Chon") = True
+            f.cmdLock.PerformClick()
+            DuLieuA1.ChonHocPhan(f, tc)
+            Dim g As DataGridView = f.grcHocPhanTC.Controls.OfType(Of DataGridView).First
+            f.grvHocPhanTC.FocusedColumn = f.colKy_hieu_lop_tc
+            f.grvHocPhanTC.ShowEditor()
+            Assert.False(g.IsCurrentCellInEditMode)
+            f.grvHocPhanTC.FocusedColumn = f.colChon1
+            f.grvHocPhanTC.ShowEditor()
+            Assert.True(g.IsCurrentCellInEditMode)
+            g.CancelEdit()
+            Assert.True(f.colSo_sv_max.OptionsColumn.ReadOnly)
             f.Close()
         End Sub
 

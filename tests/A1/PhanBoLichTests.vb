@@ -42,6 +42,35 @@ Namespace A1
         End Sub
 
         <Fact>
+        Public Sub A15_PhamViHaiLop_XemTheoHocPhan_BoChon()
+            Dim tc As Integer = d.HocPhan(d.ID_mon, "V2", 1), lop As Integer = LopDau(tc)
+            Dim lop2 As Integer = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt) VALUES (?, ?, ?, ?, ?, ?)",
+                                                 "Lớp " & d.Ma & "B", d.ID_he, d.ID_khoa, DuLieuA1.Khoa_hoc, d.ID_chuyen_nganh, d.ID_dt)
+            Const SQL As String = "SELECT COUNT(*) FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc=? AND ID_lop IN (?, ?)"
+            Dim kq As New List(Of Integer)
+            Dim f = d.MoKeHoach()
+            A2.DuLieuA2.TraLoi(Of lorlaVia_PhamViDangKyLop)(Sub() f.cmdAsign_LTC.PerformClick(),
+                Function(dlg)
+                    dlg.EssToolBarTC1.cmbKy_dang_ky.ComboBox.SelectedValue = d.Ky
+                    A2.DuLieuA2.ChonNut(dlg.trvLop.trvLop, d.ID_he & "#" & DuLieuA1.Khoa_hoc & "#" & d.ID_chuyen_nganh)
+                    dlg.optKhoa.Checked = True
+                    dlg.optShowHP.Checked = True : dlg.optShowHP.Checked = False
+                    CType(dlg.grvHocPhan.DataSource, DataView).Cast(Of DataRowView).First(Function(r) CInt(r("ID_mon_tc")) = tc)("Chon") = True
+                    dlg.cmdAdd.PerformClick()
+                    kq.Add(DuLieuA1.Dem(SQL, lop, d.ID_lop, lop2))
+                    For Each r As DataRowView In CType(dlg.grvHocPhanChon.DataSource, DataView)
+                        r("Chon") = True
+                    Next
+                    dlg.cmdRemove.PerformClick()
+                    kq.Add(DuLieuA1.Dem(SQL, lop, d.ID_lop, lop2))
+                    dlg.Close()
+                    Return False
+                End Function)
+            Assert.True({2, 0}.SequenceEqual(kq), String.Join(",", kq) & " " & mdlMsg.ThongbaoCuoi)
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub A16_A17_GanLop_VaDangKyCaLop()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "H", 1), lop As Integer = LopDau(tc)
             Dim sv1 As Integer = d.SinhVien("H1"), sv2 As Integer = d.SinhVien("H2")
@@ -167,6 +196,44 @@ Namespace A1
                     Return False
                 End Function)
             Assert.Equal(0, DuLieuA1.Dem("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=? AND ID_sv=?", lop, sv))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub A24_DangKyLop_CoSinhVienDaDangKy_RoiDangKyLai()
+            Dim tc As Integer = d.HocPhan(d.ID_mon, "DL", 1), lop As Integer = LopDau(tc)
+            Dim sv1 As Integer = d.SinhVien("K1"), sv2 As Integer = d.SinhVien("K2")
+            Connect.ExecuteSql("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc) VALUES (?, ?)", sv2, lop)
+            Const DK As String = "SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=? AND ID_sv IN (?, ?)"
+            Dim kq As New List(Of Integer)
+            Dim f As lorlaVia_LopHocPhanTinChi_DanhSach = A2.DuLieuA2.MoManHinh(Of lorlaVia_LopHocPhanTinChi_DanhSach)()
+            f.cmbID_he.SelectedValue = d.ID_he : f.cmbKhoa_hoc.SelectedValue = DuLieuA1.Khoa_hoc : f.optKhoa.Checked = True
+            f.cmbID_khoa.SelectedValue = d.ID_khoa : f.cmbID_nganh.SelectedValue = d.ID_nganh : f.cmbID_chuyen_nganh.SelectedValue = d.ID_chuyen_nganh
+            A2.DuLieuA2.TraLoi(Of lorlaVia_MoHocKyDangKy)(Sub() f.cmdOpen_ky.PerformClick(),
+                Function(dlg)
+                    dlg.cmbHoc_ky.SelectedIndex = 0 : dlg.cmbNam_hoc.SelectedItem = d.Nam_hoc : dlg.cmbKy_dang_ky.SelectedValue = d.Ky
+                    dlg.cmdOpen.PerformClick()
+                    Return False
+                End Function)
+            Dim dv As DataView = f.grvHocPhanTC.DataSource
+            f.grvHocPhanTC.FocusedRowHandle = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_lop_tc")) = lop)
+            A2.DuLieuA2.TraLoi(Of frmEDU_DangKyTinChiChoLop)(Sub() f.cmdDangKy.PerformClick(),
+                Function(dlg)
+                    Dim NhapLop = Sub()
+                                      dlg.txtTen_lop.Text = "Lớp " & d.Ma
+                                      GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dlg.txtTen_lop, {New KeyEventArgs(Keys.Enter)})
+                                      kq.Add(DuLieuA1.Dem(DK, lop, sv1, sv2))
+                                  End Sub
+                    NhapLop()
+                    Connect.ExecuteSql("DELETE FROM STU_DanhSachLopTinChi WHERE ID_sv=?", sv2)
+                    NhapLop()
+                    dlg.grvDanhSach.FocusedRowHandle = 0
+                    dlg.cmdRemove.PerformClick()
+                    NhapLop()
+                    dlg.Close()
+                    Return False
+                End Function)
+            Assert.True({1, 2, 2}.SequenceEqual(kq), String.Join(",", kq) & " " & mdlMsg.ThongbaoCuoi)
             f.Close()
         End Sub
 

@@ -35,6 +35,23 @@ Namespace A2
         End Sub
 
         <Fact>
+        Public Sub A48_PhongVaHocPhiCuaTungSinhVien()
+            ' Two rooms of one section, the first name holding the second, both listed.
+            For Each phong In {New Object() {2, "-A101"}, New Object() {3, "-A10"}}
+                Dim ID_phong As Integer = Connect.Insert("INSERT INTO PLAN_PhongHoc (Ten_phong) VALUES (?)", d.Ma & phong(1))
+                Connect.ExecuteSql("INSERT INTO PLAN_ThoiKhoaBieu_TC (ID_lop_tc, ID_phong, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay) VALUES (?, ?, ?, 0, 2, '2024-01-08', '2024-04-30')", mLop(0), ID_phong, phong(0))
+            Next
+            ' A student whose section costs nothing, loaded after a paying one, gets a slip with no fee.
+            Connect.ExecuteSql("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc, ID_bien_lai, So_tien) VALUES (?, ?, 1, 0)", d.SinhVien("Em"), mLop(0))
+            f.txtMa_sv.Text = d.Ma & "Dung"
+            f.txtMa_sv.Text = d.Ma & "Em"
+            Assert.Equal(d.Ma & "-A101" & vbCrLf & d.Ma & "-A10", CType(f.grvDanhSachChon.DataSource, DataView).Table.Rows(0)("Ten_phong").ToString)
+            f.cmdPrint.PerformClick()
+            Assert.EndsWith("| 1 | 3 | 0", DevExpress.XtraReports.UI.XtraReport.LastDocumentText.Split({vbCrLf}, StringSplitOptions.None).First(Function(l) l.Contains("Trần Em")))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub A49_InPhieuDangKy()
             f.txtMa_sv.Text = d.Ma & "Dung"
             f.cmdPrint.PerformClick()

@@ -157,6 +157,23 @@ Namespace B
         End Sub
 
         <Fact>
+        Public Sub B6_B10_PK_TL_KyKhongCoDot_KhongGiuDotCu()
+            ' Term 3 of the year has no registration period, so the search finds nobody.
+            Dim pk = MoManHinh(Of frmEDU_ToChucThi_DanhSach_PhucKhao)()
+            TimKiem(pk)
+            pk.cmbHoc_ky.Text = "3"
+            pk.cmdSearch.PerformClick()
+            Assert.Equal(0, pk.grvDanhSachThi.DataRowCount)
+            pk.Close()
+            Dim tl = MoManHinh(Of frmEDU_ToChucThi_DanhSach_TrungLich)()
+            TimKiem(tl)
+            tl.cmbHoc_ky.Text = "3"
+            tl.cmdSearch.PerformClick()
+            Assert.Equal(0, tl.grvDanhSachThi.DataRowCount)
+            tl.Close()
+        End Sub
+
+        <Fact>
         Public Sub B8_B9_PK_XuatVaIn()
             Connect.ExecuteSql("UPDATE MARK_ToChucThiChiTiet_TC SET Phuc_khao = 1 WHERE ID_thi = ?", thi1)
             ' Printing is open to the exams office's accounts only.
@@ -314,6 +331,31 @@ Namespace B
             tm.Dispose()
             Assert.Equal(1, CInt(dlg.Tag))
             Assert.Equal(3, CInt(dlg.PhongThi.Rows(2)("So_sv")))
+        End Sub
+
+        <Fact>
+        Public Sub B22_PhongThi_NhapQuaTongSo()
+            Dim dt As New DataTable
+            dt.Columns.Add("ID_phong_thi", GetType(Integer)) : dt.Columns.Add("Ten_phong") : dt.Columns.Add("So_sv", GetType(Integer))
+            dt.Rows.Add(1, "P1", 0) : dt.Rows.Add(2, "P2", 0) : dt.Rows.Add(3, "P3", 0)
+            Dim dlg As New frmEDU_ToChucThi_PhongThi
+            Dim loi As Exception = Nothing
+            Dim tm = DuLieuThi.KhiMo(Of frmEDU_ToChucThi_PhongThi)(
+                Sub(x)
+                    Try
+                        x.grvPhongChon.SetRowCellValue(0, "So_sv", 4)
+                        x.grvPhongChon.SetRowCellValue(1, "So_sv", 7)
+                    Catch ex As Exception
+                        loi = ex
+                    End Try
+                    x.Close()
+                End Sub)
+            dlg.ShowDialog(dt, 10)
+            tm.Dispose()
+            ' 4 + 7 is over 10: the message asks again and the entry goes back to 0.
+            Assert.Null(loi)
+            Assert.Equal("Số sinh viên nhập không hợp lý. Bạn hãy nhập lại", mdlMsg.ThongbaoCuoi)
+            Assert.Equal(0, CInt(dt.Rows(1)("So_sv")))
         End Sub
 #End Region
     End Class

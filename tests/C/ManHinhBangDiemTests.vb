@@ -34,6 +34,27 @@ Namespace C
         End Sub
 
         <Fact>
+        Public Sub C5_C7_In_RenLuyen_TichLuySauThiLai()
+            Dim sv As Integer = d.SinhVien("TL")
+            Dim mon As Integer = d.Mon("L1", 2)
+            Dim id As Integer = d.Diem(sv, mon, 1, "2020-2021", 3)
+            Connect.ExecuteSql("INSERT INTO MARK_DiemThi_TC (ID_diem, Hoc_ky_thi, Nam_hoc_thi, Lan_thi, Diem_thi, TBCMH) VALUES (?, 2, '2020-2021', 2, 8, 8)", id)
+            d.Diem(sv, d.Mon("L2", 3), 1, "2020-2021", 7)
+            Connect.ExecuteSql("INSERT INTO STU_DiemRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Tong_diem) VALUES (?, 1, '2020-2021', 85)", sv)
+            Dim f As New CalviNo.frmEDU_BangDiemChiTietSinhVien
+            f.Show()
+            f.txtMa_sv.Text = d.Ma & "TL"
+            Goi(f, "txtMa_sv_KeyDown", f.txtMa_sv, New KeyEventArgs(Keys.Enter))
+            f.cmdPrint1.PerformClick()
+            ' The transcript carries the conduct score's grade.
+            Assert.Contains("Tốt", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+            f.cmdPrint_BGDT.PerformClick()
+            ' The failed 3 never counted among the passed subjects: (7*3 + 8*2) / 5 = 7.4.
+            Assert.Contains("ĐTB Tích lũy (Thang 10): 7.4", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub C10_C12_ChuyenDiem_TuManHinh()
             Dim sv As Integer = d.SinhVien("CD")
             d.Diem(sv, d.Mon("K1", 2), 1, "2021-2022", 8, 0)

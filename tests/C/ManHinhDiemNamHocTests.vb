@@ -51,5 +51,35 @@ Namespace C
             Assert.Contains("Lớp " & d.Ma, DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
             f.Close()
         End Sub
+
+        <Fact>
+        Public Sub C36_InThanhPhan_MonKhongTinhTBCHT()
+            Dim a As Integer = d.SinhVien("ZA")
+            Dim k As Integer = d.Mon("ZK", 2), m As Integer = d.Mon("ZM", 3)
+            ESSConnect.Connect.ExecuteSql("UPDATE PLAN_ChuongTrinhDaoTaoChiTiet SET Khong_tinh_TBCHT = 1 WHERE ID_dt = ? AND ID_mon = ?", d.ID_dt, k)
+            d.Diem(a, k, 1, "2018-2019", 5.5) : d.Diem(a, m, 1, "2018-2019", 8.2)
+            Dim g As New CalviNo.lorlaVia_TongHop_DiemNamHoc
+            g.Show()
+            g.cmbNam_hoc.Text = "2018-2019"
+            g.chkThanh_phan.Checked = True
+            Dim trv As TreeView = CType(g.TreeViewLop.GetType().GetField("_trvLop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(g.TreeViewLop), TreeView)
+            Dim q As New Queue(Of TreeNode)(trv.Nodes.Cast(Of TreeNode))
+            While q.Count > 0
+                Dim n As TreeNode = q.Dequeue()
+                If n.Text.Contains("Lớp " & d.Ma) Then trv.SelectedNode = n : Exit While
+                For Each c As TreeNode In n.Nodes : q.Enqueue(c) : Next
+            End While
+            ' Each layout with components: ZK, outside TBCHT, keeps an empty column of its own, and
+            ' ZM's components, exam and average stay under ZM.
+            For Each b As DevExpress.XtraBars.BarButtonItem In {g.cmdPrint31, g.cmdPrint3, g.cmdPrint1}
+                DevExpress.XtraReports.UI.XtraReport.LastDocumentText = ""
+                b.PerformClick()
+                Dim dong() As String = DevExpress.XtraReports.UI.XtraReport.LastDocumentText.Split({vbCrLf, vbLf}, StringSplitOptions.None)
+                Dim tren As Integer = Array.FindIndex(dong, Function(x) x.StartsWith("STT |"))
+                Dim i As Integer = Array.IndexOf(dong(tren).Split({" | "}, StringSplitOptions.None), "Môn ZK")
+                Assert.True(dong(tren + 1).Split({" | "}, StringSplitOptions.None)(i).Trim = "", b.Name & ": " & dong(tren + 1))
+            Next
+            g.Close()
+        End Sub
     End Class
 End Namespace

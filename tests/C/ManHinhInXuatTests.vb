@@ -66,6 +66,33 @@ Namespace C
         End Sub
 
         <Fact>
+        Public Sub C10_ChuyenDiem_InMoiKy_DiemTrungBinh_RenLuyen()
+            Dim sv As Integer = d.SinhVien("TB")
+            Dim a As Integer = d.Mon("TA", 3)
+            Dim b As Integer = d.Mon("TB", 2)
+            d.Diem(sv, a, 1, "2020-2021", 3)
+            d.Diem(sv, b, 1, "2020-2021", 8)
+            d.Diem(sv, d.Mon("TC", 2), 1, "2020-2021", 7)
+            d.Diem(sv, a, 2, "2020-2021", 7)
+            d.Diem(sv, b, 2, "2020-2021", 6)
+            Connect.ExecuteSql("INSERT INTO STU_DiemRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Tong_diem) VALUES (?, 2, '2020-2021', 82)", sv)
+            Dim f As New CalviNo.frmEDU_ChuyenDiemChuyenNganh
+            f.Show()
+            f.txtMa_sv.Text = d.Ma & "TB"
+            f.GetType().GetMethod("Load_BangDiem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+            ' Both term prints list the first term's subject too, not only the last term's.
+            Assert.Contains(d.Ma & "TC", VanBan(f.cmdPrint_DBC))
+            Assert.Contains(d.Ma & "TC", VanBan(f.cmdPrint_BD_Ky_TL))
+            ' TA failed (3) then passed (7): passed average (8*2 + 7*2 + 7*3) / 7 after term 2.
+            Assert.Contains("ĐTB Tích lũy (Thang 10): 7.29", VanBan(f.cmdPrint_BGDT))
+            ' Term 2 average: TA 3 on 3 credits and TB's lower retake 2 on 2.
+            Assert.Contains("ĐTB Học tập Kỳ: 2.6", VanBan(f.cmdPrint_BGTH4_Ky))
+            ' Conduct 82 is graded "Tốt" on the whole-course transcript.
+            Assert.Contains("Tốt", VanBan(f.cmdPrint_BD))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub C14_C16_ThongKeTheoMon()
             Dim a As Integer = d.SinhVien("MA")
             d.SinhVien("MB")

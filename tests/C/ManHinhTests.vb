@@ -21,6 +21,21 @@ Namespace C
         End Sub
 
         <Fact>
+        Public Sub C19_TieuChiXetLenLop_OTrong_KhongGhiGi()
+            Dim ts As New ThamSoHeThong_Bussines
+            Dim truoc As Double = Val(ts.Doc_tham_so("NamThu3_TBCTL"))
+            Dim f As New CalviNo.frmEdu_TieuChiXetLenLop
+            f.Show()
+            f.chkTBCTL_Nam3.Checked = True
+            f.txtTBCTL_Nam3.Text = (truoc + 0.1).ToString
+            f.txtTBCMH.Text = ""
+            f.cmdSave.PerformClick()
+            f.Close()
+            Assert.Contains("nhập số", CalviNo.mdlMsg.ThongbaoCuoi)
+            Assert.Equal(truoc, Val(ts.Doc_tham_so("NamThu3_TBCTL")))
+        End Sub
+
+        <Fact>
         Public Sub C39_DiemRenLuyenNam()
             Dim sv As Integer = d.SinhVien("RL")
             Connect.ExecuteSql("INSERT INTO STU_DiemRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Tong_diem) VALUES (?, 1, '2022-2023', 85), (?, 2, '2022-2023', 92), (?, 1, '2021-2022', 40)", sv, sv, sv)

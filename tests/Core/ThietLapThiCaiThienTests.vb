@@ -82,6 +82,25 @@ Public Class ThietLapThiCaiThienTests
     End Sub
 
     <Fact>
+    Public Sub B24_DongHopThoai_KhongLuu()
+        Dim f = MoManHinh()
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim dlg = Application.OpenForms.OfType(Of lorlaVia_ThietLapThamSo_DangKyThiCaiThien).FirstOrDefault
+                               If dlg Is Nothing OrElse Not dlg.Visible Then Exit Sub
+                               dlg.cmbHoc_ky.SelectedValue = 3
+                               dlg.cmbNam_hoc.SelectedValue = Today.Year - 10
+                               ' Closed by the window's own close box, not the close button.
+                               dlg.Close()
+                           End Sub
+        t.Start()
+        f.cmdAdd.PerformClick()
+        t.Stop()
+        Assert.Equal(0, CInt(Connect.Scalar("SELECT COUNT(*) FROM PLAN_tochucthiquydinhdangky WHERE Nam_hoc=?", mNam_hoc)))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub B25_Xoa()
         ThemKy(1)
         ThemKy(2)

@@ -117,6 +117,28 @@ Namespace D
         End Sub
 
         <Fact>
+        Public Sub D4_XetTheoXuat_SoXuatConLai()
+            Connect.ExecuteSql("UPDATE STU_QuyHocBongPhanBo SET So_tien = 6000000 WHERE ID_phan_bo = ?", ID_phan_bo)
+            Dim f = XetXong()
+            ' By count, the two awards go to the excellent and the very good student: none is left.
+            f.chkXet_Xuat_Tien.Checked = True
+            f.cmdProcess.PerformClick()
+            Assert.Equal({d.Ma & "S0", d.Ma & "S1"}, Cot(f, "Ma_sv"))
+            Assert.Equal("0", f.txtSoxuat_con.Text)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub D2_XemDanhSachKhac_KhongXetLai()
+            Dim f = XetXong()
+            ' The allocation is lowered after the review: looking at another list does not apply it.
+            Connect.ExecuteSql("UPDATE STU_QuyHocBongPhanBo SET So_tien = 5000000 WHERE ID_phan_bo = ?", ID_phan_bo)
+            f.optChua_xet.Checked = True
+            Assert.Equal(2, CotSo("SELECT COUNT(*) FROM ACC_DanhSachHocBong WHERE ID_phan_bo = ? AND Duoc_nhan_hb = 1", ID_phan_bo))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub D6_D7_HopThoai()
             Dim f = MoXetHocBong()
             Dim tm = DuLieuThi.KhiMo(Of lorlaVia_LoaiQuyHocBong)(
@@ -207,6 +229,29 @@ Namespace D
             f.grdViewLoaiHB.CurrentCell = f.grdViewLoaiHB.Rows(0).Cells(0)
             f.cmdDelete.PerformClick()
             Assert.Equal(0, CotSo("SELECT COUNT(*) FROM STU_LoaiHocBong WHERE Ma_dt = ?", d.Ma))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub D17_ThemLoaiHocBong_TrungHoacChuaChon()
+            Connect.ExecuteSql("DELETE FROM STU_LoaiHocBong")
+            Connect.ExecuteSql("INSERT INTO STU_LoaiHocBong (Ma_dt, ID_he, ID_xep_loai_hb, HB_HT) VALUES (?, ?, 1, 900000)", d.Ma, d.ID_he)
+            Dim main As New lorlaVia_Main
+            main.Show()
+            Dim f = CType(main.MoManHinh("lorlaVia_PhanLoaiHocBongTheoHocPhi"), lorlaVia_PhanLoaiHocBongTheoHocPhi)
+            ' With no programme chosen nothing is saved.
+            f.cmdAdd.PerformClick()
+            f.cmbID_he.SelectedIndex = -1
+            f.txtSo_tien.Text = "500000"
+            f.cmdSave.PerformClick()
+            Assert.Equal(1, CotSo("SELECT COUNT(*) FROM STU_LoaiHocBong"))
+            ' The same type again is refused, and the grid keeps one row.
+            f.cmbID_he.SelectedValue = d.ID_he
+            f.cmbLoai_HB.SelectedValue = 1
+            f.txtSo_tien.Text = "500000"
+            f.cmdSave.PerformClick()
+            Assert.Equal("Loại học bổng đã tồn tại bạn không thể thêm mới !", mdlMsg.ThongbaoCuoi)
+            Assert.Equal(1, f.grdViewLoaiHB.Rows.Count)
             f.Close()
         End Sub
     End Class

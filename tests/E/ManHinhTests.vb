@@ -71,6 +71,23 @@ Namespace E
         End Sub
 
         <Fact>
+        Public Sub E24_MienHoc_GhiChu_GiuLai()
+            Dim mon1 As Integer = d.Mon("QP3", 2), mon2 As Integer = d.Mon("QP4", 2)
+            Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (2, ?, ?), (2, ?, ?)", d.ID_dt, mon1, d.ID_dt, mon2)
+            Dim sv As Integer = d.SinhVien("GC")
+            d.TotNghiep(sv, "2023-2024", 3)
+            Connect.ExecuteSql("INSERT INTO MARK_HocPhanMien (ID_sv, ID_dt, ID_mon, Mien, Ghi_chu, Ghi_chu_xet) VALUES (?, ?, ?, 1, 'Đã nộp', 'Có chứng chỉ')", sv, d.ID_dt, mon1)
+            Dim f As frmEDU_DanhSachHocPhanMienChungChi = CType(d.MoManHinh("frmEDU_DanhSachHocPhanMienChungChi"), frmEDU_DanhSachHocPhanMienChungChi)
+            DuLieuE.ChonNut(f.trvLop1.trvLop, d.ID_he & "#60#" & d.ID_chuyen_nganh)
+            f.cmbLoaiChungChi.SelectedValue = 2
+            ' The exempt subject's notes stay although the next subject has none.
+            Dim dv As DataView = CType(f.grvDanhSach.DataSource, DataView)
+            Assert.Equal("Đã nộp", dv(0)("Ghi_chu"))
+            Assert.Equal("Có chứng chỉ", dv(0)("Ghi_chu_xet"))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub E14_E15_E16_VanBang_ThongKe_Them()
             Dim mon As Integer = d.Mon("TC1", 1)
             Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (1, ?, ?)", d.ID_dt, mon)
@@ -113,6 +130,17 @@ Namespace E
             f.cmdSave.PerformClick()
             Assert.Equal(1, CInt(f.Tag))
             Assert.True(CBool(GiaTri("SELECT CoVan_duyet FROM MARK_XetTotNghiep_DangKy WHERE ID_sv = ?", sv)))
+        End Sub
+        <Fact>
+        Public Sub E29_NhapDangKy_ChuaChonCot_GiuManHinh()
+            Dim f As New lorlaVia_NhapDanhSachDangKyTotNghiep_NhapExcel
+            f.Show()
+            DuLieuE.ChonTep(TepExcel("dk.xls", {"Ma_sv"}, New Object() {d.Ma & "NK"}))
+            f.cmdOpen.PerformClick()
+            ' Without a code column chosen, the screen asks for one and stays open.
+            f.cmdSave.PerformClick()
+            Assert.False(f.IsDisposed)
+            f.Close()
         End Sub
         Private Function TepExcel(ByVal ten As String, ByVal cot() As String, ByVal ParamArray dong()() As Object) As String
             Dim tep As String = IO.Path.Combine(IO.Path.GetTempPath, d.Ma & ten)
@@ -163,7 +191,10 @@ Namespace E
                 f.cmdOpen1.PerformClick()
                 Assert.True(f.cmbChonFile1.Items.Count > 0)
                 Assert.Equal("GCN01", CType(f.grvSinhVienTN.DataSource, DataView)(0)("f_sovaoso"))
+                ' Clearing "Chọn tất cả" unticks every row; ticking it again ticks them.
                 f.chkAll.Checked = False
+                Assert.False(CBool(CType(f.grvSinhVienTN.DataSource, DataView)(0)("f_chon")))
+                f.chkAll.Checked = True
                 f.BindingContext(f.grvSinhVienTN.DataSource).EndCurrentEdit()
                 f.cmdPrint_GCN.PerformClick()
                 Assert.Contains("Lê Văn Cường", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
@@ -171,6 +202,20 @@ Namespace E
             Finally
                 DevExpress.XtraReports.UI.XtraReport.ShowWindows = True
             End Try
+        End Sub
+        <Fact>
+        Public Sub E10_InBang_GiuTenNgaySinhTiengAnh()
+            Dim tep As String = TepExcel("bang3.xlsx", {"f_hotenvn", "f_hotenta", "f_phaita", "f_ngaysinh", "f_ngaysinhta"},
+                                         New Object() {"Trần Văn Cường", "Tran Van Cuong", "Mr", "05/03/2001", "March 5, 2001"})
+            Dim f As New frmEDU_InBangChungChi
+            f.Show()
+            DuLieuE.ChonTep(tep)
+            f.cmdOpen.PerformClick()
+            ' The English name and birth date typed in the sheet are kept.
+            Dim r As DataRowView = CType(f.grvSinhVienTN.DataSource, DataView)(0)
+            Assert.Equal("Tran Van Cuong", r("f_hotenta"))
+            Assert.Equal("March 5, 2001", r("f_ngaysinhta"))
+            f.Close()
         End Sub
         <Fact>
         Public Sub E17_E18_E21_VanBang_ThongTin_SoVaoSo_Xuat()
@@ -229,7 +274,9 @@ Namespace E
             f.cmbNamKhoa.Text = Nam_hoc
             f.cmdThongKeKhoa.PerformClick()
             Assert.Equal(2, CInt(CType(f.DataGridView2.DataSource, DataTable).Rows(0)("So_cau_tra_loi")))
-            Dim tep As String = "D:DanhSachSinhVienDanhGia_Khoa_" & f.cmbKhoa.Text & Today.Day & Today.Month & Today.Year & ".xls"
+            ' The file goes to the root of drive D (under Mono, the folder "D:" in the current one).
+            Dim tep As String = "D:" & IO.Path.DirectorySeparatorChar & "DanhSachSinhVienDanhGia_Khoa_" & f.cmbKhoa.Text & Today.Day & Today.Month & Today.Year & ".xls"
+            IO.Directory.CreateDirectory("D:")
             IO.File.Delete(tep)
             f.cmdExportK.PerformClick()
             Assert.True(IO.File.Exists(tep))
@@ -375,6 +422,28 @@ Namespace E
                 DevExpress.XtraReports.UI.XtraReport.ShowWindows = True
             End Try
         End Sub
+        <Fact>
+        Public Sub E19_VanBang_InDanhSachCap_SinhVienMien()
+            Dim mon As Integer = d.Mon("TC2", 1)
+            Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (1, ?, ?)", d.ID_dt, mon)
+            Dim sv As Integer = d.SinhVien("VB5")
+            Connect.ExecuteSql("INSERT INTO MARK_HocPhanMien (ID_sv, ID_dt, ID_mon, Mien) VALUES (?, ?, ?, 1)", sv, d.ID_dt, mon)
+            DevExpress.XtraReports.UI.XtraReport.ShowWindows = False
+            Try
+                Dim f As frmEDU_VanBangChungChi = CType(d.MoManHinh("frmEDU_VanBangChungChi"), frmEDU_VanBangChungChi)
+                DuLieuE.ChonNut(f.trvLop1.trvLop, d.ID_he & "#60#" & d.ID_chuyen_nganh)
+                f.cmbLoaiChungChi.SelectedValue = 1
+                f.cmbLan_xet1.Text = "1"
+                DevExpress.XtraReports.UI.XtraReport.LastDocumentText = ""
+                ' An exempt student passes on the printed list as on the screen's.
+                f.cmdPrint_DSCap.PerformClick()
+                Assert.Contains(d.Ma & "VB5", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                f.Close()
+            Finally
+                DevExpress.XtraReports.UI.XtraReport.ShowWindows = True
+            End Try
+        End Sub
+
         <Fact>
         Public Sub E19_E20_VanBang_InDanhSach_InChungChi()
             Dim sv As Integer = d.SinhVien("VB4")

@@ -39,6 +39,21 @@ Namespace E
         End Sub
 
         <Fact>
+        Public Sub BangTotNghiep_B5_NamQuyetDinh()
+            Dim dt As New DataTable
+            For Each c As String In {"Ho_ten_vn", "Ngay_sinh_bang", "Gioi_tinh", "Ten_nganh_hoa", "Xep_hang", "Ho_ten_En", "Ngay_sinh_En", "Ten_nganh_En_hoa", "Xep_hang_En", "Ten_he_en", "So_vao_so"}
+                dt.Columns.Add(c)
+            Next
+            dt.Columns.Add("Ngay_QD", GetType(Date))
+            dt.Rows.Add("Nguyễn An", "05/03/2002", "Nam", "KẾ TOÁN", "Khá", "Nguyen An", "March 5, 2002", "ACCOUNTING", "Credit", "Full-time", "VS01", #6/15/2019#)
+            Dim rpt As New CalviNo.rptBangTotNghiep_B5(dt.DefaultView)
+            rpt.CreateDocument()
+            ' Both sides carry the decision's year, not this year.
+            Assert.Contains("2019", rpt.DocumentText)
+            Assert.DoesNotContain(Now.Year.ToString, rpt.DocumentText)
+        End Sub
+
+        <Fact>
         Public Sub E8_ThongKe_TheoXepLoai()
             d.TotNghiep(d.SinhVien("G1"), "2023-2024", 2)
             d.TotNghiep(d.SinhVien("G2"), "2023-2024", 2)

@@ -80,6 +80,36 @@ Namespace Reports
         End Sub
 
         <Fact>
+        Public Sub BangDiemTotNghiep_NC_DiemTongHop_CoSoThapPhan()
+            Dim chinh As DataTable = Bang("Ma_sv,Ho_ten,Ngay_sinh,Gioi_tinh,Khoa_hoc,Ten_lop,Ten_he,Ten_nganh,Chuyen_nganh,TBCHT_TK:Double,Tong_so_TC_TK:Double,TBCHT_DA:Double,TBCHT10:Double,Xep_loai,Ten_de_tai,Ghi_chu_tot_nghiep",
+                                          {"N8", "Phạm Tám", "", "Nam", "K1", "L1", "ĐH", "CNTT", "PM", 3.1, 120.0, 8.0, 7.5, "Khá", "Đề tài Y", ""})
+            Dim rpt As New TorvoLor.rpt_TORSATRA_BangDiemTotNghiep_Full_NC("BỘ", "TRƯỜNG", "", "", "", "", "", "", "", "", "", "Quy Nhơn", "BẢNG ĐIỂM", dtMain:=chinh)
+            rpt.SetupDatasource(Bang("Ten_mon,So_hoc_trinh,Diem_so,TBCMH,Diem_chu").DefaultView)
+            rpt.CreateDocument()
+            Assert.Contains("Tổng số tín chỉ | 120.0 | TBC toàn khóa | 3.10", rpt.DocumentText)
+            Assert.Contains("Điểm đồ án/khóa luận:  8.00  TBC hệ 10:  7.50", rpt.DocumentText)
+        End Sub
+
+        <Fact>
+        Public Sub SoThuTu_BatDauTuMot_KhiTaoLaiBaoCao()
+            Dim dt As DataTable = Bang("Ma_sv,Ho_dem,Ten,Ten_lop,Diem_chu,Diem_thi:Double,TBCMH:Double,TBCMH_Chu,Ghi_chu", {"K1", "Lê", "An", "L1", "B", 7.0, 7.0, "Bảy", ""}, {"K2", "Trần", "Bình", "L1", "C", 5.0, 5.0, "Năm", ""})
+            Dim rpt As New TorvoLor.rpt_EDU_MARK_BangDiemTongHopMonHoc_KhongThanhPhan("BỘ", "TRƯỜNG", "", "", "", "", "", "", "", "", "", "Nơi", "BẢNG ĐIỂM")
+            rpt.DataSource = dt
+            rpt.binding()
+            ' A second document (print after preview) numbers its rows from 1 again.
+            rpt.CreateDocument()
+            rpt.CreateDocument()
+            Assert.Contains(vbCrLf & "1 | K1 | Lê", rpt.DocumentText)
+            Dim kq As New TorvoLor.rpt_VELREREX_MARK_KetQuanDanhGiaHocPhan("BỘ GIÁO DỤC", "TRƯỜNG", "PHÒNG", "", "", "", "", "", "", "", "", "Nơi", "KẾT QUẢ", "", False)
+            kq.DataSource = dt
+            kq.binding()
+            kq.CreateDocument()
+            kq.CreateDocument()
+            Assert.Contains(vbCrLf & "1 | K1 | Lê", kq.DocumentText)
+            Assert.StartsWith("BỘ GIÁO DỤC", kq.DocumentText)
+        End Sub
+
+        <Fact>
         Public Sub Wellerio_HangTieuDeThuHai_ChiKhiCoTieuDe8Den10()
             TorvoLor.ReportModel.Init()
             TorvoLor.ReportModel.HeaderTable.Add("STT", New TorvoLor.CellReport("STT", 30, "", "", DevExpress.XtraPrinting.TextAlignment.MiddleCenter, "", DevExpress.XtraPrinting.BorderSide.All))
