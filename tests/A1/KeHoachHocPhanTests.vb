@@ -2,13 +2,13 @@ Imports CalviNo
 Imports ESSConnect
 
 Namespace A1
-    ''' <summary>The term plan screen (jobs A1–A14, A21–A23) as the start opens it.</summary>
+    ''' <summary>The term plan screen as the start opens it.</summary>
     <Collection("GiaoDien")>
     Public Class KeHoachHocPhanTests
         Private ReadOnly d As New DuLieuA1
 
         <Fact>
-        Public Sub A1_A3_MoKy_LocTheoPhamVi()
+        Public Sub MoKy_LocTheoPhamVi()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "K", 1)
             Dim truong As Integer = Connect.Insert("INSERT INTO PLAN_MonTinChi_TC (Ky_dang_ky, ID_mon, Ky_hieu_lop_tc) VALUES (?, ?, 'T')", d.Ky, d.ID_mon2)
             Connect.ExecuteSql("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc) VALUES (?, ?, ?)", truong, d.ID_he, DuLieuA1.Khoa_hoc)
@@ -22,7 +22,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A2_TaoKy_VaTrung()
+        Public Sub TaoKy_VaTrung()
             Dim f = A2.DuLieuA2.MoManHinh(Of frmEDU_LopHocPhanTinChi_DanhSach)()
             A2.DuLieuA2.TraLoi(Of lorlaVia_TaoHocKyDangKy)(Sub() f.cmdAdd_Ky.PerformClick(),
                 Function(dlg)
@@ -37,7 +37,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A2_SuaKyDangMo_GiuKyPhu()
+        Public Sub SuaKyDangMo_GiuKyPhu()
             Dim f = d.MoKeHoach()
             Dim ky_phu As Boolean = True
             A2.DuLieuA2.TraLoi(Of lorlaVia_TaoHocKyDangKy)(Sub() f.cmdAdd_Ky.PerformClick(),
@@ -53,7 +53,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A4_TaoNhieuHocPhan()
+        Public Sub TaoNhieuHocPhan()
             Dim f = d.MoKeHoach()
             A2.DuLieuA2.TraLoi(Of lorlaVia_LopHocPhanTinChi_TaoNhieuLop)(Sub() f.cmdAdd_Multi_HPTC.PerformClick(),
                 Function(dlg)
@@ -71,7 +71,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A5_TaoMotHocPhan()
+        Public Sub TaoMotHocPhan()
             Dim f = d.MoKeHoach()
             A2.DuLieuA2.TraLoi(Of lorlaVia_LopHocPhanTinChi_TaoLop)(Sub() f.cmdAdd_One_HPTC.PerformClick(),
                 Function(dlg)
@@ -93,7 +93,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A5_TaoMotHocPhan_ThieuSoTietNhom_KhongGhiGi()
+        Public Sub TaoMotHocPhan_ThieuSoTietNhom_KhongGhiGi()
             Dim f = d.MoKeHoach()
             A2.DuLieuA2.TraLoi(Of lorlaVia_LopHocPhanTinChi_TaoLop)(Sub() f.cmdAdd_One_HPTC.PerformClick(),
                 Function(dlg)
@@ -116,7 +116,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A6_CapNhatPhamVi()
+        Public Sub CapNhatPhamVi()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "E", 1)
             Dim f = d.MoKeHoach()
             DuLieuA1.ChonHocPhan(f, tc)
@@ -137,7 +137,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A7_XoaHocPhan()
+        Public Sub XoaHocPhan()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "X", 2)
             Dim f = d.MoKeHoach()
             DuLieuA1.ChonHocPhan(f, tc)
@@ -149,7 +149,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A8_GhiHocPhan_TrungTenBoQua()
+        Public Sub GhiHocPhan_TrungTenBoQua()
             Dim tc1 As Integer = d.HocPhan(d.ID_mon, "A", 1), tc2 As Integer = d.HocPhan(d.ID_mon2, "B", 1)
             Dim f = d.MoKeHoach()
             Dim dv As DataView = f.grvHocPhanTC.DataSource
@@ -171,7 +171,7 @@ Namespace A1
         End Function
 
         <Fact>
-        Public Sub A9_A10_ThemVaXoaLop()
+        Public Sub ThemVaXoaLop()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "L", 1)
             Dim f = MoHocPhan(tc)
             A2.DuLieuA2.TraLoi(Of lorlaVia_LopHocPhanTinChi_ThemLop)(Sub() f.cmdAdd_LTC.PerformClick(),
@@ -191,7 +191,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A11_GhiLop_VaNgoaiDotHoc()
+        Public Sub GhiLop_VaNgoaiDotHoc()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "G", 1)
             Dim f = MoHocPhan(tc)
             Dim dv As DataView = f.grvLopTinChiLT_List.DataSource
@@ -207,7 +207,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A11_NgoaiDotHoc_KhongGhiDongNao()
+        Public Sub NgoaiDotHoc_KhongGhiDongNao()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "H", 2)
             Dim f = MoHocPhan(tc)
             Dim dv As DataView = f.grvLopTinChiLT_List.DataSource
@@ -220,7 +220,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A12_ThemVaXoaCapTiet()
+        Public Sub ThemVaXoaCapTiet()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "C", 1)
             Dim f = MoHocPhan(tc)
             Const SQL As String = "SELECT COUNT(*) FROM PLAN_ThoiKhoaBieu_TC t INNER JOIN PLAN_LopTinChi_TC l ON t.ID_lop_tc=l.ID_lop_tc WHERE l.ID_mon_tc=?"
@@ -235,7 +235,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A13_A14_XepLich_TrungPhong_XoaPhong()
+        Public Sub XepLich_TrungPhong_XoaPhong()
             Dim tc1 As Integer = d.HocPhan(d.ID_mon, "P", 1), tc2 As Integer = d.HocPhan(d.ID_mon2, "Q", 1)
             Dim f = MoHocPhan(tc1)
             Dim v = f.grvLopTinChiLT_List
@@ -259,7 +259,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A21_ChoTrong_VaTienQuyet()
+        Public Sub ChoTrong_VaTienQuyet()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "T", 1)
             Dim lop As Integer = DuLieuA1.Dem("SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=?", tc)
             Connect.ExecuteSql("UPDATE PLAN_ChuongTrinhDaoTaoChiTiet SET ID_mon_rb=?, Loai_rang_buoc=1 WHERE ID_dt=? AND ID_mon=?", d.ID_mon2, d.ID_dt, d.ID_mon)
@@ -278,7 +278,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A22_HocPhanKhoa_KhongSuaDuoc()
+        Public Sub HocPhanKhoa_KhongSuaDuoc()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "D", 1)
             Dim f = d.MoKeHoach()
             CType(f.grvHocPhanTC.DataSource, DataView)(0)("Chon") = True
@@ -297,7 +297,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A22_A23_KhoaVaIn()
+        Public Sub KhoaVaIn()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "K", 1)
             Dim f = d.MoKeHoach()
             CType(f.grvHocPhanTC.DataSource, DataView)(0)("Chon") = True

@@ -3,7 +3,7 @@ Imports ESSConnect
 Imports ESS.Bussines
 
 Namespace A1
-    ''' <summary>Scopes, class links, timetables, imports and the planning dialogs (jobs A15–A30).</summary>
+    ''' <summary>Scopes, class links, timetables, imports and the planning dialogs.</summary>
     <Collection("GiaoDien")>
     Public Class PhanBoLichTests
         Private ReadOnly d As New DuLieuA1
@@ -18,7 +18,7 @@ Namespace A1
         End Function
 
         <Fact>
-        Public Sub A15_PhamViLopHanhChinh()
+        Public Sub PhamViLopHanhChinh()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "V", 1), lop As Integer = LopDau(tc)
             Dim f = d.MoKeHoach()
             Const SQL As String = "SELECT COUNT(*) FROM PLAN_PhamViDangKyLop_TC WHERE ID_lop_tc=? AND ID_lop=?"
@@ -42,7 +42,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A15_PhamViHaiLop_XemTheoHocPhan_BoChon()
+        Public Sub PhamViHaiLop_XemTheoHocPhan_BoChon()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "V2", 1), lop As Integer = LopDau(tc)
             Dim lop2 As Integer = Connect.Insert("INSERT INTO STU_Lop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt) VALUES (?, ?, ?, ?, ?, ?)",
                                                  "Lớp " & d.Ma & "B", d.ID_he, d.ID_khoa, DuLieuA1.Khoa_hoc, d.ID_chuyen_nganh, d.ID_dt)
@@ -71,7 +71,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A16_A17_GanLop_VaDangKyCaLop()
+        Public Sub GanLop_VaDangKyCaLop()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "H", 1), lop As Integer = LopDau(tc)
             Dim sv1 As Integer = d.SinhVien("H1"), sv2 As Integer = d.SinhVien("H2")
             Dim f = d.MoKeHoach()
@@ -100,7 +100,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A18_PhamViHocPhan()
+        Public Sub PhamViHocPhan()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "S", 1)
             Dim f = d.MoKeHoach()
             A2.DuLieuA2.TraLoi(Of lorlaVia_PhamViDangKyHocPhan)(Sub() f.cmdAsign_HPTC.PerformClick(),
@@ -119,7 +119,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A19_ThoiKhoaBieuPhong()
+        Public Sub ThoiKhoaBieuPhong()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "B", 1)
             Dim plan As New Scheduling_Bussines(d.Ky)
             Dim sk As Integer = CInt(plan.DanhSachLopTinChi(tc).Rows(0)("idx_sk"))
@@ -135,7 +135,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A20_NhapDangKyTuExcel()
+        Public Sub NhapDangKyTuExcel()
             Dim sv1 As Integer = d.SinhVien("I1"), sv2 As Integer = d.SinhVien("I2")
             Dim tep As String = IO.Path.Combine(IO.Path.GetTempPath, d.Ma & "_dk.xls")
             Dim wb As New NPOI.HSSF.UserModel.HSSFWorkbook
@@ -170,7 +170,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A24_A25_DangKyLopHanhChinh_VaHuy()
+        Public Sub DangKyLopHanhChinh_VaHuy()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "D", 1), lop As Integer = LopDau(tc)
             Dim sv As Integer = d.SinhVien("D1")
             Dim f As lorlaVia_LopHocPhanTinChi_DanhSach = A2.DuLieuA2.MoManHinh(Of lorlaVia_LopHocPhanTinChi_DanhSach)()
@@ -200,7 +200,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A24_DangKyLop_CoSinhVienDaDangKy_RoiDangKyLai()
+        Public Sub DangKyLop_CoSinhVienDaDangKy_RoiDangKyLai()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "DL", 1), lop As Integer = LopDau(tc)
             Dim sv1 As Integer = d.SinhVien("K1"), sv2 As Integer = d.SinhVien("K2")
             Connect.ExecuteSql("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc) VALUES (?, ?)", sv2, lop)
@@ -238,7 +238,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A26_PhanGiaoVien()
+        Public Sub PhanGiaoVien()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "GV", 1)
             Dim f = d.MoKeHoach()
             Dim luu As Boolean = False
@@ -258,7 +258,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A27_A28_ThongKePhong_XuatExcel()
+        Public Sub ThongKePhong_XuatExcel()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "TP", 1)
             Dim plan As New Scheduling_Bussines(d.Ky)
             plan.UpdateTKB(CInt(plan.DanhSachLopTinChi(tc).Rows(0)("idx_sk")), 1, 0, 0, 3, d.ID_phong, 0)
@@ -280,7 +280,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A29_SuaSuKien()
+        Public Sub SuaSuKien()
             Dim f As New lorlaVia_SuKienThayDoi
             f.objLtc = New QuaroRex.MellaTra With {.Ten_lop_tc = "L1", .Ten_mon = "Môn", .ID_phong = d.ID_phong, .Ca_hoc = 1, .So_sv_max = 40, .So_sv_min = 10, .So_tiet_tuan = 3}
             A2.DuLieuA2.TraLoi(Of lorlaVia_SuKienThayDoi)(Sub() f.ShowDialog(),
@@ -295,7 +295,7 @@ Namespace A1
         End Sub
 
         <Fact>
-        Public Sub A30_ThemSuKienKhac()
+        Public Sub ThemSuKienKhac()
             Dim plan As New Scheduling_Bussines(d.Ky)
             Dim f As New lorlaVia_ThemSuKienKhac(plan, d.ID_phong, 2, 1, 2, 4)
             A2.DuLieuA2.TraLoi(Of lorlaVia_ThemSuKienKhac)(Sub() f.ShowDialog(),

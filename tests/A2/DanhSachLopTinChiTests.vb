@@ -3,7 +3,7 @@ Imports ESS.Bussines
 Imports ESSConnect
 
 Namespace A2
-    ''' <summary>Section students (job A48) through the registration classes.</summary>
+    ''' <summary>Section students through the registration classes.</summary>
     <Collection("GiaoDien")>
     Public Class DanhSachLopTinChiTests
         Private ReadOnly d As New DuLieuA2
@@ -22,7 +22,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A48_LopDaDangKy_VaThoiKhoaBieu()
+        Public Sub LopDaDangKy_VaThoiKhoaBieu()
             Connect.ExecuteSql("INSERT INTO PLAN_ThoiKhoaBieu_TC (ID_lop_tc, Thu, Tiet, So_tiet, Tu_ngay, Den_ngay) VALUES (?, 1, 0, 3, '2024-01-08', '2024-04-30')", mLop(0))
             Dim p As New PortalDangKyLopTinChi_Bussines
             Dim lop As DataTable = p.DanhSachLopDaDangKy(mSv(0), mKy, "")

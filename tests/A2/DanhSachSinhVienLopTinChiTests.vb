@@ -2,7 +2,7 @@ Imports CalviNo
 Imports ESSConnect
 
 Namespace A2
-    ''' <summary>A section's students (jobs A34–A44) through lorlaVia_DanhSachSinhVien_LopTinChi as the start opens it.</summary>
+    ''' <summary>A section's students through lorlaVia_DanhSachSinhVien_LopTinChi as the start opens it.</summary>
     <Collection("GiaoDien")>
     Public Class DanhSachSinhVienLopTinChiTests
         Private ReadOnly d As New DuLieuA2
@@ -37,7 +37,7 @@ Namespace A2
         End Function
 
         <Fact>
-        Public Sub A34_ChonLop_DanhSach_LocDaNopHocPhi()
+        Public Sub ChonLop_DanhSach_LocDaNopHocPhi()
             Dim dv = MoLop(mLop(0))
             Assert.Equal(2, dv.Count)
             Assert.Equal("TỔNG SỐ SINH VIÊN: 2", f.grvDanhSach.ViewCaption)
@@ -49,7 +49,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A35_XoaSinhVienDanhDau()
+        Public Sub XoaSinhVienDanhDau()
             Dim dv = MoLop(mLop(0))
             Chon(dv, mSv(1))
             f.cmdDelete.PerformClick()
@@ -59,7 +59,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A36_ChuyenLop()
+        Public Sub ChuyenLop()
             Dim dv = MoLop(mLop(0))
             Chon(dv, mSv(0)) : Chon(dv, mSv(1))
             DuLieuA2.TraLoi(Of lorlaVia_DanhSachLopTinChi_New)(Sub() f.cmdChuyen_lop.PerformClick(),
@@ -76,7 +76,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A37_A40_CacBanIn()
+        Public Sub CacBanIn()
             MoLop(mLop(0))
             f.cmdPrint_DanhSach.PerformClick()
             Assert.Contains(d.Ma & "Binh", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
@@ -96,7 +96,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A41_A42_XuatExcel()
+        Public Sub XuatExcel()
             MoLop(mLop(0))
             Dim truoc As Date = Now.AddSeconds(-1)
             f.cmdExport.PerformClick()
@@ -113,7 +113,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A43_NhapTuExcel()
+        Public Sub NhapTuExcel()
             Dim sv As Integer = d.SinhVien("Cuong")
             Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "A2_" & d.Ma & ".xls")
             Dim wb As New NPOI.HSSF.UserModel.HSSFWorkbook
@@ -139,7 +139,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A44_KiemTraDangKy_DatLaiCoHocLai()
+        Public Sub KiemTraDangKy_DatLaiCoHocLai()
             ' An's earlier registration of the course makes this one a retake; Binh's is a first one.
             Dim ky_truoc As Integer = d.KyDangKy(2, 1)
             Connect.ExecuteSql("UPDATE PLAN_HocKyDangKy_TC SET Ky_dang_ky=? WHERE Ky_dang_ky=?", mKy - 100000, ky_truoc)

@@ -2,7 +2,7 @@ Imports CalviNo
 Imports ESSConnect
 
 Namespace A2
-    ''' <summary>A student's registrations and slips (jobs A48, A49) through lorlaVia_InThoiKhoaBieuSinhVien.</summary>
+    ''' <summary>A student's registrations and slips through lorlaVia_InThoiKhoaBieuSinhVien.</summary>
     <Collection("GiaoDien")>
     Public Class InThoiKhoaBieuSinhVienTests
         Private ReadOnly d As New DuLieuA2
@@ -25,7 +25,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A48_LopDaDangKyCuaSinhVien()
+        Public Sub LopDaDangKyCuaSinhVien()
             f.txtMa_sv.Text = d.Ma & "Dung"
             Dim dt As DataTable = CType(f.grvDanhSachChon.DataSource, DataView).Table
             Assert.Equal(1, dt.Rows.Count)
@@ -35,7 +35,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A48_PhongVaHocPhiCuaTungSinhVien()
+        Public Sub PhongVaHocPhiCuaTungSinhVien()
             ' Two rooms of one section, the first name holding the second, both listed.
             For Each phong In {New Object() {2, "-A101"}, New Object() {3, "-A10"}}
                 Dim ID_phong As Integer = Connect.Insert("INSERT INTO PLAN_PhongHoc (Ten_phong) VALUES (?)", d.Ma & phong(1))
@@ -52,7 +52,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A49_InPhieuDangKy()
+        Public Sub InPhieuDangKy()
             f.txtMa_sv.Text = d.Ma & "Dung"
             f.cmdPrint.PerformClick()
             Assert.Contains("KỲ ĐĂNG KÝ: ĐỢT 1", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)

@@ -2,7 +2,7 @@ Imports CalviNo
 Imports ESSConnect
 
 Namespace A2
-    ''' <summary>Other plans (jobs A31–A33) through lorlaVia_KeHoachKhacList as the start opens it.</summary>
+    ''' <summary>Other plans through lorlaVia_KeHoachKhacList as the start opens it.</summary>
     <Collection("GiaoDien")>
     Public Class KeHoachKhacTests
         Private ReadOnly d As New DuLieuA2
@@ -23,7 +23,7 @@ Namespace A2
         End Function
 
         <Fact>
-        Public Sub A31_LietKe_LocTheoHocKy()
+        Public Sub LietKe_LocTheoHocKy()
             Them(1, "L1")
             Them(2, "L2")
             Dim f = MoManHinh()
@@ -35,7 +35,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A32_Them_VaSua()
+        Public Sub Them_VaSua()
             Dim f = MoManHinh()
             f.cmbHoc_ky.SelectedValue = 1
             DuLieuA2.TraLoi(Of lorlaVia_KeHoachKhacAdd)(Sub() f.cmdAdd.PerformClick(),
@@ -64,7 +64,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A32_Them_TrungKyHieu_BiTuChoi()
+        Public Sub Them_TrungKyHieu_BiTuChoi()
             Them(1, "DUP")
             Dim tu_ngay As Date = CDate(Connect.Scalar("SELECT Tu_ngay FROM PLAN_KeHoachKhac WHERE Nam_hoc=? AND Ky_hieu='DUP'", d.Nam_hoc))
             Dim f = MoManHinh()
@@ -87,7 +87,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A33_Xoa()
+        Public Sub Xoa()
             Dim id As Integer = Them(2, "XOA")
             Dim f = MoManHinh()
             f.cmbHoc_ky.SelectedValue = 2

@@ -2,7 +2,7 @@ Imports CalviNo
 Imports ESSConnect
 
 Namespace A2
-    ''' <summary>Thesis enrolment (jobs A45–A47) through lorlaVia_DangKyLopHocPhanTinChi_LuanVanTotNghiep as the start opens it.</summary>
+    ''' <summary>Thesis enrolment through lorlaVia_DangKyLopHocPhanTinChi_LuanVanTotNghiep as the start opens it.</summary>
     <Collection("GiaoDien")>
     Public Class LuanVanTotNghiepTests
         Private ReadOnly d As New DuLieuA2
@@ -34,7 +34,7 @@ Namespace A2
         End Function
 
         <Fact>
-        Public Sub A45_DangKySinhVienLuanVanVaoLop()
+        Public Sub DangKySinhVienLuanVanVaoLop()
             Assert.Equal(2, CType(f.grvHocPhanTC.DataSource, DataView).Count)
             ChonLop(mLop(0))
             f.cmdDangKy.PerformClick()
@@ -49,7 +49,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A46_DangKyMotSinhVien_QuaTimKiem()
+        Public Sub DangKyMotSinhVien_QuaTimKiem()
             f.cmdDangKy_SV.PerformClick()
             Assert.Equal("Bạn hãy chọn sinh viên để đăng ký", mdlMsg.ThongbaoCuoi)
             DuLieuA2.TraLoi(Of lorlaVia_TimKiemSinhVien)(Sub() f.btnSearch.PerformClick(),
@@ -68,7 +68,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A47_XoaDangKy()
+        Public Sub XoaDangKy()
             ChonLop(mLop(0))
             f.cmdDangKy.PerformClick()
             Dim dv As DataView = CType(f.grvDanhSach.DataSource, DataView)

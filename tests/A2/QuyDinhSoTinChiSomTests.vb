@@ -2,7 +2,7 @@ Imports CalviNo
 Imports ESSConnect
 
 Namespace A2
-    ''' <summary>Early-registration rules (jobs A54–A57) through lorlaVia_ThietLapThamSo_DangKyTinChiSom_DanhSach.</summary>
+    ''' <summary>Early-registration rules through lorlaVia_ThietLapThamSo_DangKyTinChiSom_DanhSach.</summary>
     <Collection("GiaoDien")>
     Public Class QuyDinhSoTinChiSomTests
         Private ReadOnly d As New DuLieuA2
@@ -26,7 +26,7 @@ Namespace A2
         End Function
 
         <Fact>
-        Public Sub A54_LietKe_LocTheoHocKy()
+        Public Sub LietKe_LocTheoHocKy()
             Them(1) : Them(2)
             Dim dv = MoManHinh()
             f.cmbHoc_ky.SelectedValue = 2
@@ -36,7 +36,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A55_Them_Trung_Sua()
+        Public Sub Them_Trung_Sua()
             Dim dv = MoManHinh()
             Dim lan As Integer = 0
             Dim GhiQuyDinh = Function(dlg As lorlaVia_ThietLapThamSo_DangKyTinChiSom)
@@ -70,7 +70,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A56_Xoa()
+        Public Sub Xoa()
             Them(1)
             Dim dv = MoManHinh()
             f.cmbHoc_ky.SelectedValue = 1
@@ -81,7 +81,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A57_PhamViDangKyHocPhan()
+        Public Sub PhamViDangKyHocPhan()
             Dim ky As Integer = d.KyDangKy(1, 1)
             Dim lop() As Integer = Nothing
             Dim ID_mon_tc As Integer = d.HocPhan(ky, "PV", 1, lop)

@@ -2,7 +2,7 @@ Imports CalviNo
 Imports ESSConnect
 
 Namespace A2
-    ''' <summary>Registration rules (jobs A50–A53) through lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach.</summary>
+    ''' <summary>Registration rules through lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach.</summary>
     <Collection("GiaoDien")>
     Public Class QuyDinhSoTinChiTests
         Private ReadOnly d As New DuLieuA2
@@ -23,7 +23,7 @@ Namespace A2
         End Function
 
         <Fact>
-        Public Sub A50_LietKe_LocTheoHe()
+        Public Sub LietKe_LocTheoHe()
             Them(61)
             Dim f = DuLieuA2.MoManHinh(Of lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach)()
             Dim dv As DataView = CType(f.grvDanhSach.DataSource, DataView)
@@ -35,7 +35,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A51_Them_SaoChep_Sua()
+        Public Sub Them_SaoChep_Sua()
             Dim f = DuLieuA2.MoManHinh(Of lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach)()
             DuLieuA2.TraLoi(Of lorlaVia_ThietLapThamSo_DangKyTinChi)(Sub() f.cmdAdd.PerformClick(),
                 Function(dlg)
@@ -74,7 +74,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A52_XoaCacDongDanhDau()
+        Public Sub XoaCacDongDanhDau()
             Them(61)
             Them(62)
             Dim f = DuLieuA2.MoManHinh(Of lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach)()
@@ -90,7 +90,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A53_MoDotDangKy()
+        Public Sub MoDotDangKy()
             Dim ky2 As Integer = d.KyDangKy(2, 1)
             Dim f = DuLieuA2.MoManHinh(Of lorlaVia_ThietLapThamSo_DangKyTinChi_DanhSach)()
             f.cmdDangKy.PerformClick()

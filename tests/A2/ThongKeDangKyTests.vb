@@ -2,7 +2,7 @@ Imports CalviNo
 Imports ESSConnect
 
 Namespace A2
-    ''' <summary>Registration statistics (jobs A58–A62) through lorlaVia_ThongKeDangKyTinChi_ as the start opens it.</summary>
+    ''' <summary>Registration statistics through lorlaVia_ThongKeDangKyTinChi_ as the start opens it.</summary>
     <Collection("GiaoDien")>
     Public Class ThongKeDangKyTests
         Private ReadOnly d As New DuLieuA2
@@ -39,7 +39,7 @@ Namespace A2
         End Function
 
         <Fact>
-        Public Sub A58_ThongKe_LopDu_LopThieu()
+        Public Sub ThongKe_LopDu_LopThieu()
             Dim v = ThongKe()
             Assert.Equal("1", f.cmbKy_dang_ky.Text)
             Assert.Equal(2, v.Count)
@@ -55,7 +55,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A59_HuyLop_VaKhoiPhuc()
+        Public Sub HuyLop_VaKhoiPhuc()
             Dim v = ThongKe()
             Dong(v, mLop(1))("Chon") = True
             Dong(v, mLop(1))("Ly_do") = "Ít sinh viên"
@@ -72,7 +72,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A60_ChuyenLop_SinhVienDaCoOLopDenKhongBiTrung()
+        Public Sub ChuyenLop_SinhVienDaCoOLopDenKhongBiTrung()
             Dim v = ThongKe()
             Dong(v, mLop(0))("Chon") = True
             Dim thoi_khoa_bieu As String = ""
@@ -91,7 +91,7 @@ Namespace A2
         End Sub
 
         <Fact>
-        Public Sub A61_In_A62_XuatExcel()
+        Public Sub In_A62_XuatExcel()
             Dim v = ThongKe()
             DevExpress.XtraReports.UI.XtraReport.ShowWindows = False
             f.cmdPrint.PerformClick()

@@ -3,7 +3,7 @@ Imports ESSConnect
 Imports DevExpress.XtraReports.UI
 
 Namespace B
-    ''' <summary>The exam screens (jobs B1–B22) as the start opens them, on exams the tests add.</summary>
+    ''' <summary>The exam screens as the start opens them, on exams the tests add.</summary>
     <Collection("GiaoDien")>
     Public Class ToChucThiTests
         Private ReadOnly d As New DuLieuThi((Today.Year - 9) & "-" & (Today.Year - 8))
@@ -49,7 +49,7 @@ Namespace B
         End Function
 
         <Fact>
-        Public Sub B1_TCT_MonThiVaPhongThi()
+        Public Sub TCT_MonThiVaPhongThi()
             Connect.ExecuteSql("INSERT INTO MARK_PhongThi_TC (ID_thi, Ten_phong, So_sv) VALUES (?, 'P1', 3)", thi1)
             Dim f = MoToChucThi()
             Assert.Equal(2, f.grvMonThi.RowCount)
@@ -60,7 +60,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B2_TCT_ChonPhongThi_XepSinhVien()
+        Public Sub TCT_ChonPhongThi_XepSinhVien()
             Dim p1 As Integer = Connect.Insert("INSERT INTO PLAN_PhongHoc (So_phong) VALUES (?)", d.Ma & "-101")
             Dim p2 As Integer = Connect.Insert("INSERT INTO PLAN_PhongHoc (So_phong) VALUES (?)", d.Ma & "-102")
             Dim f = MoToChucThi()
@@ -83,7 +83,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B3_TCT_KhoaMoKhoa()
+        Public Sub TCT_KhoaMoKhoa()
             Dim f = MoToChucThi()
             f.grvMonThi.FocusedRowHandle = 0
             f.cmdLock.PerformClick()
@@ -96,7 +96,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B4_TCT_XuatTatCa()
+        Public Sub TCT_XuatTatCa()
             Dim f = MoToChucThi()
             Dim luc As Date = Now.AddSeconds(-1)
             f.cmdExport_All.PerformClick()
@@ -106,7 +106,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B5_TCT_InDanhSachPhongThi()
+        Public Sub TCT_InDanhSachPhongThi()
             Connect.ExecuteSql("UPDATE MARK_ToChucThiChiTiet_TC SET ID_phong_thi = ? WHERE ID_thi = ?",
                                Connect.Insert("INSERT INTO MARK_PhongThi_TC (ID_thi, Ten_phong, So_sv) VALUES (?, 'P1', 3)", thi1), thi1)
             Dim f = MoToChucThi()
@@ -142,7 +142,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B6_B7_PK_TimVaDangKyPhucKhao()
+        Public Sub PK_TimVaDangKyPhucKhao()
             Dim f = MoManHinh(Of frmEDU_ToChucThi_DanhSach_PhucKhao)()
             TimKiem(f)
             Assert.Equal(4, f.grvDanhSachThi.DataRowCount)
@@ -157,7 +157,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B6_B10_PK_TL_KyKhongCoDot_KhongGiuDotCu()
+        Public Sub PK_TL_KyKhongCoDot_KhongGiuDotCu()
             ' Term 3 of the year has no registration period, so the search finds nobody.
             Dim pk = MoManHinh(Of frmEDU_ToChucThi_DanhSach_PhucKhao)()
             TimKiem(pk)
@@ -174,7 +174,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B8_B9_PK_XuatVaIn()
+        Public Sub PK_XuatVaIn()
             Connect.ExecuteSql("UPDATE MARK_ToChucThiChiTiet_TC SET Phuc_khao = 1 WHERE ID_thi = ?", thi1)
             ' Printing is open to the exams office's accounts only.
             gobjUser.UserName = "ADMINUSER"
@@ -190,7 +190,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B10_B11_TL_TimVaHoanThi()
+        Public Sub TL_TimVaHoanThi()
             Dim f = MoManHinh(Of frmEDU_ToChucThi_DanhSach_TrungLich)()
             TimKiem(f)
             Assert.Equal(4, f.grvDanhSachThi.DataRowCount)
@@ -203,7 +203,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B12_TL_ThemMonThiBu()
+        Public Sub TL_ThemMonThiBu()
             Connect.ExecuteSql("UPDATE MARK_ToChucThiChiTiet_TC SET Hoan_thi = 1 WHERE ID_thi = ? AND ID_sv = ?", thi1, sv3)
             Dim f = MoManHinh(Of frmEDU_ToChucThi_DanhSach_TrungLich)()
             TimKiem(f)
@@ -222,7 +222,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B13_TL_XuatXlsx()
+        Public Sub TL_XuatXlsx()
             Dim f = MoManHinh(Of frmEDU_ToChucThi_DanhSach_TrungLich)()
             TimKiem(f)
             Dim luc As Date = Now.AddSeconds(-1)
@@ -232,7 +232,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B14_TL_PhucKhao()
+        Public Sub TL_PhucKhao()
             Dim f = MoManHinh(Of frmEDU_ToChucThi_DanhSach_TrungLich)()
             TimKiem(f)
             For h As Integer = 0 To f.grvDanhSachThi.RowCount - 1
@@ -274,7 +274,7 @@ Namespace B
         End Function
 
         <Fact>
-        Public Sub B15_B16_DT_ChonThiVaDongTui()
+        Public Sub DT_ChonThiVaDongTui()
             Dim f = MoDongTui()
             Assert.Equal(3, f.grvDanhSachThiChon.DataRowCount)
             f.chkAll2.Checked = True
@@ -289,7 +289,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B17_B18_DT_LuuPhachVaXoaTui()
+        Public Sub DT_LuuPhachVaXoaTui()
             Connect.ExecuteSql("UPDATE MARK_ToChucThiChiTiet_TC SET Tui_so = 1, So_phach = 'X1' WHERE ID_thi = ?", thi1)
             Dim f = MoDongTui()
             f.cmbTui_thi.SelectedIndex = 0
@@ -304,7 +304,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B19_B20_DT_InTuiThi()
+        Public Sub DT_InTuiThi()
             Connect.ExecuteSql("UPDATE MARK_ToChucThiChiTiet_TC SET Tui_so = 1, So_phach = CONCAT('X', ID_sv) WHERE ID_thi = ?", thi1)
             Dim f = MoDongTui()
             Assert.Contains("PHIẾU TỔNG HỢP ĐIỂM THI", InBaoCao(Sub() f.cmdPrint_PTH.PerformClick()))
@@ -315,7 +315,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B22_PhongThi_SoConLaiVaGhi()
+        Public Sub PhongThi_SoConLaiVaGhi()
             Dim dt As New DataTable
             dt.Columns.Add("ID_phong_thi", GetType(Integer)) : dt.Columns.Add("Ten_phong") : dt.Columns.Add("So_sv", GetType(Integer))
             dt.Rows.Add(1, "P1", 0) : dt.Rows.Add(2, "P2", 0) : dt.Rows.Add(3, "P3", 0)
@@ -334,7 +334,7 @@ Namespace B
         End Sub
 
         <Fact>
-        Public Sub B22_PhongThi_NhapQuaTongSo()
+        Public Sub PhongThi_NhapQuaTongSo()
             Dim dt As New DataTable
             dt.Columns.Add("ID_phong_thi", GetType(Integer)) : dt.Columns.Add("Ten_phong") : dt.Columns.Add("So_sv", GetType(Integer))
             dt.Rows.Add(1, "P1", 0) : dt.Rows.Add(2, "P2", 0) : dt.Rows.Add(3, "P3", 0)

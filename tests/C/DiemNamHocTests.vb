@@ -2,13 +2,13 @@ Imports ESS.Bussines
 Imports ESSConnect
 
 Namespace C
-    ''' <summary>Yearly mark summary and its classifications (C35, C37, C38) through Diem_Bussines as lorlaVia_TongHop_DiemNamHoc uses it.</summary>
+    ''' <summary>Yearly mark summary and its classifications through Diem_Bussines as lorlaVia_TongHop_DiemNamHoc uses it.</summary>
     <Collection("GiaoDien")>
     Public Class DiemNamHocTests
         Private ReadOnly d As New DuLieuC
 
         <Fact>
-        Public Sub C35_C37_TongHopNam_PhanLoai()
+        Public Sub TongHopNam_PhanLoai()
             Dim a As Integer = d.SinhVien("NA"), b As Integer = d.SinhVien("NB")
             Dim m1 As Integer = d.Mon("N1", 3), m2 As Integer = d.Mon("N2", 2)
             d.Diem(a, m1, 1, "2021-2022", 9) : d.Diem(a, m2, 2, "2021-2022", 8.6)

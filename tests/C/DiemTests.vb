@@ -3,13 +3,13 @@ Imports ESS.Objects
 Imports ESSConnect
 
 Namespace C
-    ''' <summary>Marks and transcripts (C1–C3, C10, C12) through the business classes the transcript screens call.</summary>
+    ''' <summary>Marks and transcripts through the business classes the transcript screens call.</summary>
     <Collection("GiaoDien")>
     Public Class DiemTests
         Private ReadOnly d As New DuLieuC
 
         <Fact>
-        Public Sub C1_C2_HocPhan_VaChiTietTheoMon()
+        Public Sub HocPhan_VaChiTietTheoMon()
             Dim sv As Integer = d.SinhVien("A")
             Dim mon As Integer = d.Mon("TOAN", 3)
             Dim id As Integer = d.Diem(sv, mon, 1, "2020-2021", 8.2)
@@ -27,7 +27,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C3_ThemCapNhatXoaDiem()
+        Public Sub ThemCapNhatXoaDiem()
             Dim sv As Integer = d.SinhVien("B")
             Dim mon As Integer = d.Mon("LY", 2)
             Dim cls As New Diem_Bussines
@@ -56,7 +56,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C10_C12_ChuyenDiemChuyenNganh()
+        Public Sub ChuyenDiemChuyenNganh()
             Dim sv As Integer = d.SinhVien("C")
             Dim mon As Integer = d.Mon("HOA", 2)
             Dim id As Integer = d.Diem(sv, mon, 1, "2021-2022", 7, 0)
@@ -71,7 +71,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C7_BangDiemTheoKy_DiemRenLuyenCuaKy()
+        Public Sub BangDiemTheoKy_DiemRenLuyenCuaKy()
             Dim sv As Integer = d.SinhVien("D")
             d.Diem(sv, d.Mon("SU", 2), 1, "2020-2021", 5.2)
             d.Diem(sv, d.Mon("DIA", 3), 2, "2020-2021", 9)

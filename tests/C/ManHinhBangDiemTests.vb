@@ -1,7 +1,7 @@
 Imports ESSConnect
 
 Namespace C
-    ''' <summary>The transcript screens as a user drives them (C1, C2, C9, C10–C12), on rows the tests add.</summary>
+    ''' <summary>The transcript screens as a user drives them, on rows the tests add.</summary>
     <Collection("GiaoDien")>
     Public Class ManHinhBangDiemTests
         Private ReadOnly d As New DuLieuC
@@ -15,7 +15,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C1_C2_C9_BangDiem_ChiTiet_InTheoKyTichLuy()
+        Public Sub BangDiem_ChiTiet_InTheoKyTichLuy()
             Dim sv As Integer = d.SinhVien("BD")
             d.Diem(sv, d.Mon("G1", 3), 1, "2020-2021", 7.8)
             d.Diem(sv, d.Mon("G2", 2), 2, "2020-2021", 6.2)
@@ -34,7 +34,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C5_C7_In_RenLuyen_TichLuySauThiLai()
+        Public Sub In_RenLuyen_TichLuySauThiLai()
             Dim sv As Integer = d.SinhVien("TL")
             Dim mon As Integer = d.Mon("L1", 2)
             Dim id As Integer = d.Diem(sv, mon, 1, "2020-2021", 3)
@@ -55,7 +55,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C10_C12_ChuyenDiem_TuManHinh()
+        Public Sub ChuyenDiem_TuManHinh()
             Dim sv As Integer = d.SinhVien("CD")
             d.Diem(sv, d.Mon("K1", 2), 1, "2021-2022", 8, 0)
             Dim f As New CalviNo.frmEDU_ChuyenDiemChuyenNganh

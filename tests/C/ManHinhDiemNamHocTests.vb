@@ -1,5 +1,5 @@
 Namespace C
-    ''' <summary>The yearly mark summary screen as a user drives it (C35–C38), on rows the test adds.</summary>
+    ''' <summary>The yearly mark summary screen as a user drives it, on rows the test adds.</summary>
     <Collection("GiaoDien")>
     Public Class ManHinhDiemNamHocTests
         Private ReadOnly d As New DuLieuC
@@ -9,7 +9,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C35_C38_TongHop_PhanLoai_In()
+        Public Sub TongHop_PhanLoai_In()
             Dim a As Integer = d.SinhVien("YA"), b As Integer = d.SinhVien("YB")
             Dim m As Integer = d.Mon("Y1", 3)
             d.Diem(a, m, 1, "2019-2020", 9.1) : d.Diem(b, m, 2, "2019-2020", 2)
@@ -53,7 +53,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C36_InThanhPhan_MonKhongTinhTBCHT()
+        Public Sub InThanhPhan_MonKhongTinhTBCHT()
             Dim a As Integer = d.SinhVien("ZA")
             Dim k As Integer = d.Mon("ZK", 2), m As Integer = d.Mon("ZM", 3)
             ESSConnect.Connect.ExecuteSql("UPDATE PLAN_ChuongTrinhDaoTaoChiTiet SET Khong_tinh_TBCHT = 1 WHERE ID_dt = ? AND ID_mon = ?", d.ID_dt, k)

@@ -1,7 +1,7 @@
 Imports ESSConnect
 
 Namespace C
-    ''' <summary>Prints and exports of the area's screens (C4–C8, C11, C13, C14–C16, C25–C28, C30–C33, C40, C41), on rows the tests add.</summary>
+    ''' <summary>Prints and exports of the area's screens, on rows the tests add.</summary>
     <Collection("GiaoDien")>
     Public Class ManHinhInXuatTests
         Private ReadOnly d As New DuLieuC
@@ -34,7 +34,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C4_C8_C11_C13_BangDiem_InVaXuat()
+        Public Sub BangDiem_InVaXuat()
             Dim sv As Integer = d.SinhVien("IN")
             Dim mon As Integer = d.Mon("P1", 3)
             d.Diem(sv, mon, 1, "2020-2021", 8.7)
@@ -66,7 +66,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C10_ChuyenDiem_InMoiKy_DiemTrungBinh_RenLuyen()
+        Public Sub ChuyenDiem_InMoiKy_DiemTrungBinh_RenLuyen()
             Dim sv As Integer = d.SinhVien("TB")
             Dim a As Integer = d.Mon("TA", 3)
             Dim b As Integer = d.Mon("TB", 2)
@@ -93,7 +93,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C14_C16_ThongKeTheoMon()
+        Public Sub ThongKeTheoMon()
             Dim a As Integer = d.SinhVien("MA")
             d.SinhVien("MB")
             Dim mon As Integer = d.Mon("TA", 0)
@@ -112,7 +112,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C25_C33_XetLenLop_InVaXuat()
+        Public Sub XetLenLop_InVaXuat()
             Dim sv As Integer = d.SinhVien("CB")
             Dim x As New ESS.Bussines.DanhSachXetLenLop_Bussines
             x.Insert_XetLenLop_KhiTongHop(sv, 2, "2021-2022", 1, "TBCHT thấp", 10, 1.2, 12, 0.7, 1, "Năm thứ 2", "", 1.5, "", 1.2, 1.4, 2, 2, 5, 1, 12, 0, "01.0")
@@ -140,7 +140,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C40_C41_DiemRenLuyen_InVaXuat()
+        Public Sub DiemRenLuyen_InVaXuat()
             Dim sv As Integer = d.SinhVien("RX")
             Connect.ExecuteSql("INSERT INTO STU_DiemRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Tong_diem) VALUES (?, 1, '2024-2025', 66)", sv)
             Dim f As New CalviNo.lorlaVia_TongHop_DiemRenLuyenNam

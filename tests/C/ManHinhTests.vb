@@ -2,13 +2,13 @@ Imports ESS.Bussines
 Imports ESSConnect
 
 Namespace C
-    ''' <summary>Criteria dialog, conduct scores and subject statistics (C19, C39, C14–C16).</summary>
+    ''' <summary>Criteria dialog, conduct scores and subject statistics.</summary>
     <Collection("GiaoDien")>
     Public Class ManHinhTests
         Private ReadOnly d As New DuLieuC
 
         <Fact>
-        Public Sub C19_TieuChiXetLenLop_Ghi()
+        Public Sub TieuChiXetLenLop_Ghi()
             Dim f As New CalviNo.frmEdu_TieuChiXetLenLop
             f.Show()
             f.chkTBCTL_Nam3.Checked = True
@@ -21,7 +21,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C19_TieuChiXetLenLop_OTrong_KhongGhiGi()
+        Public Sub TieuChiXetLenLop_OTrong_KhongGhiGi()
             Dim ts As New ThamSoHeThong_Bussines
             Dim truoc As Double = Val(ts.Doc_tham_so("NamThu3_TBCTL"))
             Dim f As New CalviNo.frmEdu_TieuChiXetLenLop
@@ -36,7 +36,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C39_DiemRenLuyenNam()
+        Public Sub DiemRenLuyenNam()
             Dim sv As Integer = d.SinhVien("RL")
             Connect.ExecuteSql("INSERT INTO STU_DiemRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Tong_diem) VALUES (?, 1, '2022-2023', 85), (?, 2, '2022-2023', 92), (?, 1, '2021-2022', 40)", sv, sv, sv)
             Dim r As DataRow = New DiemRenLuyen_Bussines(d.ID_lop.ToString).TongHop_DiemRenLuyenNam("2022-2023").Rows(0)
@@ -47,7 +47,7 @@ Namespace C
         End Sub
 
         <Fact>
-        Public Sub C15_C16_ChuanDauRa()
+        Public Sub ChuanDauRa()
             Dim a As Integer = d.SinhVien("TA"), b As Integer = d.SinhVien("TB")
             d.SinhVien("TC")
             Dim mon As Integer = d.Mon("TOEIC", 0)

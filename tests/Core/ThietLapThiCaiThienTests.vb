@@ -2,7 +2,7 @@ Imports CalviNo
 Imports ESSConnect
 
 ''' <summary>
-''' Improvement-exam registration windows (jobs B23–B26), through the screen as the start opens it.
+''' Improvement-exam registration windows, through the screen as the start opens it.
 ''' </summary>
 <Collection("GiaoDien")>
 Public Class ThietLapThiCaiThienTests
@@ -37,7 +37,7 @@ Public Class ThietLapThiCaiThienTests
     End Sub
 
     <Fact>
-    Public Sub B23_LietKe_LocTheoHocKy()
+    Public Sub LietKe_LocTheoHocKy()
         ThemKy(1)
         ThemKy(2)
         Dim f = MoManHinh()
@@ -51,7 +51,7 @@ Public Class ThietLapThiCaiThienTests
     End Sub
 
     <Fact>
-    Public Sub B24_Them_KyMoi_VaTrung()
+    Public Sub Them_KyMoi_VaTrung()
         Dim f = MoManHinh()
         Dim lan As Integer = 0
         Dim t As New Timer With {.Interval = 50}
@@ -82,7 +82,7 @@ Public Class ThietLapThiCaiThienTests
     End Sub
 
     <Fact>
-    Public Sub B24_DongHopThoai_KhongLuu()
+    Public Sub DongHopThoai_KhongLuu()
         Dim f = MoManHinh()
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
@@ -101,7 +101,7 @@ Public Class ThietLapThiCaiThienTests
     End Sub
 
     <Fact>
-    Public Sub B25_Xoa()
+    Public Sub Xoa()
         ThemKy(1)
         ThemKy(2)
         Dim f = MoManHinh()
@@ -113,7 +113,7 @@ Public Class ThietLapThiCaiThienTests
     End Sub
 
     <Fact>
-    Public Sub B26_ChoDangKy_ChiMotKy()
+    Public Sub ChoDangKy_ChiMotKy()
         ThemKy(1)
         ThemKy(2)
         Connect.ExecuteSql("UPDATE PLAN_tochucthiquydinhdangky SET Cho_dang_ky=1 WHERE Hoc_ky=1 AND Nam_hoc=?", mNam_hoc)

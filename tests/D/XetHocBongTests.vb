@@ -4,7 +4,7 @@ Imports CalviNo.Tests.B
 
 Namespace D
     ''' <summary>
-    ''' The scholarship screens (jobs D1–D17) as the start opens them: a fund of a term with one
+    ''' The scholarship screens as the start opens them: a fund of a term with one
     ''' allocation for the tests' class, amounts per grade, and four students whose marks and
     ''' conduct give the grades 1 (excellent), 2, 3 and none.
     ''' </summary>
@@ -64,7 +64,7 @@ Namespace D
         End Function
 
         <Fact>
-        Public Sub D1_QuyVaPhanBo()
+        Public Sub QuyVaPhanBo()
             Dim f = MoXetHocBong()
             Assert.Equal(1, f.cmbID_phan_bo.Items.Count)
             Assert.Equal("2", f.txtTong_soxuat.Text)
@@ -72,10 +72,10 @@ Namespace D
         End Sub
 
         <Fact>
-        Public Sub D4_D3_D2_XetHocBong_CapTienVaDanhSach()
+        Public Sub XetHocBong_CapTienVaDanhSach()
             Dim f = XetXong()
             Assert.Equal(4, CotSo("SELECT COUNT(*) FROM ACC_DanhSachHocBong WHERE ID_phan_bo = ?", ID_phan_bo))
-            ' Two awards: the excellent and the very good student; both are paid (D3).
+            ' Two awards: the excellent and the very good student; both are paid.
             Assert.Equal(2, CotSo("SELECT COUNT(*) FROM ACC_DanhSachHocBong WHERE ID_phan_bo = ? AND HB_HT > 0 AND Duoc_nhan_hb = 1", ID_phan_bo))
             Assert.Equal({d.Ma & "S0", d.Ma & "S1"}, Cot(f, "Ma_sv"))
             f.opt_DuDK.Checked = True
@@ -86,7 +86,7 @@ Namespace D
         End Sub
 
         <Fact>
-        Public Sub D4_XetTheoTien_HetTien()
+        Public Sub XetTheoTien_HetTien()
             Connect.ExecuteSql("UPDATE STU_QuyHocBongPhanBo SET So_tien = 5000000, So_xuat = 9 WHERE ID_phan_bo = ?", ID_phan_bo)
             Dim f = XetXong()
             ' 5 months of 1,000,000 use the whole allocation, so only the excellent student is paid.
@@ -95,7 +95,7 @@ Namespace D
         End Sub
 
         <Fact>
-        Public Sub D3_BoSung_PhanTienConDu()
+        Public Sub BoSung_PhanTienConDu()
             Connect.ExecuteSql("UPDATE STU_QuyHocBongPhanBo SET So_tien = 6000000, So_xuat = 9 WHERE ID_phan_bo = ?", ID_phan_bo)
             Dim f = XetXong()
             ' 1,000,000 of the allocation is left after the excellent student's five months:
@@ -107,7 +107,7 @@ Namespace D
         End Sub
 
         <Fact>
-        Public Sub D5_XoaSinhVien()
+        Public Sub XoaSinhVien()
             Dim f = XetXong()
             f.grdView.CurrentCell = f.grdView.Rows(1).Cells("Ma_sv")
             f.cmdXoa.PerformClick()
@@ -117,7 +117,7 @@ Namespace D
         End Sub
 
         <Fact>
-        Public Sub D4_XetTheoXuat_SoXuatConLai()
+        Public Sub XetTheoXuat_SoXuatConLai()
             Connect.ExecuteSql("UPDATE STU_QuyHocBongPhanBo SET So_tien = 6000000 WHERE ID_phan_bo = ?", ID_phan_bo)
             Dim f = XetXong()
             ' By count, the two awards go to the excellent and the very good student: none is left.
@@ -129,7 +129,7 @@ Namespace D
         End Sub
 
         <Fact>
-        Public Sub D2_XemDanhSachKhac_KhongXetLai()
+        Public Sub XemDanhSachKhac_KhongXetLai()
             Dim f = XetXong()
             ' The allocation is lowered after the review: looking at another list does not apply it.
             Connect.ExecuteSql("UPDATE STU_QuyHocBongPhanBo SET So_tien = 5000000 WHERE ID_phan_bo = ?", ID_phan_bo)
@@ -139,7 +139,7 @@ Namespace D
         End Sub
 
         <Fact>
-        Public Sub D6_D7_HopThoai()
+        Public Sub HopThoai()
             Dim f = MoXetHocBong()
             Dim tm = DuLieuThi.KhiMo(Of lorlaVia_LoaiQuyHocBong)(
                 Sub(dlg)
@@ -180,7 +180,7 @@ Namespace D
         End Sub
 
         <Fact>
-        Public Sub D8_D13_InDanhSach()
+        Public Sub InDanhSach()
             Dim f = XetXong()
             Dim ma As String = d.Ma & "S0"
             f.txtSo_tin_chi_dat.Text = "5"
@@ -197,7 +197,7 @@ Namespace D
         End Sub
 
         <Fact>
-        Public Sub D14_XuatExcel()
+        Public Sub XuatExcel()
             Dim f = XetXong()
             Dim luc As Date = Now.AddSeconds(-1)
             f.cmdExport.PerformClick()
@@ -206,7 +206,7 @@ Namespace D
         End Sub
 
         <Fact>
-        Public Sub D15_D16_D17_HocPhiVaLoaiHocBong()
+        Public Sub HocPhiVaLoaiHocBong()
             Connect.ExecuteSql("INSERT INTO ACC_MucHocPhiTinChi (Nam_hoc, Hoc_ky, ID_he, So_tien, Khoa_hoc) VALUES (?, 1, ?, 350000, 60)", d.Nam_hoc, d.ID_he)
             ' The types are this test's own rows.
             Connect.ExecuteSql("DELETE FROM STU_LoaiHocBong")
@@ -233,7 +233,7 @@ Namespace D
         End Sub
 
         <Fact>
-        Public Sub D17_ThemLoaiHocBong_TrungHoacChuaChon()
+        Public Sub ThemLoaiHocBong_TrungHoacChuaChon()
             Connect.ExecuteSql("DELETE FROM STU_LoaiHocBong")
             Connect.ExecuteSql("INSERT INTO STU_LoaiHocBong (Ma_dt, ID_he, ID_xep_loai_hb, HB_HT) VALUES (?, ?, 1, 900000)", d.Ma, d.ID_he)
             Dim main As New lorlaVia_Main

@@ -3,13 +3,13 @@ Imports ESS.Objects
 Imports ESSConnect
 
 Namespace E
-    ''' <summary>Certificates (E14–E18) through LoaiChungChiDanhSachMon_Bussines and Diem_Bussines as the certificate screen calls them.</summary>
+    ''' <summary>Certificates through LoaiChungChiDanhSachMon_Bussines and Diem_Bussines as the certificate screen calls them.</summary>
     <Collection("GiaoDien")>
     Public Class ChungChiTests
         Private ReadOnly d As New DuLieuE
 
         <Fact>
-        Public Sub E15_TongHop_Dat_No_Mien()
+        Public Sub TongHop_Dat_No_Mien()
             Dim mon1 As Integer = d.Mon("GDTC1", 1), mon2 As Integer = d.Mon("GDTC2", 2)
             Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (1, ?, ?), (1, ?, ?)", d.ID_dt, mon1, d.ID_dt, mon2)
             Dim svDat As Integer = d.SinhVien("Dat"), svNo As Integer = d.SinhVien("No"), svMien As Integer = d.SinhVien("Mien")
@@ -30,7 +30,7 @@ Namespace E
         End Sub
 
         <Fact>
-        Public Sub E16_E17_E18_Them_CapNhat_Xoa()
+        Public Sub Them_CapNhat_Xoa()
             Dim sv As Integer = d.SinhVien("Cap")
             Dim cc As New LoaiChungChiDanhSachMon_Bussines(d.ID_lop.ToString, 2)
             cc.ThemMoi_ESSChungChiTheoSinhVien(New ESSLoaiChungChiDanhSachMon With {.ID_sv = sv, .ID_dt = d.ID_dt, .ID_chung_chi = 2, .Lan_xet = "1", .ID_xep_loai = 3, .TBCHT = 7.2})

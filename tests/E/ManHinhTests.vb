@@ -13,7 +13,7 @@ Namespace E
         End Function
 
         <Fact>
-        Public Sub E2_E5_E6_E9_Nganh2_DotXet_SoHieu_SoVaoSo_Khoa()
+        Public Sub Nganh2_DotXet_SoHieu_SoVaoSo_Khoa()
             Dim sv As Integer = d.SinhVien("N2")
             Connect.ExecuteSql("INSERT INTO STU_DanhSachNganh2 (ID_sv, ID_dt) VALUES (?, ?)", sv, d.ID_dt)
             d.TotNghiep(sv, "2023-2024", 3)
@@ -41,7 +41,7 @@ Namespace E
         End Sub
 
         <Fact>
-        Public Sub E22_E23_E24_E26_MienHoc_Luu_Xuat_Khoa()
+        Public Sub MienHoc_Luu_Xuat_Khoa()
             Dim mon As Integer = d.Mon("QP1", 2)
             Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (2, ?, ?)", d.ID_dt, mon)
             Dim sv As Integer = d.SinhVien("MH")
@@ -71,7 +71,7 @@ Namespace E
         End Sub
 
         <Fact>
-        Public Sub E24_MienHoc_GhiChu_GiuLai()
+        Public Sub MienHoc_GhiChu_GiuLai()
             Dim mon1 As Integer = d.Mon("QP3", 2), mon2 As Integer = d.Mon("QP4", 2)
             Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (2, ?, ?), (2, ?, ?)", d.ID_dt, mon1, d.ID_dt, mon2)
             Dim sv As Integer = d.SinhVien("GC")
@@ -88,7 +88,7 @@ Namespace E
         End Sub
 
         <Fact>
-        Public Sub E14_E15_E16_VanBang_ThongKe_Them()
+        Public Sub VanBang_ThongKe_Them()
             Dim mon As Integer = d.Mon("TC1", 1)
             Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (1, ?, ?)", d.ID_dt, mon)
             Dim svDat As Integer = d.SinhVien("VB1"), svTruot As Integer = d.SinhVien("VB2")
@@ -110,7 +110,7 @@ Namespace E
         End Sub
 
         <Fact>
-        Public Sub E29_NhapDangKyTotNghiep_TuExcel()
+        Public Sub NhapDangKyTotNghiep_TuExcel()
             Dim sv As Integer = d.SinhVien("NK")
             Dim tep As String = IO.Path.Combine(IO.Path.GetTempPath, d.Ma & ".xls")
             Dim wb As New HSSFWorkbook
@@ -132,7 +132,7 @@ Namespace E
             Assert.True(CBool(GiaTri("SELECT CoVan_duyet FROM MARK_XetTotNghiep_DangKy WHERE ID_sv = ?", sv)))
         End Sub
         <Fact>
-        Public Sub E29_NhapDangKy_ChuaChonCot_GiuManHinh()
+        Public Sub NhapDangKy_ChuaChonCot_GiuManHinh()
             Dim f As New lorlaVia_NhapDanhSachDangKyTotNghiep_NhapExcel
             f.Show()
             DuLieuE.ChonTep(TepExcel("dk.xls", {"Ma_sv"}, New Object() {d.Ma & "NK"}))
@@ -163,7 +163,7 @@ Namespace E
         End Function
 
         <Fact>
-        Public Sub E10_E11_E12_E13_InBang_BangTinh_Font_Bang_ChungNhan()
+        Public Sub InBang_BangTinh_Font_Bang_ChungNhan()
             ' The first name is typed in TCVN3 (¸ = á, ¨ = ă).
             Dim tepBang As String = TepExcel("bang.xlsx", {"f_hotenvn", "f_hotenta", "f_phaita", "f_ngaysinh", "f_ngaysinhta"},
                                              New Object() {"Tr¸i V¨n An", "", "Mr", "05/03/2001", ""}, New Object() {"Tran Thi Binh", "", "Ms", "", ""})
@@ -204,7 +204,7 @@ Namespace E
             End Try
         End Sub
         <Fact>
-        Public Sub E10_InBang_GiuTenNgaySinhTiengAnh()
+        Public Sub InBang_GiuTenNgaySinhTiengAnh()
             Dim tep As String = TepExcel("bang3.xlsx", {"f_hotenvn", "f_hotenta", "f_phaita", "f_ngaysinh", "f_ngaysinhta"},
                                          New Object() {"Trần Văn Cường", "Tran Van Cuong", "Mr", "05/03/2001", "March 5, 2001"})
             Dim f As New frmEDU_InBangChungChi
@@ -218,7 +218,7 @@ Namespace E
             f.Close()
         End Sub
         <Fact>
-        Public Sub E17_E18_E21_VanBang_ThongTin_SoVaoSo_Xuat()
+        Public Sub VanBang_ThongTin_SoVaoSo_Xuat()
             Dim sv As Integer = d.SinhVien("VB3")
             Connect.ExecuteSql("INSERT INTO MARK_ChungChiTheoSinhVien_TC (ID_sv, ID_dt, ID_chung_chi, Lan_xet, ID_xep_loai, TBCHT) VALUES (?, ?, 1, '1', 3, 7.5)", sv, d.ID_dt)
             Dim f As frmEDU_VanBangChungChi = CType(d.MoManHinh("frmEDU_VanBangChungChi"), frmEDU_VanBangChungChi)
@@ -248,7 +248,7 @@ Namespace E
             f.Close()
         End Sub
         <Fact>
-        Public Sub E31_E32_E33_KhaoSat_Lop_Khoa_Xuat()
+        Public Sub KhaoSat_Lop_Khoa_Xuat()
             Dim Nam_hoc As String = (Today.Year - 3) & "-" & (Today.Year - 2)
             Dim sv As Integer = d.SinhVien("KS")
             Dim mon As Integer = d.Mon("KS1", 3)
@@ -294,7 +294,7 @@ Namespace E
         End Function
 
         <Fact>
-        Public Sub E25_MienHoc_InBangDiemToanKhoa()
+        Public Sub MienHoc_InBangDiemToanKhoa()
             Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (2, ?, ?)", d.ID_dt, d.Mon("QP2", 1))
             Dim sv As Integer = d.SinhVien("BD")
             d.Diem(sv, d.Mon("TA", 3), 8.5)
@@ -322,7 +322,7 @@ Namespace E
         End Sub
 
         <Fact>
-        Public Sub E1_E3_E4_E7_E8_Nganh2_BangDiem_Bang_BanSao_DanhSach_ThongKe()
+        Public Sub Nganh2_BangDiem_Bang_BanSao_DanhSach_ThongKe()
             Dim sv As Integer = d.SinhVien("IN")
             d.Diem(sv, d.Mon("KT", 3), 8.5)
             d.Diem(sv, d.Mon("KU", 2), 6.5)
@@ -353,7 +353,7 @@ Namespace E
         End Sub
 
         <Fact>
-        Public Sub E27_E28_TongHop_BangDiemCaoHoc_DanhSach()
+        Public Sub TongHop_BangDiemCaoHoc_DanhSach()
             Dim sv As Integer = d.SinhVien("CH")
             Dim mon As Integer = d.Mon("LV", 4)
             d.Diem(sv, mon, 8.6)
@@ -381,7 +381,7 @@ Namespace E
         End Sub
 
         <Fact>
-        Public Sub E30_ThongKePhanLoai_MotDotXet_TheoKhoa()
+        Public Sub ThongKePhanLoai_MotDotXet_TheoKhoa()
             Dim x1 As Integer = Connect.Insert("INSERT INTO MARK_XetTotNghiep_LanXet (ID_he, Lan_xet, Nam_xet_tot_nghiep, Mo_ta) VALUES (?, 1, '2023-2024', ?)", d.ID_he, d.Ma)
             Dim x2 As Integer = Connect.Insert("INSERT INTO MARK_XetTotNghiep_LanXet (ID_he, Lan_xet, Nam_xet_tot_nghiep, Mo_ta) VALUES (?, 2, '2023-2024', ?)", d.ID_he, d.Ma)
             For Each p In {New With {.sv = d.SinhVien("T1"), .x = x1, .xl = 2}, New With {.sv = d.SinhVien("T2"), .x = x2, .xl = 3}}
@@ -423,7 +423,7 @@ Namespace E
             End Try
         End Sub
         <Fact>
-        Public Sub E19_VanBang_InDanhSachCap_SinhVienMien()
+        Public Sub VanBang_InDanhSachCap_SinhVienMien()
             Dim mon As Integer = d.Mon("TC2", 1)
             Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (1, ?, ?)", d.ID_dt, mon)
             Dim sv As Integer = d.SinhVien("VB5")
@@ -445,7 +445,7 @@ Namespace E
         End Sub
 
         <Fact>
-        Public Sub E19_E20_VanBang_InDanhSach_InChungChi()
+        Public Sub VanBang_InDanhSach_InChungChi()
             Dim sv As Integer = d.SinhVien("VB4")
             Connect.ExecuteSql("INSERT INTO MARK_ChungChiTheoSinhVien_TC (ID_sv, ID_dt, ID_chung_chi, Lan_xet, ID_xep_loai, TBCHT, Hoi_dong_thi, So_vao_so) VALUES (?, ?, 1, '2', 2, 8.1, 'HĐ thể chất', 'TC0001')", sv, d.ID_dt)
             DevExpress.XtraReports.UI.XtraReport.ShowWindows = False

@@ -2,13 +2,13 @@ Imports ESS.Bussines
 Imports ESSConnect
 
 Namespace E
-    ''' <summary>Graduates (E1, E5–E9, E29) through the business classes the graduation screens call.</summary>
+    ''' <summary>Graduates through the business classes the graduation screens call.</summary>
     <Collection("GiaoDien")>
     Public Class TotNghiepTests
         Private ReadOnly d As New DuLieuE
 
         <Fact>
-        Public Sub E1_BangDiemToanKhoa_LanThiTotNhat()
+        Public Sub BangDiemToanKhoa_LanThiTotNhat()
             Dim sv As Integer = d.SinhVien("BD")
             Dim mon As Integer = d.Mon("TOAN", 3)
             d.Mon("LY", 2)
@@ -22,7 +22,7 @@ Namespace E
         End Sub
 
         <Fact>
-        Public Sub E5_E6_E9_SoHieu_SoVaoSo_Khoa()
+        Public Sub SoHieu_SoVaoSo_Khoa()
             Dim sv As Integer = d.SinhVien("SH")
             d.TotNghiep(sv, "2023-2024", 3)
             Dim tn As New DanhSachTotNghiep_Bussines
@@ -54,7 +54,7 @@ Namespace E
         End Sub
 
         <Fact>
-        Public Sub E8_ThongKe_TheoXepLoai()
+        Public Sub ThongKe_TheoXepLoai()
             d.TotNghiep(d.SinhVien("G1"), "2023-2024", 2)
             d.TotNghiep(d.SinhVien("G2"), "2023-2024", 2)
             d.TotNghiep(d.SinhVien("K1"), "2023-2024", 3)
@@ -65,7 +65,7 @@ Namespace E
         End Sub
 
         <Fact>
-        Public Sub E29_DangKyXetTotNghiep_ThemHaiLan()
+        Public Sub DangKyXetTotNghiep_ThemHaiLan()
             Dim sv As Integer = d.SinhVien("DK")
             Dim cls As New DanhSachLuanVanThiNoTotNghiep_Bussines
             cls.CapNhat_XetTotNghiep_DangKy_Them(New ESS.Objects.ESSDanhSachLuanVanThiNoTotNghiep With {.ID_sv = sv, .CoVan_duyet = False, .SinhVien_duyet = True})

@@ -229,7 +229,7 @@ Namespace Reports
         End Function
 
         <Fact>
-        Public Sub C31_DanhSachCanhBao_TheoMucCanhBao()
+        Public Sub DanhSachCanhBao_TheoMucCanhBao()
             Dim d As New C.DuLieuC
             Dim f As frmEDU_XetLenLop_New = ManHinhXetLenLop(d)
             f.grvDanhSach_CB1.FocusedRowHandle = 0
@@ -246,7 +246,7 @@ Namespace Reports
         End Sub
 
         <Fact>
-        Public Sub C30_TongHopCanhBao_TheoLop_CongTong()
+        Public Sub TongHopCanhBao_TheoLop_CongTong()
             Dim d As New C.DuLieuC
             Dim f As frmEDU_XetLenLop_New = ManHinhXetLenLop(d)
             f.cmdPrint2.PerformClick()

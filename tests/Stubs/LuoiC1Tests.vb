@@ -2,7 +2,7 @@ Imports CalviNo
 Imports ESSConnect
 
 Namespace Stubs
-    ''' <summary>The ComponentOne grid stand-in and its export, through the room-usage screen (A27, A28).</summary>
+    ''' <summary>The ComponentOne grid stand-in and its export, through the room-usage screen.</summary>
     <Collection("GiaoDien")>
     Public Class LuoiC1Tests
 
