@@ -124,7 +124,7 @@ Public Class TreeViewMonTinChi
         ' optKy_Phu is disabled in the designer, so it only displays the round's flag.
         If dtDotDK.Rows.Count > 0 Then
             optKy_Phu.Checked = dtDotDK.Rows(0).Item("Ky_phu")
-            mKy_dang_ky = CInt(optKy_Phu.Checked)  'Nếu là kỳ phụ thì mỗi Ky_dk sẽ là âm
+            If optKy_Phu.Checked Then mKy_dang_ky = -mKy_dang_ky  'Nếu là kỳ phụ thì mỗi Ky_dk sẽ là âm
         End If
     End Sub
 
@@ -184,6 +184,7 @@ Public Class TreeViewMonTinChi
                 trvLop.Nodes.Item(indexHe).Nodes.Item(indexKhoaHoc).SelectedImageIndex = 3
                 indexLop = 0
                 oldIDMon = 0
+                oldIDMonTC = 0
             End If
 
             If oldIDMonTC <> dr.Item("ID_mon_tc") Then ' Thêm lớp tín chỉ
@@ -247,6 +248,7 @@ Public Class TreeViewMonTinChi
                 ' indexLop is the position of the next section under the new faculty node.
                 indexLop = 0
                 oldIDMon = 0
+                oldIDMonTC = 0
             End If
 
             If oldIDMonTC <> dr.Item("ID_mon_tc") Then ' Thêm lớp tín chỉ
@@ -447,9 +449,9 @@ Public Class TreeViewMonTinChi
             ' When no rounds are found, the combo is left empty.
             FillCombo(cmbKy_dang_ky, dtLop)
             If dtLop.Rows.Count > 0 Then
-                ' Prefers the round given at startup over the first in the list. _Ky_dang_ky is
-                ' never cleared, so every refill tries that round again.
-                If _Ky_dang_ky > 0 Then
+                ' Prefers the round given at startup, when the list holds it, over the first in the
+                ' list. _Ky_dang_ky is never cleared, so every refill tries that round again.
+                If _Ky_dang_ky > 0 AndAlso dtLop.Select("Ky_dang_ky=" & _Ky_dang_ky).Length > 0 Then
                     cmbKy_dang_ky.SelectedValue = _Ky_dang_ky
                 Else
                     cmbKy_dang_ky.SelectedIndex = 0

@@ -32,5 +32,43 @@ Namespace A2
             Assert.Equal(1, tkb.Rows.Count)
             Assert.Equal(3, CInt(tkb.Rows(0)("So_tiet")))
         End Sub
+
+        ''' <summary>The course tree hosted on a form, started on the given round of semester 1.</summary>
+        Private Function CayHocPhan(ByVal f As Form, ByVal Ky_dang_ky As Integer) As TreeViewMonTinChi
+            Dim trv As New TreeViewMonTinChi
+            trv.ShowDialog(1, d.Nam_hoc, Ky_dang_ky)
+            f.Controls.Add(trv)
+            f.Show()
+            Return trv
+        End Function
+
+        <Fact>
+        Public Sub CayHocPhan_DotDangKyTheoHocKy()
+            Dim lop2() As Integer = Nothing
+            Dim ky2 As Integer = d.KyDangKy(1, 2)
+            d.HocPhan(ky2, "HK2", 1, lop2)
+            Dim f As New Form
+            Dim trv As TreeViewMonTinChi = CayHocPhan(f, mKy)
+            Assert.Equal(mKy, trv.Ky_dang_ky)
+            ' Semester 2 does not hold the startup round: its own round is taken.
+            trv.cmbHoc_ky.SelectedValue = 2
+            Assert.Equal(ky2, trv.Ky_dang_ky)
+            Assert.Equal(ky2, CInt(trv.cmbKy_dang_ky.SelectedValue))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub CayHocPhan_HocPhanMoChoHaiKhoa()
+            Dim khoa2 As Integer = Connect.Insert("INSERT INTO STU_Khoa (Ma_khoa, Ten_khoa) VALUES (?, ?)", d.Ma & "B", "Khoa B " & d.Ma)
+            Connect.ExecuteSql("INSERT INTO PLAN_PhamViDangKy_TC (ID_mon_tc, ID_he, Khoa_hoc, ID_khoa) VALUES (?, ?, 61, ?)", mID_mon_tc, d.ID_he, khoa2)
+            Dim f As New Form
+            Dim trv As TreeViewMonTinChi = CayHocPhan(f, mKy)
+            Dim khoa As TreeNodeCollection = trv.trvLop.Nodes(0).Nodes(0).Nodes
+            Assert.Equal(2, khoa.Count)
+            ' The section ends the first faculty's group and is listed again under the second.
+            Assert.StartsWith(d.ID_he & "#61#0#" & mID_mon_tc & "#", CStr(khoa(0).Nodes.Cast(Of TreeNode).Single.Tag))
+            Assert.StartsWith(d.ID_he & "#61#" & khoa2 & "#" & mID_mon_tc & "#", CStr(khoa(1).Nodes.Cast(Of TreeNode).Single.Tag))
+            f.Close()
+        End Sub
     End Class
 End Namespace
