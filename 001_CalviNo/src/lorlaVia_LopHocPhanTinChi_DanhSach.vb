@@ -264,16 +264,18 @@ Public Class lorlaVia_LopHocPhanTinChi_DanhSach
 
     Private Sub KhoaDuLieu()
         Try
-            Dim irow As Integer = 0
-            For irow = 0 To grvHocPhanTC.RowCount - 1
-                If grvHocPhanTC.GetDataRow(irow).Item("Locked") = True Then
-                    grvHocPhanTC.Columns(irow).OptionsColumn.ReadOnly = True
-                Else
-                    grvHocPhanTC.Columns(irow).OptionsColumn.ReadOnly = False
-                End If
-            Next
+            RemoveHandler grvHocPhanTC.ShowingEditor, AddressOf grvHocPhanTC_KhoaDong_ShowingEditor
+            AddHandler grvHocPhanTC.ShowingEditor, AddressOf grvHocPhanTC_KhoaDong_ShowingEditor
         Catch ex As Exception
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' A locked row opens no editor, except its "Chọn" box, which the lock and unlock commands read.
+    ''' </summary>
+    Private Sub grvHocPhanTC_KhoaDong_ShowingEditor(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim row As DataRow = grvHocPhanTC.GetFocusedDataRow()
+        If row IsNot Nothing AndAlso Not IsDBNull(row("Locked")) AndAlso row("Locked") = True AndAlso grvHocPhanTC.FocusedColumn IsNot colChon1 Then e.Cancel = True
     End Sub
 
     ''' <summary>
@@ -546,12 +548,12 @@ Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 End If
 
                 f.ShowDialog(plan, clsMonTC, cmbID_he.SelectedValue, cmbKhoa_hoc.SelectedValue, cmbID_khoa.SelectedValue, cmbID_chuyen_nganh.SelectedValue, ky, lId_khoa_hoc)
-                ' After a successful create, both business objects are rebuilt, so the grid shows
-                ' the new sections before the filter is reapplied.
+                ' After a successful create, both business objects are rebuilt and the grid is
+                ' reloaded, so it shows the new sections before the filter is reapplied.
                 If f.Tag = "1" Then
                     clsMonTC = New MonTinChi_Bussines(mKy_dang_ky)
                     plan = New Scheduling_Bussines(mKy_dang_ky)
-                    grcHocPhanTC.DataSource = clsMonTC.DanhSachMonTinChi.DefaultView
+                    Load_TKB()
                     HienThi_ESSMon_Tin_chi()
                 End If
             Else

@@ -512,7 +512,7 @@ Public Class lorlaVia_NhapLopTinChiTuExcel
 
 
                     If Not Ma_mon_Previous = "" _
-                            And Not Ma_mon_Previous.ToUpper = ChangesPrevious.ToUpper _
+                            And Not (Ma_mon_Previous & "-" & Mid(Ten_lop_tc_Previous, 1, 4) & "-" & So_tin_chi_Previous).ToUpper = ChangesPrevious.ToUpper _
                             And So_tin_chi_Previous > 0 _
                             And Not Ten_lop_tc_Previous = "" _
                             And Not Ma_lop_Previous = "" Then
@@ -597,7 +597,7 @@ Public Class lorlaVia_NhapLopTinChiTuExcel
                         dtDatView.RowFilter = "1=1"
                         ' Selects every row of this subject and credit count, e.g. F_MAMH='ABC1'
                         ' AND F_SOTC=3.
-                        dtDatView.RowFilter = "F_MAMH='" & Ma_mon_Previous & "' AND F_SOTC=" & So_tin_chi_Previous
+                        dtDatView.RowFilter = "F_MAMH='" & Replace(Ma_mon_Previous, "'", "''") & "' AND F_SOTC=" & So_tin_chi_Previous.ToString(System.Globalization.CultureInfo.InvariantCulture)
                         dt = dtDatView.ToTable
                         If dt.Rows.Count > 0 Then
                             myPro.Slave_Max = dt.Rows.Count
@@ -781,11 +781,11 @@ Public Class lorlaVia_NhapLopTinChiTuExcel
                                 End If
                                 ' The progress position is outer row i and inner row k.
                                 myPro.Show(i, k, "Tiến trình thực hiện")
-                                ' ChangesPrevious ends up holding the subject the inner loop just
-                                ' handled. The check above then skips the following outer rows of
-                                ' that subject, whose rows the filter has already taken, until a
-                                ' row of another subject comes up.
-                                ChangesPrevious = Ma_mon
+                                ' ChangesPrevious ends up holding the subject, 4-character key and
+                                ' credits the inner loop just handled. The check above then skips
+                                ' the following outer rows of that group, whose rows have already
+                                ' been enrolled, until a row of another group comes up.
+                                ChangesPrevious = Ten_lop_tc_idx_mon_tc & "-" & So_tin_chi_Previous
                             Next
                         End If
                     Else

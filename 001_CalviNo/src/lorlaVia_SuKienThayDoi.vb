@@ -103,6 +103,8 @@ Public Class lorlaVia_SuKienThayDoi
             FillCombo(Me.cmbCa_hoc, dt)
             dt = objDmBussines.DanhMuc_Load("PLAN_PhongHoc ORDER BY So_phong", "ID_phong", "So_phong")
             FillCombo(Me.cmbPhong_hoc, dt)
+            dt = objDmBussines.DanhMuc_Load("PLAN_GiaoVien ORDER BY Ho_ten", "ID_cb", "Ho_ten")
+            FillCombo(Me.cmbGiao_vien, dt)
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

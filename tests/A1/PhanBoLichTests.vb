@@ -169,6 +169,50 @@ Namespace A1
             f.Close()
         End Sub
 
+        ''' <summary>One subject with two section groups and two credit counts on adjacent rows, then a subject code with an apostrophe.</summary>
+        <Fact>
+        Public Sub NhapDangKyTuExcel_HaiNhomVaMaCoNhay()
+            Dim sv1 As Integer = d.SinhVien("J1"), sv2 As Integer = d.SinhVien("J2")
+            Dim mon3 As Integer = d.MonHoc("M'3", 3, 45)
+            Dim tep As String = IO.Path.Combine(IO.Path.GetTempPath, d.Ma & "_dk2.xls")
+            Dim wb As New NPOI.HSSF.UserModel.HSSFWorkbook
+            Dim sh = wb.CreateSheet("DK")
+            Dim dong()() As String = {New String() {"F_MASV", "F_MAMH", "F_SOTC", "F_TCHP", "F_MANH", "F_PHNHKEM", "TEN_LOP_TC"},
+                                      New String() {d.Ma & "J1", d.Ma & "M1", "3", "3", "N01", "", "K601"},
+                                      New String() {d.Ma & "J2", d.Ma & "M1", "3", "3", "N01", "", "K602"},
+                                      New String() {d.Ma & "J1", d.Ma & "M1", "2", "2", "N01", "", "K601"},
+                                      New String() {d.Ma & "J2", d.Ma & "M'3", "3", "3", "N01", "", "K601"}}
+            For i As Integer = 0 To dong.Length - 1
+                Dim r = sh.CreateRow(i)
+                For c As Integer = 0 To dong(i).Length - 1
+                    r.CreateCell(c).SetCellValue(dong(i)(c))
+                Next
+            Next
+            Using fs As New IO.FileStream(tep, IO.FileMode.Create)
+                wb.Write(fs)
+            End Using
+            Dim f = d.MoKeHoach()
+            A2.DuLieuA2.TraLoi(Of lorlaVia_NhapLopTinChiTuExcel)(Sub() f.cmdImportDK.PerformClick(),
+                Function(dlg)
+                    E.DuLieuE.ChonTep(tep)
+                    dlg.cmdOpen.PerformClick()
+                    dlg.cmbHoc_ky.SelectedIndex = 0 : dlg.cmbNam_hoc.SelectedIndex = 0
+                    dlg.cmdSave.PerformClick()
+                    dlg.Close()
+                    Return False
+                End Function)
+            Dim kq As New List(Of Integer)
+            For Each x In {New Object() {d.ID_mon, "M1-K601", 3, sv1}, New Object() {d.ID_mon, "M1-K602", 3, sv2},
+                           New Object() {d.ID_mon, "M1-K601", 2, sv1}, New Object() {mon3, "M'3-K601", 3, sv2}}
+                kq.Add(DuLieuA1.Dem("SELECT COUNT(*) FROM STU_DanhSachLopTinChi ds INNER JOIN PLAN_LopTinChi_TC l ON ds.ID_lop_tc=l.ID_lop_tc" &
+                                    " INNER JOIN PLAN_MonTinChi_TC m ON l.ID_mon_tc=m.ID_mon_tc WHERE m.Ky_dang_ky=? AND m.ID_mon=? AND m.Ky_hieu_lop_tc=?" &
+                                    " AND m.So_hoc_trinh=? AND l.STT_lop=1 AND ds.ID_sv=?", d.Ky, x(0), d.Ma & x(1), x(2), x(3)))
+            Next
+            Assert.True({1, 1, 1, 1}.SequenceEqual(kq), String.Join(",", kq) & " " & mdlMsg.ThongbaoCuoi)
+            Assert.Equal("-", mdlMsg.ThongbaoCuoi)
+            f.Close()
+        End Sub
+
         <Fact>
         Public Sub DangKyLopHanhChinh_VaHuy()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "D", 1), lop As Integer = LopDau(tc)
@@ -238,6 +282,58 @@ Namespace A1
         End Sub
 
         <Fact>
+        Public Sub DanhSach_HocPhanKhoa_KhongSuaDuoc()
+            Dim tc As Integer = d.HocPhan(d.ID_mon, "KL", 1), tc2 As Integer = d.HocPhan(d.ID_mon2, "KM", 1)
+            Connect.ExecuteSql("UPDATE PLAN_MonTinChi_TC SET Locked=1 WHERE ID_mon_tc=?", tc)
+            Dim f As lorlaVia_LopHocPhanTinChi_DanhSach = A2.DuLieuA2.MoManHinh(Of lorlaVia_LopHocPhanTinChi_DanhSach)()
+            f.cmbID_he.SelectedValue = d.ID_he : f.cmbKhoa_hoc.SelectedValue = DuLieuA1.Khoa_hoc : f.optKhoa.Checked = True
+            f.cmbID_khoa.SelectedValue = d.ID_khoa : f.cmbID_nganh.SelectedValue = d.ID_nganh : f.cmbID_chuyen_nganh.SelectedValue = d.ID_chuyen_nganh
+            A2.DuLieuA2.TraLoi(Of lorlaVia_MoHocKyDangKy)(Sub() f.cmdOpen_ky.PerformClick(),
+                Function(dlg)
+                    dlg.cmbHoc_ky.SelectedIndex = 0 : dlg.cmbNam_hoc.SelectedItem = d.Nam_hoc : dlg.cmbKy_dang_ky.SelectedValue = d.Ky
+                    dlg.cmdOpen.PerformClick()
+                    Return False
+                End Function)
+            Dim dv As DataView = f.grvHocPhanTC.DataSource
+            Dim g As DataGridView = f.grcHocPhanTC.Controls.OfType(Of DataGridView).First
+            Dim kq As New List(Of Boolean)
+            For Each id As Integer In {tc, tc2}
+                f.grvHocPhanTC.FocusedRowHandle = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_mon_tc")) = id)
+                f.grvHocPhanTC.FocusedColumn = f.colHe_so
+                f.grvHocPhanTC.ShowEditor()
+                kq.Add(g.IsCurrentCellInEditMode)
+                g.CancelEdit()
+            Next
+            Assert.True({False, True}.SequenceEqual(kq), String.Join(",", kq))
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub DanhSach_TaoNhieuHocPhan_HienCacLop()
+            Dim f As lorlaVia_LopHocPhanTinChi_DanhSach = A2.DuLieuA2.MoManHinh(Of lorlaVia_LopHocPhanTinChi_DanhSach)()
+            f.cmbID_he.SelectedValue = d.ID_he : f.cmbKhoa_hoc.SelectedValue = DuLieuA1.Khoa_hoc : f.optKhoa.Checked = True
+            f.cmbID_khoa.SelectedValue = d.ID_khoa : f.cmbID_nganh.SelectedValue = d.ID_nganh : f.cmbID_chuyen_nganh.SelectedValue = d.ID_chuyen_nganh
+            A2.DuLieuA2.TraLoi(Of lorlaVia_MoHocKyDangKy)(Sub() f.cmdOpen_ky.PerformClick(),
+                Function(dlg)
+                    dlg.cmbHoc_ky.SelectedIndex = 0 : dlg.cmbNam_hoc.SelectedItem = d.Nam_hoc : dlg.cmbKy_dang_ky.SelectedValue = d.Ky
+                    dlg.cmdOpen.PerformClick()
+                    Return False
+                End Function)
+            A2.DuLieuA2.TraLoi(Of lorlaVia_LopHocPhanTinChi_TaoNhieuLop)(Sub() f.cmdAdd_Multi_HPTC.PerformClick(),
+                Function(dlg)
+                    Dim dvHP As DataView = dlg.grdViewHocPhanTinChi.DataSource
+                    Dim r As DataRowView = dvHP.Cast(Of DataRowView).First(Function(x) CInt(x("ID_mon")) = d.ID_mon)
+                    r("Chon") = 1 : r("So_lop") = 2 : r("Cap_tiet_LT") = 1 : r("So_top") = 1 : r("Cap_tiet_TH") = 1 : r("Ky_hieu_lop") = "N" & d.Ma
+                    dlg.cmdAdd.PerformClick()
+                    Return False
+                End Function)
+            Dim tc As Integer = DuLieuA1.Dem("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=? AND ID_mon=?", d.Ky, d.ID_mon)
+            Dim dv As DataView = f.grvHocPhanTC.DataSource
+            Assert.Equal(DuLieuA1.Dem("SELECT COUNT(*) FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=?", tc), dv.Cast(Of DataRowView).Count(Function(x) CInt(x("ID_mon_tc")) = tc))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub PhanGiaoVien()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "GV", 1)
             Dim f = d.MoKeHoach()
@@ -282,12 +378,13 @@ Namespace A1
         <Fact>
         Public Sub SuaSuKien()
             Dim f As New lorlaVia_SuKienThayDoi
-            f.objLtc = New QuaroRex.MellaTra With {.Ten_lop_tc = "L1", .Ten_mon = "Môn", .ID_phong = d.ID_phong, .Ca_hoc = 1, .So_sv_max = 40, .So_sv_min = 10, .So_tiet_tuan = 3}
+            f.objLtc = New QuaroRex.MellaTra With {.Ten_lop_tc = "L1", .Ten_mon = "Môn", .ID_cb = d.ID_cb, .ID_phong = d.ID_phong, .Ca_hoc = 1, .So_sv_max = 40, .So_sv_min = 10, .So_tiet_tuan = 3}
             A2.DuLieuA2.TraLoi(Of lorlaVia_SuKienThayDoi)(Sub() f.ShowDialog(),
                 Function(dlg)
                     Assert.Equal(1, CInt(dlg.cmbCa_hoc.SelectedValue))
                     dlg.txtSo_sv_max.Text = "60"
                     Assert.Equal(60, dlg.getValueFromUI().So_sv_max)
+                    Assert.Equal(d.ID_cb, dlg.objLtc.ID_cb)
                     dlg.cmdSave.PerformClick()
                     Return False
                 End Function)
