@@ -27,12 +27,14 @@ Partial Public Class frmEDU_XetHocBong
                 If cmbID_phan_bo.Text <> "" Then
                     dsID_Phanbo &= cmbID_phan_bo.SelectedValue.ToString + ","
                 Else
-                    ' SelectedValue is read by selecting each item in turn. This leaves
-                    ' cmbID_phan_bo on its last item and raises its change events once per item.
+                    ' SelectedValue is read by selecting each item in turn, which raises the change
+                    ' events once per item. The box is blanked again afterwards, so the next print
+                    ' also takes every allocation.
                     For i As Integer = 0 To cmbID_phan_bo.Items.Count - 1
                         cmbID_phan_bo.SelectedIndex = i
                         dsID_Phanbo &= cmbID_phan_bo.SelectedValue.ToString + ","
                     Next
+                    cmbID_phan_bo.SelectedIndex = -1
                 End If
                 ' Drops the trailing comma left by the last appended ID.
                 If dsID_Phanbo <> "" Then dsID_Phanbo = Mid(dsID_Phanbo, 1, Len(dsID_Phanbo) - 1)

@@ -97,10 +97,12 @@ Partial Public Class frmEDU_XetHocBong
                     For j As Integer = 0 To cmbID_phan_bo.Items.Count - 1
 
                         ' Each index is selected in turn so SelectedValue returns that item's
-                        ' value. The last item is left selected afterwards.
+                        ' value. The box is blanked again afterwards, so the next print also
+                        ' takes every allocation.
                         cmbID_phan_bo.SelectedIndex = j
                         id_dtp &= cmbID_phan_bo.SelectedValue.ToString() & ","
                     Next
+                    cmbID_phan_bo.SelectedIndex = -1
                 End If
                 If id_dtp <> "" Then
                     ' This drops the trailing comma. For example, "0,5," becomes "0,5", and with
@@ -239,6 +241,7 @@ Partial Public Class frmEDU_XetHocBong
                         cmbID_phan_bo.SelectedIndex = j
                         id_dtp &= cmbID_phan_bo.SelectedValue.ToString() & ","
                     Next
+                    cmbID_phan_bo.SelectedIndex = -1
                 End If
                 If id_dtp <> "" Then
                     id_dtp = Mid(id_dtp, 1, Len(id_dtp) - 1)

@@ -349,10 +349,14 @@ Partial Public Class frmEDU_XetLenLop_New
 #End Region
 
     Private Sub cmdPrint_TongHop_Click(sender As Object, e As EventArgs) Handles cmdPrint_TongHop.Click
-        Dim frm As New frmEDU_InTongHop
-        ' No Try surrounds this call. cmbHoc_ky must hold a whole number, or CInt throws out of
-        ' the click handler.
-        frm.ShowDialog(CInt(cmbHoc_ky.Text), CStr(cmbNam_hoc.Text))
+        Try
+            Dim frm As New frmEDU_InTongHop
+            ' cmbHoc_ky must hold a whole number. Otherwise CInt throws, and the Catch shows the
+            ' error without opening the summary.
+            frm.ShowDialog(CInt(cmbHoc_ky.Text), CStr(cmbNam_hoc.Text))
+        Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        End Try
     End Sub
 #Region " In danh sách xét Cảnh báo theo Kỳ xét"
 

@@ -70,7 +70,7 @@ Public Class lorlaVia_PhanLoaiHocBong
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Lock_Control(1)
         cmbLoai_HB.SelectedIndex = -1
-        ' -1 clears the selection, and CheckInputData rejects any value below 0, so the user must
+        ' -1 clears the selection, and CheckInputData rejects an empty selection, so the user must
         ' pick a programme.
         cmbID_he.SelectedValue = -1
         txtSo_tien.Text = ""
@@ -125,6 +125,8 @@ Public Class lorlaVia_PhanLoaiHocBong
         objPhanLoaiHocBong.Phan_tram_HB = CDbl(txtPhan_tram.Text.Trim)
         Dim objPhanLoaiHocBongBussi As PhanLoaiHocBong_Bussines = New PhanLoaiHocBong_Bussines()
         If Edit = True Then
+            ' With no row in the grid there is nothing to edit.
+            If dtHBLoaiHocBong Is Nothing OrElse dtHBLoaiHocBong.Count = 0 Then Exit Sub
             Dim index As Integer = 0
             index = grdViewPhanLoaiHB.CurrentRow.Index
             ' When editing, term and year come from the selected row rather than the combos. Those
@@ -179,6 +181,7 @@ Public Class lorlaVia_PhanLoaiHocBong
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Lock_Control(0)
+        Add = False
 
     End Sub
 
@@ -243,13 +246,13 @@ Public Class lorlaVia_PhanLoaiHocBong
         End If
 
 
-        ' -1 means nothing is selected.
-        If cmbID_he.SelectedValue < 0 Then 'Kiểm tra hệ đào tạo
+        ' Nothing or -1 means nothing is selected.
+        If cmbID_he.SelectedValue Is Nothing OrElse cmbID_he.SelectedValue < 0 Then 'Kiểm tra hệ đào tạo
             SetErrPro(cmbID_he, ErrorProvider1, "Bạn hãy chọn hệ đào tạo !", ErrorIconAlignment.MiddleLeft)
             If Ctrl Is Nothing Then Ctrl = cmbID_he
         End If
 
-        If cmbLoai_HB.SelectedValue < 0 Then 'Kiểm tra loại học bổng
+        If cmbLoai_HB.SelectedValue Is Nothing OrElse cmbLoai_HB.SelectedValue < 0 Then 'Kiểm tra loại học bổng
             SetErrPro(cmbLoai_HB, ErrorProvider1, "Bạn hãy chọn loại học bổng !", ErrorIconAlignment.MiddleLeft)
             If Ctrl Is Nothing Then Ctrl = cmbLoai_HB
         End If
@@ -347,8 +350,8 @@ Public Class lorlaVia_PhanLoaiHocBong
 
     Private Sub cmbHoc_ky_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbHoc_ky.SelectedIndexChanged, cmbNam_hoc.SelectedIndexChanged
         ' While adding, changing term or year does not reload the grid. This keeps the current
-        ' DataView, which cmdSave appends the new row to. Add goes back to False only after a
-        ' successful save.
+        ' DataView, which cmdSave appends the new row to. Add goes back to False after a
+        ' successful save or Cancel.
         If Add Then Return
         If Loader = True Then
             ReloadDataGridView()

@@ -356,6 +356,8 @@ Public Class lorlaVia_PhanLoaiHocBongTheoHocPhi
 
         Dim objPhanLoaiHocBong As New LoaiHocBong_Bussines
         If Edit = True Then
+            ' With no row in the grid there is nothing to edit.
+            If dv Is Nothing OrElse dv.Count = 0 Then Exit Sub
             Dim Sel As Integer = 0
             Sel = grdViewLoaiHB.CurrentRow.Index
             objLoaiHocBong.Ma_dt = dv(Sel)("Ma_dt")

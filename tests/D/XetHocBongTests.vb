@@ -197,6 +197,19 @@ Namespace D
         End Sub
 
         <Fact>
+        Public Sub InThiDua_PhanBoTrong_InLaiMoiPhanBo()
+            Dim ID_phan_bo2 As Integer = Connect.Insert("INSERT INTO STU_QuyHocBongPhanBo (ID_hb, Ten_phan_bo, So_tien, So_xuat) VALUES (?, ?, 1000000, 1)", ID_hb, "Thêm " & d.Ma)
+            Connect.ExecuteSql("INSERT INTO STU_QuyHocBongPhanBoLop (ID_phan_bo, ID_lop) VALUES (?, ?)", ID_phan_bo2, d.ID_lop)
+            Dim f = XetXong()
+            f.txtSo_tin_chi_dat.Text = "5"
+            ' A blank allocation box prints every allocation, on the second print as on the first.
+            f.cmbID_phan_bo.SelectedIndex = -1
+            ToChucThiTests.InBaoCao(Sub() f.cmdPrint_ds_thidua.PerformClick())
+            Assert.Contains(d.Ma & "S0", ToChucThiTests.InBaoCao(Sub() f.cmdPrint_ds_thidua.PerformClick()))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub XuatExcel()
             Dim f = XetXong()
             Dim luc As Date = Now.AddSeconds(-1)
@@ -239,6 +252,11 @@ Namespace D
             Dim main As New lorlaVia_Main
             main.Show()
             Dim f = CType(main.MoManHinh("lorlaVia_PhanLoaiHocBongTheoHocPhi"), lorlaVia_PhanLoaiHocBongTheoHocPhi)
+            ' Edit with no type listed saves nothing.
+            f.txtSo_tien.Text = "500000"
+            f.cmdEdit.PerformClick()
+            f.cmdSave.PerformClick()
+            Assert.Equal(1, CotSo("SELECT COUNT(*) FROM STU_LoaiHocBong"))
             ' With no programme chosen nothing is saved.
             f.cmdAdd.PerformClick()
             f.cmbID_he.SelectedIndex = -1
@@ -252,6 +270,43 @@ Namespace D
             f.cmdSave.PerformClick()
             Assert.Equal("Loại học bổng đã tồn tại bạn không thể thêm mới !", mdlMsg.ThongbaoCuoi)
             Assert.Equal(1, f.grdViewLoaiHB.Rows.Count)
+            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PhanLoaiHocBong_ChuaChonHoacKhongCoDong()
+            Dim f = MoXetHocBong()
+            Dim truoc As Integer = CotSo("SELECT COUNT(*) FROM STU_PhanLoaiHocBong WHERE Hoc_ky = 3 AND Nam_hoc = ?", d.Nam_hoc)
+            Dim so_dong As Integer = -1, loi As Exception = Nothing
+            Dim tm = DuLieuThi.KhiMo(Of lorlaVia_PhanLoaiHocBong)(
+                Sub(dlg)
+                    Try
+                        ' Add clears programme and grade; saving without choosing them adds nothing.
+                        dlg.cmbNam_hoc.Text = d.Nam_hoc
+                        dlg.cmbHoc_ky.Text = "3"
+                        dlg.cmdAdd.PerformClick()
+                        dlg.txtSo_tien.Text = "700000"
+                        dlg.cmdSave.PerformClick()
+                        ' Edit with no row in the grid saves nothing either.
+                        dlg.cmdCancel.PerformClick()
+                        dlg.cmdEdit.PerformClick()
+                        dlg.cmbID_he.SelectedValue = d.ID_he
+                        dlg.cmbLoai_HB.SelectedValue = 1
+                        dlg.cmdSave.PerformClick()
+                        ' After Cancel another term lists its own rows.
+                        dlg.cmdCancel.PerformClick()
+                        dlg.cmbHoc_ky.Text = "1"
+                        so_dong = dlg.grdViewPhanLoaiHB.Rows.Count
+                    Catch ex As Exception
+                        loi = ex
+                    End Try
+                    dlg.Close()
+                End Sub)
+            f.cmdPhanLoaiHB.PerformClick()
+            tm.Dispose()
+            Assert.Null(loi)
+            Assert.Equal(truoc, CotSo("SELECT COUNT(*) FROM STU_PhanLoaiHocBong WHERE Hoc_ky = 3 AND Nam_hoc = ?", d.Nam_hoc))
+            Assert.Equal(CotSo("SELECT COUNT(*) FROM STU_PhanLoaiHocBong WHERE Hoc_ky = 1 AND Nam_hoc = ?", d.Nam_hoc), so_dong)
             f.Close()
         End Sub
     End Class
