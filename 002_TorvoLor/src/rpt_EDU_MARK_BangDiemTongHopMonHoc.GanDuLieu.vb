@@ -15,7 +15,7 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc
         Dim i As Integer
         Dim WidthText, WidthLabel, WidthLabelTotal As Double
         Dim s As String
-        Dim j As Integer
+        Dim j, cot As Integer
         Dim QuayTron As String
 
         ' This counts the distinct Nhom values. n_nhom stays 0 when dvTP is Nothing, and then no
@@ -39,11 +39,11 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc
                 WidthLabel = FootLabelTP.WidthF / n_nhom
 
                 QuayTron = "#"
-                For i = 1 To n_nhom
+                For i = 1 To dvTP.Count
                     Dim lblCaption As New XRLabel
                     ' A Chuyen_can row gets its own column captioned by Ky_hieu. Other rows share
                     ' one column per Nhom, and only the first row of each group adds a caption,
-                    ' tracked in QuayTron.
+                    ' tracked in QuayTron. Every row is walked; cot counts the columns placed so far.
                     If dvTP(i - 1).Row.Item("Chuyen_can") Then
                         lblCaption.Text = dvTP(i - 1).Row.Item("Ky_hieu") & vbCrLf & dvTP(i - 1).Row.Item("Ty_le_nhom").ToString & "%"
                         lblCaption.Multiline = True
@@ -51,7 +51,8 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc
                         lblCaption.HeightF = FootLabelTP.HeightF
                         ' Point takes integers, so a fractional column width is rounded when
                         ' positioning. With WidthLabel 33.5 the columns start at 0, 34 and 67.
-                        Dim bottomLeft1 As New Point((i - 1) * WidthLabel, 0)
+                        cot += 1
+                        Dim bottomLeft1 As New Point((cot - 1) * WidthLabel, 0)
                         lblCaption.LocationF = bottomLeft1
                         lblCaption.TextAlignment = TextAlignment.MiddleCenter
                         lblCaption.Borders = DevExpress.XtraPrinting.BorderSide.Right
@@ -62,7 +63,8 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc
                             lblCaption.WidthF = WidthLabel
                             lblCaption.HeightF = FootLabelTP.HeightF
                             lblCaption.Multiline = True
-                            Dim bottomLeft1 As New Point((i - 1) * WidthLabel, 0)
+                            cot += 1
+                            Dim bottomLeft1 As New Point((cot - 1) * WidthLabel, 0)
                             lblCaption.LocationF = bottomLeft1
                             lblCaption.TextAlignment = TextAlignment.MiddleCenter
                             lblCaption.Borders = DevExpress.XtraPrinting.BorderSide.Right
@@ -78,17 +80,19 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc
                 ' The data loop tracks groups in its own set, separate from QuayTron, so each
                 ' group gets one data label as well as one caption.
                 s = "#"
+                cot = 0
                 WidthText = DataRowTP.WidthF / n_nhom
-                For j = 1 To n_nhom
+                For j = 1 To dvTP.Count
                     Dim lblData As New XRLabel
                     If dvTP(j - 1).Row.Item("Chuyen_can") Then
                         lblData.WidthF = WidthText
                         lblData.HeightF = DataRowTP.HeightF
-                        Dim bottomLeft1 As New Point(WidthText * (j - 1), 0)
+                        cot += 1
+                        Dim bottomLeft1 As New Point(WidthText * (cot - 1), 0)
                         lblData.LocationF = bottomLeft1
                         lblData.Borders = DevExpress.XtraPrinting.BorderSide.Right
                         ' Every data column except the last is separated by a right border.
-                        If j = n_nhom Then
+                        If cot = n_nhom Then
                             lblData.Borders = BorderSide.None
                         End If
                         ' The binding field is the Ky_hieu value itself, so the data source needs
@@ -100,10 +104,11 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc
                         If s.IndexOf("#" & dvTP(j - 1).Row.Item("Nhom").ToString & "#") < 0 Then
                             lblData.WidthF = WidthText
                             lblData.HeightF = DataRowTP.HeightF
-                            Dim bottomLeft1 As New Point(WidthText * (j - 1), 0)
+                            cot += 1
+                            Dim bottomLeft1 As New Point(WidthText * (cot - 1), 0)
                             lblData.LocationF = bottomLeft1
                             lblData.Borders = DevExpress.XtraPrinting.BorderSide.Right
-                            If j = n_nhom Then
+                            If cot = n_nhom Then
                                 lblData.Borders = BorderSide.None
                             End If
                             ' Non-Chuyen_can groups bind to a column named "Nhom" plus the group
@@ -136,15 +141,17 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc
                     ' dohoa still holds the exam groups from the counting loop and is cleared
                     ' here, so the caption loop starts with an empty set.
                     dohoa = "#"
+                    cot = 0
                     WidthLabel = FootLabelThi.WidthF / n_nhom1
-                    For i = 1 To n_nhom1
+                    For i = 1 To dvThi.Count
                         Dim lblCaption As New XRLabel
                         If dvThi(i - 1).Row.Item("Chuyen_can") Then
                             lblCaption.Text = dvThi(i - 1).Row.Item("Ky_hieu") & vbCrLf & dvThi(i - 1).Row.Item("Ty_le_nhom").ToString & "%"
                             lblCaption.Multiline = True
                             lblCaption.WidthF = WidthLabel
                             lblCaption.HeightF = FootLabelThi.HeightF
-                            Dim bottomLeft1 As New Point((i - 1) * WidthLabel, 0)
+                            cot += 1
+                            Dim bottomLeft1 As New Point((cot - 1) * WidthLabel, 0)
                             lblCaption.LocationF = bottomLeft1
                             lblCaption.TextAlignment = TextAlignment.MiddleCenter
                             lblCaption.Borders = DevExpress.XtraPrinting.BorderSide.Right
@@ -155,7 +162,8 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc
                                 lblCaption.Multiline = True
                                 lblCaption.WidthF = WidthLabel
                                 lblCaption.HeightF = FootLabelThi.HeightF
-                                Dim bottomLeft1 As New Point((i - 1) * WidthLabel, 0)
+                                cot += 1
+                                Dim bottomLeft1 As New Point((cot - 1) * WidthLabel, 0)
                                 lblCaption.LocationF = bottomLeft1
                                 lblCaption.TextAlignment = TextAlignment.MiddleCenter
                                 lblCaption.Borders = BorderSide.Right
@@ -170,16 +178,18 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc
                     ' recorded by the caption loop would already be present, and no data label
                     ' would be added.
                     dohoa = "#"
+                    cot = 0
                     WidthText = DataRowThi.WidthF / n_nhom1
-                    For j = 1 To n_nhom1
+                    For j = 1 To dvThi.Count
                         Dim lblData As New XRLabel
                         If dvThi(j - 1).Row.Item("Chuyen_can") Then
                             lblData.WidthF = WidthText
                             lblData.HeightF = DataRowThi.HeightF
-                            Dim bottomLeft1 As New Point(WidthText * (j - 1), 0)
+                            cot += 1
+                            Dim bottomLeft1 As New Point(WidthText * (cot - 1), 0)
                             lblData.LocationF = bottomLeft1
                             lblData.Borders = BorderSide.Right
-                            If j = n_nhom1 Then
+                            If cot = n_nhom1 Then
                                 lblData.Borders = BorderSide.None
                             End If
                             lblData.DataBindings.Add("Text", Me.DataSource, dvThi(j - 1).Row.Item("Ky_hieu"), "{0:n1}")
@@ -189,10 +199,11 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc
                             If dohoa.IndexOf("#" & dvThi(j - 1).Row.Item("Nhom").ToString & "#") < 0 Then
                                 lblData.WidthF = WidthText
                                 lblData.HeightF = DataRowThi.HeightF
-                                Dim bottomLeft1 As New Point(WidthText * (j - 1), 0)
+                                cot += 1
+                                Dim bottomLeft1 As New Point(WidthText * (cot - 1), 0)
                                 lblData.LocationF = bottomLeft1
                                 lblData.Borders = BorderSide.Right
-                                If j = n_nhom1 Then
+                                If cot = n_nhom1 Then
                                     lblData.Borders = BorderSide.None
                                 End If
                                 ' Exam groups bind to "Nhom_thi" plus the group code, for example

@@ -29,11 +29,11 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc_LT
                 ' Every slot gets an equal share of the header width, e.g. 300 wide with 3 groups
                 ' gives 100 each.
                 Dim _w_tp As Double = FootLabelTP.WidthF / ntp
-                Dim _lst As String = "#"
-                ' Walks the first ntp rows of dvTP and places each by its row index. Chuyen_can
+                Dim _lst As String = "#", _cot As Integer = 0
+                ' Walks every row of dvTP; _cot counts the slots placed so far. Chuyen_can
                 ' rows always get their own slot titled by Ky_hieu. Other rows add a slot only for
                 ' the first row of their Nhom.
-                For i As Integer = 1 To ntp
+                For i As Integer = 1 To dvTP.Count
                     Dim _xrl As New DevExpress.XtraReports.UI.XRLabel
                     If CBool(dvTP.Item(i - 1).Row("Chuyen_can")) Then
                         _xrl.Text = dvTP(i - 1).Row("Ky_hieu") & vbCrLf & dvTP(i - 1).Row("Ty_le_nhom").ToString & "%"
@@ -42,7 +42,8 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc_LT
                         _xrl.HeightF = FootLabelTP.HeightF
                         ' Point holds integers, so a fractional offset such as 1 * 100.5 is
                         ' rounded.
-                        Dim _pos As New Point((i - 1) * _w_tp, 0)
+                        _cot += 1
+                        Dim _pos As New Point((_cot - 1) * _w_tp, 0)
                         _xrl.LocationF = _pos
                         _xrl.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
                         _xrl.Borders = DevExpress.XtraPrinting.BorderSide.Right
@@ -53,7 +54,8 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc_LT
                             _xrl.Multiline = True
                             _xrl.WidthF = _w_tp
                             _xrl.HeightF = FootLabelTP.HeightF
-                            Dim _pos As New Point((i - 1) * _w_tp, 0)
+                            _cot += 1
+                            Dim _pos As New Point((_cot - 1) * _w_tp, 0)
                             _xrl.LocationF = _pos
                             _xrl.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
                             _xrl.Borders = DevExpress.XtraPrinting.BorderSide.Right
@@ -67,16 +69,18 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc_LT
                 ' title.
                 Dim _lstDTP As String = "#"
                 Dim _w_dtp As Double = DataRowTP.WidthF / ntp
-                For i As Integer = 1 To ntp
+                _cot = 0
+                For i As Integer = 1 To dvTP.Count
                     Dim _xrl As New DevExpress.XtraReports.UI.XRLabel
                     If CBool(dvTP.Item(i - 1).Row("Chuyen_can")) Then
                         _xrl.WidthF = _w_dtp
                         _xrl.HeightF = DataRowTP.HeightF
-                        Dim _pos As New Point((i - 1) * _w_dtp, 0)
+                        _cot += 1
+                        Dim _pos As New Point((_cot - 1) * _w_dtp, 0)
                         _xrl.LocationF = _pos
                         _xrl.Borders = DevExpress.XtraPrinting.BorderSide.Right
                         ' Only the last slot drops its right border.
-                        If i = ntp Then _xrl.Borders = DevExpress.XtraPrinting.BorderSide.None
+                        If _cot = ntp Then _xrl.Borders = DevExpress.XtraPrinting.BorderSide.None
                         ' The DataSource must have a column named exactly like this row's Ky_hieu,
                         ' shown with one decimal.
                         _xrl.DataBindings.Add("Text", Me.DataSource, CStr(dvTP.Item(i - 1).Row("Ky_hieu")), "{0:n1}")
@@ -86,10 +90,11 @@ Partial Public Class rpt_EDU_MARK_BangDiemTongHopMonHoc_LT
                         If _lstDTP.IndexOf("#" & dvTP.Item(i - 1).Row("Nhom").ToString & "#") < 0 Then
                             _xrl.WidthF = _w_dtp
                             _xrl.HeightF = DataRowTP.HeightF
-                            Dim _pos As New Point((i - 1) * _w_dtp, 0)
+                            _cot += 1
+                            Dim _pos As New Point((_cot - 1) * _w_dtp, 0)
                             _xrl.LocationF = _pos
                             _xrl.Borders = DevExpress.XtraPrinting.BorderSide.Right
-                            If i = ntp Then _xrl.Borders = DevExpress.XtraPrinting.BorderSide.None
+                            If _cot = ntp Then _xrl.Borders = DevExpress.XtraPrinting.BorderSide.None
 
                             ' Grouped components bind to a column named "Nhom" plus the group
                             ' value, e.g. "Nhom2" for group 2.

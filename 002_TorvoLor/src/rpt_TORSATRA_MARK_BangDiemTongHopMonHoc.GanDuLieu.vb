@@ -252,6 +252,10 @@ Partial Public Class rpt_TORSATRA_MARK_BangDiemTongHopMonHoc
         dt.RowFilter = "1=1"
 
     End Sub
+    Private Sub ResetRowCount(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+        ' Each new document numbers its rows from 1 again.
+        count = 0
+    End Sub
     Private Sub Detail_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Detail.BeforePrint
         ' The count is incremented before display, so numbering starts at 1.
         count = count + 1

@@ -20,8 +20,8 @@ Partial Public Class rpt_TORSATRA_MARK_BangDiemTongHopMonHoc
 	Private components As System.ComponentModel.IContainer
 
     ''' <summary>
-    ''' Dim at class level makes this field Private. It starts at 0 and nothing shown resets it. If
-    ''' the same report instance is run again, it keeps the value from the run before.
+    ''' Dim at class level makes this field Private. It starts at 0 and is set back to 0 each time
+    ''' the report starts building its document, so a second run numbers its rows from 1 again.
     ''' </summary>
     Dim count As Integer
     ''' <summary>

@@ -52,6 +52,24 @@ Namespace Reports
         End Sub
 
         <Fact>
+        Public Sub BangDiemTongHop_MoiNhomMotCot_KhiNhomLapLaiTruocNhomSau()
+            Dim dt As DataTable = Bang("Ma_sv,Ho_dem,Ten,Ten_lop,Diem_chu,Diem_thi:Double,TBCMH:Double,TBCMH_Chu,Ghi_chu,Nhom1:Double,Nhom2:Double,Nhom_thi1:Double,Nhom_thi2:Double",
+                                       {"SV1", "Lê", "An", "L1", "B", 7.0, 7.0, "Bảy", "", 6.0, 8.0, 5.0, 9.0})
+            ' Two rows of group 1 come before the only row of group 2, in both lists.
+            Dim dvTP As DataView = Bang("Nhom:Int32,Chuyen_can:Boolean,Ky_hieu,Ten_nhom,Ty_le_nhom:Int32",
+                                        {1, False, "KT1", "Kiểm tra", 20}, {1, False, "KT2", "Kiểm tra", 20}, {2, False, "BT", "Bài tập", 10}).DefaultView
+            Dim dvThi As DataView = Bang("Nhom:Int32,Chuyen_can:Boolean,Ky_hieu,Ten_nhom,Ty_le_nhom:Int32",
+                                         {1, False, "T1", "Thi viết", 40}, {1, False, "T2", "Thi viết", 40}, {2, False, "VD", "Vấn đáp", 30}).DefaultView
+            Dim rpt As New TorvoLor.rpt_EDU_MARK_BangDiemTongHopMonHoc("BỘ", "TRƯỜNG", "PHÒNG ĐÀO TẠO", "", "", "", "", "", "", "", "", "Nơi ký", "BẢNG ĐIỂM TỔNG HỢP",
+                                                                      dvColTP:=dvTP, dvColThi:=dvThi)
+            rpt.DataSource = dt
+            rpt.binding()
+            rpt.CreateDocument()
+            ' Each group gets its own column: Nhom1, Nhom2, then Diem_thi followed by Nhom_thi1, Nhom_thi2.
+            Assert.Contains("1 | SV1 | Lê | An | L1 | 6.0 8.0 | 7.0 5.0 9.0 | 7.0 |", rpt.DocumentText)
+        End Sub
+
+        <Fact>
         Public Sub TORSATRA_TongSoVaVangMat_TrenDanhSachSinhVien()
             Dim dt As DataTable = Bang("Ma_sv,Ho_dem,Ten,Ten_lop,Diem_chu,Diem_thi:Double,TBCMH:Double,TBCMH_Chu,Ghi_chu,CC:Double",
                                        {"T1", "Lê", "An", "L1", "F", 0.0, 0.0, "Không", "V", 0.0},
@@ -62,6 +80,9 @@ Namespace Reports
             rpt.binding()
             rpt.CreateDocument()
             Assert.Contains("thi học phần:  2" & vbCrLf & "Vắng mặt:  1  Có lý do:  0  Không lý do:  1", rpt.DocumentText)
+            ' A second document (print after preview) numbers its rows from 1 again.
+            rpt.CreateDocument()
+            Assert.Contains(vbCrLf & "1 | T1 | Lê", rpt.DocumentText)
         End Sub
 
         <Fact>
