@@ -108,7 +108,7 @@ Public Class rptBangTotNghiep
         f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
         f_hedtta.DataBindings.Add("Text", Me.DataSource, "Ten_he_en")
 
-        f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
+        f_hedt.DataBindings.Add("Text", Me.DataSource, "Ten_he")
 
         ' Both register-number labels show the same So_vao_so field.
         f_sovaoso.DataBindings.Add("Text", Me.DataSource, "So_vao_so")

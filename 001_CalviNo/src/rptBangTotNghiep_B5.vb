@@ -143,7 +143,7 @@ Public Class rptBangTotNghiep_B5
         Me.f_nganhdtta.DataBindings.Add("Text", Me.DataSource, "Ten_nganh_En_hoa")
         Me.f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
         Me.f_hedtta.DataBindings.Add("Text", Me.DataSource, "Ten_he_en")
-        Me.f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
+        Me.f_hedt.DataBindings.Add("Text", Me.DataSource, "Ten_he")
         'end tieng anh
         Me.f_sovaoso.DataBindings.Add("Text", Me.DataSource, "So_vao_so")
         ' Both language sides print the same So_vao_so column, because the register number is not

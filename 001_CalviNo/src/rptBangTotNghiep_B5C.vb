@@ -101,7 +101,7 @@ Public Class rptBangTotNghiep_B5C
         f_nganhdtta.DataBindings.Add("Text", Me.DataSource, "Chuyen_nganh_En")
         f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
         f_hedtta.DataBindings.Add("Text", Me.DataSource, "Ten_he_en")
-        f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
+        f_hedt.DataBindings.Add("Text", Me.DataSource, "Ten_he")
 
         f_sovaoso.DataBindings.Add("Text", Me.DataSource, "So_vao_so")
         ' Both language halves show the same register number column.

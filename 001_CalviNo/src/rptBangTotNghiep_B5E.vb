@@ -104,7 +104,7 @@ Public Class rptBangTotNghiep_B5E
         f_nganhdtta.DataBindings.Add("Text", Me.DataSource, "Chuyen_nganh_En")
         f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
         f_hedtta.DataBindings.Add("Text", Me.DataSource, "Ten_he_en")
-        f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
+        f_hedt.DataBindings.Add("Text", Me.DataSource, "Ten_he")
 
         ' Both language halves print the same So_vao_so column.
         f_sovaoso.DataBindings.Add("Text", Me.DataSource, "So_vao_so")

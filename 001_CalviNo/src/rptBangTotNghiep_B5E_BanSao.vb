@@ -112,7 +112,7 @@ Public Class rptBangTotNghiep_B5E_BanSao
         f_nganhdtta.DataBindings.Add("Text", Me.DataSource, "Chuyen_nganh_En")
         f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
         f_hedtta.DataBindings.Add("Text", Me.DataSource, "Ten_he_en")
-        f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
+        f_hedt.DataBindings.Add("Text", Me.DataSource, "Ten_he")
 
         ' The same column fills both language halves; So_hieu below does the same.
         f_sovaoso_bs.DataBindings.Add("Text", Me.DataSource, "So_vao_so")

@@ -82,7 +82,7 @@ Public Class rptBangTotNghiep_B5J
 
         Me.f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
         Me.f_hedtta.DataBindings.Add("Text", Me.DataSource, "Ten_he_en")
-        Me.f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
+        Me.f_hedt.DataBindings.Add("Text", Me.DataSource, "Ten_he")
 
         Me.f_sovaoso.DataBindings.Add("Text", Me.DataSource, "So_vao_so")
         ' Both languages print the same register number column.

@@ -112,7 +112,7 @@ Public Class rptBangTotNghiep_B5JIS
         f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
         f_hedtta.DataBindings.Add("Text", Me.DataSource, "Ten_he_en")
 
-        f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
+        f_hedt.DataBindings.Add("Text", Me.DataSource, "Ten_he")
         ' The Vietnamese and English sides print the same register number column.
         f_sovaoso.DataBindings.Add("Text", Me.DataSource, "So_vao_so")
         f_sovaosota.DataBindings.Add("Text", Me.DataSource, "So_vao_so")

@@ -138,7 +138,7 @@ Public Class rptBangTotNghiep_B5_CD
         Me.f_nganhdtta.DataBindings.Add("Text", Me.DataSource, "Ten_nganh_En_hoa")
         Me.f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
         Me.f_hedtta.DataBindings.Add("Text", Me.DataSource, "Ten_he_en")
-        Me.f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
+        Me.f_hedt.DataBindings.Add("Text", Me.DataSource, "Ten_he")
         Me.f_sovaoso.DataBindings.Add("Text", Me.DataSource, "So_vao_so")
         Me.f_sovaosota.DataBindings.Add("Text", Me.DataSource, "So_vao_so")
     End Sub

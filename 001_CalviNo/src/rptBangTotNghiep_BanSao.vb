@@ -43,7 +43,7 @@ Public Class rptBangTotNghiep_BanSao
         Me.f_nganhdtta.DataBindings.Add("Text", DataSource, "Chuyen_nganh_En")
         Me.f_xeploaita.DataBindings.Add("Text", DataSource, "Xep_hang_En")
         Me.f_hedtta.DataBindings.Add("Text", DataSource, "Ten_he_en")
-        Me.f_xeploaita.DataBindings.Add("Text", DataSource, "Xep_hang_En")
+        Me.f_hedt.DataBindings.Add("Text", DataSource, "Ten_he")
         Me.f_sovaoso.DataBindings.Add("Text", DataSource, "So_vao_so")
         ' Both language sides bind the same column.
         Me.f_sovaosota.DataBindings.Add("Text", DataSource, "So_vao_so")

@@ -41,7 +41,7 @@ Public Class rptBangTotNghiep_BanSao1
         f_hedtta.DataBindings.Add("Text", Me.DataSource, "Ten_he_en")
 
 
-        f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
+        f_hedt.DataBindings.Add("Text", Me.DataSource, "Ten_he")
         f_sovaoso.DataBindings.Add("Text", Me.DataSource, "So_vao_so")
         f_sovaosota.DataBindings.Add("Text", Me.DataSource, "So_vao_so")
     End Sub

@@ -103,7 +103,7 @@ Public Class rptBangTotNghiep_BanSao_New
         f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
 
         f_hedtta.DataBindings.Add("Text", Me.DataSource, "Ten_he_en")
-        f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
+        f_hedt.DataBindings.Add("Text", Me.DataSource, "Ten_he")
 
         ' Both language halves print the same registry and serial values.
         f_sovaoso.DataBindings.Add("Text", Me.DataSource, "So_vao_so")

@@ -104,7 +104,7 @@ Public Class rptBangTotNghiep_CaoDang
         f_nganhdtta.DataBindings.Add("Text", Me.DataSource, "Ten_nganh_En_hoa")
         f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
         f_hedtta.DataBindings.Add("Text", Me.DataSource, "Ten_he_en")
-        f_xeploaita.DataBindings.Add("Text", Me.DataSource, "Xep_hang_En")
+        f_hedt.DataBindings.Add("Text", Me.DataSource, "Ten_he")
         ' Both the Vietnamese and English register-number labels show the same So_vao_so column.
         f_sovaoso.DataBindings.Add("Text", Me.DataSource, "So_vao_so")
         f_sovaosota.DataBindings.Add("Text", Me.DataSource, "So_vao_so")

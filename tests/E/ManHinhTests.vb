@@ -338,6 +338,7 @@ Namespace E
                 Assert.Contains("Điểm rèn luyện:  85  Xếp loại rèn luyện:  Tốt", van_ban)
                 f.btnInBang_TN.PerformClick()
                 Assert.Contains("Nguyễn IN", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
+                Assert.Contains("Hệ " & d.Ma, DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
                 DevExpress.XtraReports.UI.XtraReport.LastDocumentText = ""
                 f.cmdInBangTN_Sao.PerformClick()
                 Assert.Contains("Nguyễn IN", DevExpress.XtraReports.UI.XtraReport.LastDocumentText)
