@@ -286,8 +286,7 @@ Public Class lorlaVia_LopHocPhanTinChi_DanhSach
     ''' </summary>
     Private Sub HienThi_ESSMon_Tin_chi()
         If mKy_dang_ky > 0 And Loader Then
-            ' The grid source must be the DataView set by Load_TKB or by the multi-create handler,
-            ' so call one of those before this method.
+            ' The grid source must be the DataView set by Load_TKB, so call it before this method.
             Dim dView As DataView = grvHocPhanTC.DataSource
             ' The old filter is cleared first, so each call builds the filter from the combos
             ' alone and never adds to the last one.

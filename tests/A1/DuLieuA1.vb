@@ -69,6 +69,18 @@ Namespace A1
             Return f
         End Function
 
+        ''' <summary>In the multi-create dialog that the click opens, creates two sections of the test's first subject.</summary>
+        Public Sub TaoHaiLop(ByVal bam As Action)
+            A2.DuLieuA2.TraLoi(Of lorlaVia_LopHocPhanTinChi_TaoNhieuLop)(bam,
+                Function(dlg)
+                    Dim dv As DataView = dlg.grdViewHocPhanTinChi.DataSource
+                    Dim r As DataRowView = dv.Cast(Of DataRowView).First(Function(x) CInt(x("ID_mon")) = ID_mon)
+                    r("Chon") = 1 : r("So_lop") = 2 : r("Cap_tiet_LT") = 1 : r("So_top") = 1 : r("Cap_tiet_TH") = 1 : r("Ky_hieu_lop") = "N" & Ma
+                    dlg.cmdAdd.PerformClick()
+                    Return False
+                End Function)
+        End Sub
+
         ''' <summary>Opens a screen in the program's main window (the one the timetable views open in).</summary>
         Public Shared Function MoManHinh(Of T As Form)() As T
             Dim main As lorlaVia_Main = CalviNo.My.MyProject.Forms.lorlaVia_Main

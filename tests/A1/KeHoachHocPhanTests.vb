@@ -55,14 +55,7 @@ Namespace A1
         <Fact>
         Public Sub TaoNhieuHocPhan()
             Dim f = d.MoKeHoach()
-            A2.DuLieuA2.TraLoi(Of lorlaVia_LopHocPhanTinChi_TaoNhieuLop)(Sub() f.cmdAdd_Multi_HPTC.PerformClick(),
-                Function(dlg)
-                    Dim dv As DataView = dlg.grdViewHocPhanTinChi.DataSource
-                    Dim r As DataRowView = dv.Cast(Of DataRowView).First(Function(x) CInt(x("ID_mon")) = d.ID_mon)
-                    r("Chon") = 1 : r("So_lop") = 2 : r("Cap_tiet_LT") = 1 : r("So_top") = 1 : r("Cap_tiet_TH") = 1 : r("Ky_hieu_lop") = "N" & d.Ma
-                    dlg.cmdAdd.PerformClick()
-                    Return False
-                End Function)
+            d.TaoHaiLop(Sub() f.cmdAdd_Multi_HPTC.PerformClick())
             Dim tc As Integer = DuLieuA1.Dem("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=? AND ID_mon=?", d.Ky, d.ID_mon)
             Assert.Equal(4, DuLieuA1.Dem("SELECT COUNT(*) FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=?", tc))
             Assert.Equal(4, DuLieuA1.Dem("SELECT COUNT(*) FROM PLAN_ThoiKhoaBieu_TC t INNER JOIN PLAN_LopTinChi_TC l ON t.ID_lop_tc=l.ID_lop_tc WHERE l.ID_mon_tc=?", tc))

@@ -17,6 +17,47 @@ Namespace A1
             Return d.ID_he & "#" & DuLieuA1.Khoa_hoc & "#" & d.ID_chuyen_nganh & "#" & d.ID_lop & "#" & d.ID_dt
         End Function
 
+        ''' <summary>The credit-class list screen as the start opens it, scoped to the test's programme, intake, faculty and major, with the round open.</summary>
+        Private Function MoDanhSach() As lorlaVia_LopHocPhanTinChi_DanhSach
+            Dim f As lorlaVia_LopHocPhanTinChi_DanhSach = A2.DuLieuA2.MoManHinh(Of lorlaVia_LopHocPhanTinChi_DanhSach)()
+            f.cmbID_he.SelectedValue = d.ID_he : f.cmbKhoa_hoc.SelectedValue = DuLieuA1.Khoa_hoc : f.optKhoa.Checked = True
+            f.cmbID_khoa.SelectedValue = d.ID_khoa : f.cmbID_nganh.SelectedValue = d.ID_nganh : f.cmbID_chuyen_nganh.SelectedValue = d.ID_chuyen_nganh
+            A2.DuLieuA2.TraLoi(Of lorlaVia_MoHocKyDangKy)(Sub() f.cmdOpen_ky.PerformClick(),
+                Function(dlg)
+                    dlg.cmbHoc_ky.SelectedIndex = 0 : dlg.cmbNam_hoc.SelectedItem = d.Nam_hoc : dlg.cmbKy_dang_ky.SelectedValue = d.Ky
+                    dlg.cmdOpen.PerformClick()
+                    Return False
+                End Function)
+            Return f
+        End Function
+
+        ''' <summary>Writes the rows to a workbook in the temp folder and imports it as registrations from the term plan.</summary>
+        Private Sub NhapDangKy(ByVal ten_tep As String, ByVal dong()() As String)
+            Dim tep As String = IO.Path.Combine(IO.Path.GetTempPath, d.Ma & ten_tep)
+            Dim wb As New NPOI.HSSF.UserModel.HSSFWorkbook
+            Dim sh = wb.CreateSheet("DK")
+            For i As Integer = 0 To dong.Length - 1
+                Dim r = sh.CreateRow(i)
+                For c As Integer = 0 To dong(i).Length - 1
+                    r.CreateCell(c).SetCellValue(dong(i)(c))
+                Next
+            Next
+            Using fs As New IO.FileStream(tep, IO.FileMode.Create)
+                wb.Write(fs)
+            End Using
+            Dim f = d.MoKeHoach()
+            A2.DuLieuA2.TraLoi(Of lorlaVia_NhapLopTinChiTuExcel)(Sub() f.cmdImportDK.PerformClick(),
+                Function(dlg)
+                    E.DuLieuE.ChonTep(tep)
+                    dlg.cmdOpen.PerformClick()
+                    dlg.cmbHoc_ky.SelectedIndex = 0 : dlg.cmbNam_hoc.SelectedIndex = 0
+                    dlg.cmdSave.PerformClick()
+                    dlg.Close()
+                    Return False
+                End Function)
+            f.Close()
+        End Sub
+
         <Fact>
         Public Sub PhamViLopHanhChinh()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "V", 1), lop As Integer = LopDau(tc)
@@ -137,36 +178,13 @@ Namespace A1
         <Fact>
         Public Sub NhapDangKyTuExcel()
             Dim sv1 As Integer = d.SinhVien("I1"), sv2 As Integer = d.SinhVien("I2")
-            Dim tep As String = IO.Path.Combine(IO.Path.GetTempPath, d.Ma & "_dk.xls")
-            Dim wb As New NPOI.HSSF.UserModel.HSSFWorkbook
-            Dim sh = wb.CreateSheet("DK")
-            Dim dong()() As String = {New String() {"F_MASV", "F_MAMH", "F_SOTC", "F_TCHP", "F_MANH", "F_PHNHKEM", "TEN_LOP_TC"},
+            NhapDangKy("_dk.xls", {New String() {"F_MASV", "F_MAMH", "F_SOTC", "F_TCHP", "F_MANH", "F_PHNHKEM", "TEN_LOP_TC"},
                                       New String() {d.Ma & "I1", d.Ma & "M1", "3", "4", "N01", "", "K601"},
-                                      New String() {d.Ma & "I2", d.Ma & "M1", "3", "4", "N01", "", "K601"}}
-            For i As Integer = 0 To dong.Length - 1
-                Dim r = sh.CreateRow(i)
-                For c As Integer = 0 To dong(i).Length - 1
-                    r.CreateCell(c).SetCellValue(dong(i)(c))
-                Next
-            Next
-            Using fs As New IO.FileStream(tep, IO.FileMode.Create)
-                wb.Write(fs)
-            End Using
-            Dim f = d.MoKeHoach()
-            A2.DuLieuA2.TraLoi(Of lorlaVia_NhapLopTinChiTuExcel)(Sub() f.cmdImportDK.PerformClick(),
-                Function(dlg)
-                    E.DuLieuE.ChonTep(tep)
-                    dlg.cmdOpen.PerformClick()
-                    dlg.cmbHoc_ky.SelectedIndex = 0 : dlg.cmbNam_hoc.SelectedIndex = 0
-                    dlg.cmdSave.PerformClick()
-                    dlg.Close()
-                    Return False
-                End Function)
+                                      New String() {d.Ma & "I2", d.Ma & "M1", "3", "4", "N01", "", "K601"}})
             Assert.Equal("-", mdlMsg.ThongbaoCuoi)
             Dim tc As Integer = DuLieuA1.Dem("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=? AND ID_mon=? AND Ky_hieu_lop_tc=? AND He_so=4", d.Ky, d.ID_mon, d.Ma & "M1-K601")
             Dim lop As Integer = DuLieuA1.Dem("SELECT ID_lop_tc FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=? AND STT_lop=1", tc)
             Assert.Equal(2, DuLieuA1.Dem("SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=? AND ID_sv IN (?, ?)", lop, sv1, sv2))
-            f.Close()
         End Sub
 
         ''' <summary>One subject with two section groups and two credit counts on adjacent rows, then a subject code with an apostrophe.</summary>
@@ -174,33 +192,11 @@ Namespace A1
         Public Sub NhapDangKyTuExcel_HaiNhomVaMaCoNhay()
             Dim sv1 As Integer = d.SinhVien("J1"), sv2 As Integer = d.SinhVien("J2")
             Dim mon3 As Integer = d.MonHoc("M'3", 3, 45)
-            Dim tep As String = IO.Path.Combine(IO.Path.GetTempPath, d.Ma & "_dk2.xls")
-            Dim wb As New NPOI.HSSF.UserModel.HSSFWorkbook
-            Dim sh = wb.CreateSheet("DK")
-            Dim dong()() As String = {New String() {"F_MASV", "F_MAMH", "F_SOTC", "F_TCHP", "F_MANH", "F_PHNHKEM", "TEN_LOP_TC"},
+            NhapDangKy("_dk2.xls", {New String() {"F_MASV", "F_MAMH", "F_SOTC", "F_TCHP", "F_MANH", "F_PHNHKEM", "TEN_LOP_TC"},
                                       New String() {d.Ma & "J1", d.Ma & "M1", "3", "3", "N01", "", "K601"},
                                       New String() {d.Ma & "J2", d.Ma & "M1", "3", "3", "N01", "", "K602"},
                                       New String() {d.Ma & "J1", d.Ma & "M1", "2", "2", "N01", "", "K601"},
-                                      New String() {d.Ma & "J2", d.Ma & "M'3", "3", "3", "N01", "", "K601"}}
-            For i As Integer = 0 To dong.Length - 1
-                Dim r = sh.CreateRow(i)
-                For c As Integer = 0 To dong(i).Length - 1
-                    r.CreateCell(c).SetCellValue(dong(i)(c))
-                Next
-            Next
-            Using fs As New IO.FileStream(tep, IO.FileMode.Create)
-                wb.Write(fs)
-            End Using
-            Dim f = d.MoKeHoach()
-            A2.DuLieuA2.TraLoi(Of lorlaVia_NhapLopTinChiTuExcel)(Sub() f.cmdImportDK.PerformClick(),
-                Function(dlg)
-                    E.DuLieuE.ChonTep(tep)
-                    dlg.cmdOpen.PerformClick()
-                    dlg.cmbHoc_ky.SelectedIndex = 0 : dlg.cmbNam_hoc.SelectedIndex = 0
-                    dlg.cmdSave.PerformClick()
-                    dlg.Close()
-                    Return False
-                End Function)
+                                      New String() {d.Ma & "J2", d.Ma & "M'3", "3", "3", "N01", "", "K601"}})
             Dim kq As New List(Of Integer)
             For Each x In {New Object() {d.ID_mon, "M1-K601", 3, sv1}, New Object() {d.ID_mon, "M1-K602", 3, sv2},
                            New Object() {d.ID_mon, "M1-K601", 2, sv1}, New Object() {mon3, "M'3-K601", 3, sv2}}
@@ -210,7 +206,6 @@ Namespace A1
             Next
             Assert.True({1, 1, 1, 1}.SequenceEqual(kq), String.Join(",", kq) & " " & mdlMsg.ThongbaoCuoi)
             Assert.Equal("-", mdlMsg.ThongbaoCuoi)
-            f.Close()
         End Sub
 
         <Fact>
@@ -250,15 +245,7 @@ Namespace A1
             Connect.ExecuteSql("INSERT INTO STU_DanhSachLopTinChi (ID_sv, ID_lop_tc) VALUES (?, ?)", sv2, lop)
             Const DK As String = "SELECT COUNT(*) FROM STU_DanhSachLopTinChi WHERE ID_lop_tc=? AND ID_sv IN (?, ?)"
             Dim kq As New List(Of Integer)
-            Dim f As lorlaVia_LopHocPhanTinChi_DanhSach = A2.DuLieuA2.MoManHinh(Of lorlaVia_LopHocPhanTinChi_DanhSach)()
-            f.cmbID_he.SelectedValue = d.ID_he : f.cmbKhoa_hoc.SelectedValue = DuLieuA1.Khoa_hoc : f.optKhoa.Checked = True
-            f.cmbID_khoa.SelectedValue = d.ID_khoa : f.cmbID_nganh.SelectedValue = d.ID_nganh : f.cmbID_chuyen_nganh.SelectedValue = d.ID_chuyen_nganh
-            A2.DuLieuA2.TraLoi(Of lorlaVia_MoHocKyDangKy)(Sub() f.cmdOpen_ky.PerformClick(),
-                Function(dlg)
-                    dlg.cmbHoc_ky.SelectedIndex = 0 : dlg.cmbNam_hoc.SelectedItem = d.Nam_hoc : dlg.cmbKy_dang_ky.SelectedValue = d.Ky
-                    dlg.cmdOpen.PerformClick()
-                    Return False
-                End Function)
+            Dim f As lorlaVia_LopHocPhanTinChi_DanhSach = MoDanhSach()
             Dim dv As DataView = f.grvHocPhanTC.DataSource
             f.grvHocPhanTC.FocusedRowHandle = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_lop_tc")) = lop)
             A2.DuLieuA2.TraLoi(Of frmEDU_DangKyTinChiChoLop)(Sub() f.cmdDangKy.PerformClick(),
@@ -285,15 +272,7 @@ Namespace A1
         Public Sub DanhSach_HocPhanKhoa_KhongSuaDuoc()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "KL", 1), tc2 As Integer = d.HocPhan(d.ID_mon2, "KM", 1)
             Connect.ExecuteSql("UPDATE PLAN_MonTinChi_TC SET Locked=1 WHERE ID_mon_tc=?", tc)
-            Dim f As lorlaVia_LopHocPhanTinChi_DanhSach = A2.DuLieuA2.MoManHinh(Of lorlaVia_LopHocPhanTinChi_DanhSach)()
-            f.cmbID_he.SelectedValue = d.ID_he : f.cmbKhoa_hoc.SelectedValue = DuLieuA1.Khoa_hoc : f.optKhoa.Checked = True
-            f.cmbID_khoa.SelectedValue = d.ID_khoa : f.cmbID_nganh.SelectedValue = d.ID_nganh : f.cmbID_chuyen_nganh.SelectedValue = d.ID_chuyen_nganh
-            A2.DuLieuA2.TraLoi(Of lorlaVia_MoHocKyDangKy)(Sub() f.cmdOpen_ky.PerformClick(),
-                Function(dlg)
-                    dlg.cmbHoc_ky.SelectedIndex = 0 : dlg.cmbNam_hoc.SelectedItem = d.Nam_hoc : dlg.cmbKy_dang_ky.SelectedValue = d.Ky
-                    dlg.cmdOpen.PerformClick()
-                    Return False
-                End Function)
+            Dim f As lorlaVia_LopHocPhanTinChi_DanhSach = MoDanhSach()
             Dim dv As DataView = f.grvHocPhanTC.DataSource
             Dim g As DataGridView = f.grcHocPhanTC.Controls.OfType(Of DataGridView).First
             Dim kq As New List(Of Boolean)
@@ -310,23 +289,8 @@ Namespace A1
 
         <Fact>
         Public Sub DanhSach_TaoNhieuHocPhan_HienCacLop()
-            Dim f As lorlaVia_LopHocPhanTinChi_DanhSach = A2.DuLieuA2.MoManHinh(Of lorlaVia_LopHocPhanTinChi_DanhSach)()
-            f.cmbID_he.SelectedValue = d.ID_he : f.cmbKhoa_hoc.SelectedValue = DuLieuA1.Khoa_hoc : f.optKhoa.Checked = True
-            f.cmbID_khoa.SelectedValue = d.ID_khoa : f.cmbID_nganh.SelectedValue = d.ID_nganh : f.cmbID_chuyen_nganh.SelectedValue = d.ID_chuyen_nganh
-            A2.DuLieuA2.TraLoi(Of lorlaVia_MoHocKyDangKy)(Sub() f.cmdOpen_ky.PerformClick(),
-                Function(dlg)
-                    dlg.cmbHoc_ky.SelectedIndex = 0 : dlg.cmbNam_hoc.SelectedItem = d.Nam_hoc : dlg.cmbKy_dang_ky.SelectedValue = d.Ky
-                    dlg.cmdOpen.PerformClick()
-                    Return False
-                End Function)
-            A2.DuLieuA2.TraLoi(Of lorlaVia_LopHocPhanTinChi_TaoNhieuLop)(Sub() f.cmdAdd_Multi_HPTC.PerformClick(),
-                Function(dlg)
-                    Dim dvHP As DataView = dlg.grdViewHocPhanTinChi.DataSource
-                    Dim r As DataRowView = dvHP.Cast(Of DataRowView).First(Function(x) CInt(x("ID_mon")) = d.ID_mon)
-                    r("Chon") = 1 : r("So_lop") = 2 : r("Cap_tiet_LT") = 1 : r("So_top") = 1 : r("Cap_tiet_TH") = 1 : r("Ky_hieu_lop") = "N" & d.Ma
-                    dlg.cmdAdd.PerformClick()
-                    Return False
-                End Function)
+            Dim f As lorlaVia_LopHocPhanTinChi_DanhSach = MoDanhSach()
+            d.TaoHaiLop(Sub() f.cmdAdd_Multi_HPTC.PerformClick())
             Dim tc As Integer = DuLieuA1.Dem("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=? AND ID_mon=?", d.Ky, d.ID_mon)
             Dim dv As DataView = f.grvHocPhanTC.DataSource
             Assert.Equal(DuLieuA1.Dem("SELECT COUNT(*) FROM PLAN_LopTinChi_TC WHERE ID_mon_tc=?", tc), dv.Cast(Of DataRowView).Count(Function(x) CInt(x("ID_mon_tc")) = tc))
