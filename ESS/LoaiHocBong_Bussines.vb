@@ -21,8 +21,9 @@ Namespace ESS.Bussines
             Return Connect.ExecuteSql("INSERT INTO STU_LoaiHocBong (Ma_dt, ID_he, ID_xep_loai_hb, HB_HT) VALUES (?,?,?,?)", obj.Ma_dt, obj.ID_he, obj.ID_xep_loai_hb, obj.HB_HT)
         End Function
 
-        Public Function CapNhat_ESSLoaiHocBong(ByVal obj As ESSLoaiHocBong) As Integer
-            Return Connect.ExecuteSql("UPDATE STU_LoaiHocBong SET HB_HT = ? WHERE Ma_dt = ? AND ID_he = ? AND ID_xep_loai_hb = ?", obj.HB_HT, obj.Ma_dt, obj.ID_he, obj.ID_xep_loai_hb)
+        ''' <summary>Updates the type stored under Ma_dt, ID_he_cu and ID_xep_loai_hb_cu, moving it to obj's programme and grade.</summary>
+        Public Function CapNhat_ESSLoaiHocBong(ByVal obj As ESSLoaiHocBong, ByVal ID_he_cu As Integer, ByVal ID_xep_loai_hb_cu As Integer) As Integer
+            Return Connect.ExecuteSql("UPDATE STU_LoaiHocBong SET ID_he = ?, ID_xep_loai_hb = ?, HB_HT = ? WHERE Ma_dt = ? AND ID_he = ? AND ID_xep_loai_hb = ?", obj.ID_he, obj.ID_xep_loai_hb, obj.HB_HT, obj.Ma_dt, ID_he_cu, ID_xep_loai_hb_cu)
         End Function
 
         Public Function Xoa_ESSLoaiHocBong(ByVal Ma_dt As String, ByVal ID_he As Integer, ByVal ID_xep_loai_hb As Integer) As Integer

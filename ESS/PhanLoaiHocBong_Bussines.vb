@@ -37,9 +37,10 @@ Namespace ESS.Bussines
                                       obj.ID_he, obj.Hoc_ky, obj.Nam_hoc, obj.ID_xep_loai_hb, obj.HB_HT, obj.Phan_tram_HB)
         End Function
 
-        Public Function CapNhat_PhanLoaiHocBong(ByVal obj As ESSPhanLoaiHocBong) As Integer
-            Return Connect.ExecuteSql("UPDATE STU_PhanLoaiHocBong SET HB_HT = ?, Phan_tram_HB = ? WHERE ID_he = ? AND Hoc_ky = ? AND Nam_hoc = ? AND ID_xep_loai_hb = ?",
-                                      obj.HB_HT, obj.Phan_tram_HB, obj.ID_he, obj.Hoc_ky, obj.Nam_hoc, obj.ID_xep_loai_hb)
+        ''' <summary>Updates the term's definition stored under ID_he_cu and ID_xep_loai_hb_cu, moving it to obj's programme and grade.</summary>
+        Public Function CapNhat_PhanLoaiHocBong(ByVal obj As ESSPhanLoaiHocBong, ByVal ID_he_cu As Integer, ByVal ID_xep_loai_hb_cu As Integer) As Integer
+            Return Connect.ExecuteSql("UPDATE STU_PhanLoaiHocBong SET ID_he = ?, ID_xep_loai_hb = ?, HB_HT = ?, Phan_tram_HB = ? WHERE ID_he = ? AND Hoc_ky = ? AND Nam_hoc = ? AND ID_xep_loai_hb = ?",
+                                      obj.ID_he, obj.ID_xep_loai_hb, obj.HB_HT, obj.Phan_tram_HB, ID_he_cu, obj.Hoc_ky, obj.Nam_hoc, ID_xep_loai_hb_cu)
         End Function
 
         Public Function Xoa_PhanLoaiHocBong(ByVal ID_he As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal ID_xep_loai_hb As Integer) As Integer

@@ -133,7 +133,13 @@ Public Class lorlaVia_PhanLoaiHocBong
             ' combos stay enabled in every mode and act only as the grid filter.
             objPhanLoaiHocBong.Hoc_ky = CInt(dtHBLoaiHocBong(index)("Hoc_ky"))
             objPhanLoaiHocBong.Nam_hoc = CStr(dtHBLoaiHocBong(index)("Nam_hoc"))
-            objPhanLoaiHocBongBussi.CapNhat_PhanLoaiHocBong(objPhanLoaiHocBong)
+            ' A programme or grade changed to one the term already lists is refused, as in Add.
+            If (objPhanLoaiHocBong.ID_he <> CInt(dtHBLoaiHocBong(index)("ID_he")) OrElse objPhanLoaiHocBong.ID_xep_loai_hb <> CInt(dtHBLoaiHocBong(index)("ID_xep_loai_hb"))) AndAlso objPhanLoaiHocBongBussi.CheckExist_PhanLoaiHocBong(objPhanLoaiHocBong.ID_he, objPhanLoaiHocBong.Hoc_ky, objPhanLoaiHocBong.Nam_hoc, objPhanLoaiHocBong.ID_xep_loai_hb) Then
+                Thongbao("Loại học bổng đã tồn tại bạn không thể thêm mới !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
+            ' The record is found by the row's own programme and grade, which the boxes may change.
+            objPhanLoaiHocBongBussi.CapNhat_PhanLoaiHocBong(objPhanLoaiHocBong, CInt(dtHBLoaiHocBong(index)("ID_he")), CInt(dtHBLoaiHocBong(index)("ID_xep_loai_hb")))
 
             dtHBLoaiHocBong(index)("ID_he") = objPhanLoaiHocBong.ID_he
             dtHBLoaiHocBong(index)("Hoc_ky") = objPhanLoaiHocBong.Hoc_ky
@@ -150,6 +156,12 @@ Public Class lorlaVia_PhanLoaiHocBong
             ' Lock_Control(0), so the form stays in editing mode.
             Dim _flag As Boolean = objPhanLoaiHocBongBussi.CheckExist_PhanLoaiHocBong(objPhanLoaiHocBong.ID_he, objPhanLoaiHocBong.Hoc_ky, objPhanLoaiHocBong.Nam_hoc, objPhanLoaiHocBong.ID_xep_loai_hb)
             If _flag = False Then
+                ' With no list loaded yet, the chosen term and year are loaded first, so the new row
+                ' has a table to join.
+                If dtHBLoaiHocBong Is Nothing Then
+                    ReloadDataGridView()
+                    dtHBLoaiHocBong = CType(grdViewPhanLoaiHB.DataSource, DataView)
+                End If
                 objPhanLoaiHocBongBussi.ThemMoi_PhanLoaiHocBong(objPhanLoaiHocBong)
             Else
                 Thongbao("Loại học bổng đã tồn tại bạn không thể thêm mới !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -335,7 +347,9 @@ Public Class lorlaVia_PhanLoaiHocBong
         End If
     End Sub
     Private Sub cmbID_he_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbID_he.SelectedIndexChanged
-        If Add Then Return
+        ' While editing, the programme is an input: a reload would move to the first row and refill
+        ' the boxes from it.
+        If Add OrElse Edit Then Return
         If Loader = True Then
             ReloadDataGridView()
         End If

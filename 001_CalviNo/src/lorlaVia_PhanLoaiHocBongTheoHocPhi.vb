@@ -361,9 +361,15 @@ Public Class lorlaVia_PhanLoaiHocBongTheoHocPhi
             Dim Sel As Integer = 0
             Sel = grdViewLoaiHB.CurrentRow.Index
             objLoaiHocBong.Ma_dt = dv(Sel)("Ma_dt")
-            ' The record is updated by the Ma_dt of the current row, and the grid row is then
-            ' patched in place rather than reloaded.
-            objPhanLoaiHocBong.CapNhat_ESSLoaiHocBong(objLoaiHocBong)
+            ' A programme or grade changed to one the training code already has is refused, as in
+            ' insert mode.
+            If (objLoaiHocBong.ID_he <> dv(Sel)(FieldOption2) OrElse objLoaiHocBong.ID_xep_loai_hb <> dv(Sel)("ID_xep_loai_hb")) AndAlso objPhanLoaiHocBong.CheckExist_LoaiHocBong(objLoaiHocBong.Ma_dt, objLoaiHocBong.ID_he, objLoaiHocBong.ID_xep_loai_hb) Then
+                Thongbao("Loại học bổng đã tồn tại bạn không thể thêm mới !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
+            ' The record is updated by the Ma_dt, programme and grade of the current row, and the
+            ' grid row is then patched in place rather than reloaded.
+            objPhanLoaiHocBong.CapNhat_ESSLoaiHocBong(objLoaiHocBong, dv(Sel)(FieldOption2), dv(Sel)("ID_xep_loai_hb"))
             'Update Datagid
             dv(Sel)("Ma_dt") = objLoaiHocBong.Ma_dt
             dv(Sel)(FieldOption2) = objLoaiHocBong.ID_he

@@ -224,6 +224,7 @@ Namespace D
             ' The types are this test's own rows.
             Connect.ExecuteSql("DELETE FROM STU_LoaiHocBong")
             Connect.ExecuteSql("INSERT INTO STU_LoaiHocBong (Ma_dt, ID_he, ID_xep_loai_hb, HB_HT) VALUES (?, ?, 1, 900000)", d.Ma, d.ID_he)
+            Dim he2 As Integer = Connect.Insert("INSERT INTO STU_He (Ma_he, Ten_he) VALUES (?, ?)", d.Ma & "B", "Hệ " & d.Ma & "B")
             Dim main As New lorlaVia_Main
             main.Show()
             Dim f = CType(main.MoManHinh("lorlaVia_PhanLoaiHocBongTheoHocPhi"), lorlaVia_PhanLoaiHocBongTheoHocPhi)
@@ -233,12 +234,13 @@ Namespace D
             Assert.Equal(1, f.grdMucHocPhi.Rows.Count)
             f.cmbLoai_HB.SelectedValue = 2
             Assert.Equal(1, f.grdViewLoaiHB.Rows.Count)
-            ' The focused type fills the boxes; Edit saves a new amount for it.
+            ' The focused type fills the boxes; Edit saves a new amount and programme for it.
             Assert.Equal("900,000", f.txtSo_tien.Text)
             f.cmdEdit.PerformClick()
             f.txtSo_tien.Text = "600000"
+            f.cmbID_he.SelectedValue = he2
             f.cmdSave.PerformClick()
-            Assert.Equal(600000, CotSo("SELECT HB_HT FROM STU_LoaiHocBong WHERE Ma_dt = ? AND ID_xep_loai_hb = 1", d.Ma))
+            Assert.Equal(600000, CotSo("SELECT HB_HT FROM STU_LoaiHocBong WHERE Ma_dt = ? AND ID_he = ? AND ID_xep_loai_hb = 1", d.Ma, he2))
             f.grdViewLoaiHB.CurrentCell = f.grdViewLoaiHB.Rows(0).Cells(0)
             f.cmdDelete.PerformClick()
             Assert.Equal(0, CotSo("SELECT COUNT(*) FROM STU_LoaiHocBong WHERE Ma_dt = ?", d.Ma))
@@ -273,30 +275,14 @@ Namespace D
             f.Close()
         End Sub
 
-        <Fact>
-        Public Sub PhanLoaiHocBong_ChuaChonHoacKhongCoDong()
+        ''' <summary>Opens the grade amounts from the review screen and runs fn on them; returns what fn threw.</summary>
+        Private Function TrongPhanLoaiHocBong(ByVal fn As Action(Of lorlaVia_PhanLoaiHocBong)) As Exception
             Dim f = MoXetHocBong()
-            Dim truoc As Integer = CotSo("SELECT COUNT(*) FROM STU_PhanLoaiHocBong WHERE Hoc_ky = 3 AND Nam_hoc = ?", d.Nam_hoc)
-            Dim so_dong As Integer = -1, loi As Exception = Nothing
+            Dim loi As Exception = Nothing
             Dim tm = DuLieuThi.KhiMo(Of lorlaVia_PhanLoaiHocBong)(
                 Sub(dlg)
                     Try
-                        ' Add clears programme and grade; saving without choosing them adds nothing.
-                        dlg.cmbNam_hoc.Text = d.Nam_hoc
-                        dlg.cmbHoc_ky.Text = "3"
-                        dlg.cmdAdd.PerformClick()
-                        dlg.txtSo_tien.Text = "700000"
-                        dlg.cmdSave.PerformClick()
-                        ' Edit with no row in the grid saves nothing either.
-                        dlg.cmdCancel.PerformClick()
-                        dlg.cmdEdit.PerformClick()
-                        dlg.cmbID_he.SelectedValue = d.ID_he
-                        dlg.cmbLoai_HB.SelectedValue = 1
-                        dlg.cmdSave.PerformClick()
-                        ' After Cancel another term lists its own rows.
-                        dlg.cmdCancel.PerformClick()
-                        dlg.cmbHoc_ky.Text = "1"
-                        so_dong = dlg.grdViewPhanLoaiHB.Rows.Count
+                        fn(dlg)
                     Catch ex As Exception
                         loi = ex
                     End Try
@@ -304,10 +290,87 @@ Namespace D
                 End Sub)
             f.cmdPhanLoaiHB.PerformClick()
             tm.Dispose()
+            f.Close()
+            Return loi
+        End Function
+
+        <Fact>
+        Public Sub PhanLoaiHocBong_ChuaChonHoacKhongCoDong()
+            Dim truoc As Integer = CotSo("SELECT COUNT(*) FROM STU_PhanLoaiHocBong WHERE Hoc_ky = 3 AND Nam_hoc = ?", d.Nam_hoc)
+            Dim so_dong As Integer = -1
+            Dim loi = TrongPhanLoaiHocBong(
+                Sub(dlg)
+                    ' Add clears programme and grade; saving without choosing them adds nothing.
+                    dlg.cmbNam_hoc.Text = d.Nam_hoc
+                    dlg.cmbHoc_ky.Text = "3"
+                    dlg.cmdAdd.PerformClick()
+                    dlg.txtSo_tien.Text = "700000"
+                    dlg.cmdSave.PerformClick()
+                    ' Edit with no row in the grid saves nothing either.
+                    dlg.cmdCancel.PerformClick()
+                    dlg.cmdEdit.PerformClick()
+                    dlg.cmbID_he.SelectedValue = d.ID_he
+                    dlg.cmbLoai_HB.SelectedValue = 1
+                    dlg.cmdSave.PerformClick()
+                    ' After Cancel another term lists its own rows.
+                    dlg.cmdCancel.PerformClick()
+                    dlg.cmbHoc_ky.Text = "1"
+                    so_dong = dlg.grdViewPhanLoaiHB.Rows.Count
+                End Sub)
             Assert.Null(loi)
             Assert.Equal(truoc, CotSo("SELECT COUNT(*) FROM STU_PhanLoaiHocBong WHERE Hoc_ky = 3 AND Nam_hoc = ?", d.Nam_hoc))
             Assert.Equal(CotSo("SELECT COUNT(*) FROM STU_PhanLoaiHocBong WHERE Hoc_ky = 1 AND Nam_hoc = ?", d.Nam_hoc), so_dong)
-            f.Close()
+        End Sub
+
+        <Fact>
+        Public Sub PhanLoaiHocBong_ThemTruocKhiNapDanhSach()
+            Dim so_dong As Integer = -1
+            Dim loi = TrongPhanLoaiHocBong(
+                Sub(dlg)
+                    ' Add after a cancelled Edit, before any list is loaded; term and year are chosen after it.
+                    dlg.cmdEdit.PerformClick()
+                    dlg.cmdCancel.PerformClick()
+                    dlg.cmdAdd.PerformClick()
+                    dlg.cmbNam_hoc.Text = d.Nam_hoc
+                    dlg.cmbHoc_ky.Text = "2"
+                    dlg.cmbID_he.SelectedValue = d.ID_he
+                    dlg.cmbLoai_HB.SelectedValue = 2
+                    dlg.txtSo_tien.Text = "500000"
+                    dlg.cmdSave.PerformClick()
+                    so_dong = dlg.grdViewPhanLoaiHB.Rows.Count
+                End Sub)
+            Assert.Null(loi)
+            Assert.Equal(500000, CotSo("SELECT HB_HT FROM STU_PhanLoaiHocBong WHERE ID_he = ? AND Hoc_ky = 2 AND Nam_hoc = ? AND ID_xep_loai_hb = 2", d.ID_he, d.Nam_hoc))
+            Assert.Equal(CotSo("SELECT COUNT(*) FROM STU_PhanLoaiHocBong WHERE Hoc_ky = 2 AND Nam_hoc = ?", d.Nam_hoc), so_dong)
+        End Sub
+
+        <Fact>
+        Public Sub PhanLoaiHocBong_SuaHeVaLoai()
+            Dim he2 As Integer = Connect.Insert("INSERT INTO STU_He (Ma_he, Ten_he) VALUES (?, ?)", d.Ma & "B", "Hệ " & d.Ma & "B")
+            Dim tb As String = ""
+            Dim loi = TrongPhanLoaiHocBong(
+                Sub(dlg)
+                    dlg.cmbNam_hoc.Text = d.Nam_hoc
+                    dlg.cmbHoc_ky.Text = "1"
+                    Dim dv = CType(dlg.grdViewPhanLoaiHB.DataSource, DataView).Cast(Of DataRowView).ToList
+                    ' Grade 3 of the programme moves to the other programme and grade 4.
+                    dlg.grdViewPhanLoaiHB.CurrentCell = dlg.grdViewPhanLoaiHB.Rows(dv.FindIndex(Function(r) CInt(r("ID_he")) = d.ID_he AndAlso CInt(r("ID_xep_loai_hb")) = 3)).Cells("Ten_he")
+                    dlg.cmdEdit.PerformClick()
+                    dlg.cmbID_he.SelectedValue = he2
+                    dlg.cmbLoai_HB.SelectedValue = 4
+                    dlg.txtSo_tien.Text = "500000"
+                    dlg.cmdSave.PerformClick()
+                    ' Grade 2 changed to grade 1, which the programme has already, is refused.
+                    dlg.grdViewPhanLoaiHB.CurrentCell = dlg.grdViewPhanLoaiHB.Rows(dv.FindIndex(Function(r) CInt(r("ID_he")) = d.ID_he AndAlso CInt(r("ID_xep_loai_hb")) = 2)).Cells("Ten_he")
+                    dlg.cmdEdit.PerformClick()
+                    dlg.cmbLoai_HB.SelectedValue = 1
+                    dlg.cmdSave.PerformClick()
+                    tb = mdlMsg.ThongbaoCuoi
+                End Sub)
+            Assert.Null(loi)
+            Assert.Equal(500000, CotSo("SELECT HB_HT FROM STU_PhanLoaiHocBong WHERE ID_he = ? AND Hoc_ky = 1 AND Nam_hoc = ? AND ID_xep_loai_hb = 4", he2, d.Nam_hoc))
+            Assert.Equal("Loại học bổng đã tồn tại bạn không thể thêm mới !", tb)
+            Assert.Equal(2, CotSo("SELECT COUNT(*) FROM STU_PhanLoaiHocBong WHERE ID_he = ? AND Hoc_ky = 1 AND Nam_hoc = ?", d.ID_he, d.Nam_hoc))
         End Sub
     End Class
 End Namespace
