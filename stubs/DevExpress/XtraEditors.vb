@@ -23,6 +23,36 @@ Namespace DevExpress.XtraEditors
         Public Shadows Property ImageList As Object
         Public Shadows Property ImageIndex As Integer = -1
         Public Property ImageLocation As ImageLocation
+
+        ' Mono leaves a hidden anchored control where it stood when its parent is resized (a screen
+        ' that shows Save only while editing); the button keeps its gap to the parent's right and
+        ' bottom edges and takes it back when it is shown.
+        Private mGapRight, mGapBottom As Integer
+
+        Private Sub KeepGaps()
+            If Parent Is Nothing Then Return
+            mGapRight = Parent.ClientSize.Width - Right
+            mGapBottom = Parent.ClientSize.Height - Bottom
+        End Sub
+
+        Protected Overrides Sub OnParentChanged(ByVal e As EventArgs)
+            MyBase.OnParentChanged(e)
+            KeepGaps()
+        End Sub
+
+        Protected Overrides Sub OnLocationChanged(ByVal e As EventArgs)
+            MyBase.OnLocationChanged(e)
+            KeepGaps()
+        End Sub
+
+        Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Not Visible OrElse Parent Is Nothing Then Return
+            Dim p As Point = Location
+            If (Anchor And (AnchorStyles.Left Or AnchorStyles.Right)) = AnchorStyles.Right Then p.X = Parent.ClientSize.Width - mGapRight - Width
+            If (Anchor And (AnchorStyles.Top Or AnchorStyles.Bottom)) = AnchorStyles.Bottom Then p.Y = Parent.ClientSize.Height - mGapBottom - Height
+            Location = p
+        End Sub
     End Class
 
     ''' <summary>A button whose click opens its DropDownControl (a PopupMenu) under it.</summary>
