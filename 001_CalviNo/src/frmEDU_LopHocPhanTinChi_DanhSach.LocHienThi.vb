@@ -236,9 +236,9 @@ Partial Public Class frmEDU_LopHocPhanTinChi_DanhSach
 
                 If dv.Count > 0 Then
 
-                    ' The table is copied so the title columns added below never alter the grid's
-                    ' own table.
-                    Dim dt As DataTable = dv.Table.Copy
+                    ' The rows shown are copied so the title columns added below never alter the
+                    ' grid's own table.
+                    Dim dt As DataTable = dv.ToTable
 
                     dt.Columns.Add("Tieu_de_ten_bo")
                     dt.Columns.Add("Tieu_de_Ten_truong")

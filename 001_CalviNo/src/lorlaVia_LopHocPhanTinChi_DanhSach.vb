@@ -104,11 +104,12 @@ Public Class lorlaVia_LopHocPhanTinChi_DanhSach
 
     ''' <summary>
     ''' This has no Handles clause. The edit handlers call it to reload the term's list after a
-    ''' change. It does not reapply the scope filter.
+    ''' change. It reapplies the scope filter.
     ''' </summary>
     Private Sub cmbKy_dang_ky_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If mKy_dang_ky > 0 And Loader Then
             Load_TKB()
+            HienThi_ESSMon_Tin_chi()
         End If
     End Sub
 
@@ -376,7 +377,7 @@ Public Class lorlaVia_LopHocPhanTinChi_DanhSach
                 Dim dView As DataView = grvHocPhanTC.DataSource
                 If dView.Count > 0 Then
                     ' A copy is used so the report columns never reach the grid's table.
-                    Dim dt As DataTable = dView.Table.Copy
+                    Dim dt As DataTable = dView.ToTable
                     dt.Columns.Add("Tieu_de_ten_bo")
                     dt.Columns.Add("Tieu_de_Ten_truong")
                     dt.Columns.Add("Tieu_de")

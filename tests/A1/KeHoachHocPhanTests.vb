@@ -15,6 +15,15 @@ Namespace A1
             Dim f = d.MoKeHoach()
             Dim dv As DataView = f.grvHocPhanTC.DataSource
             Assert.Equal({tc}, dv.Cast(Of DataRowView).Select(Function(r) CInt(r("ID_mon_tc"))).ToArray)
+            ' Print lists the courses shown, not the whole term.
+            Dim in_ra As Integer() = Nothing
+            A2.DuLieuA2.TraLoi(Of lorlaVia_XemBaoCao)(Sub() f.cmdPrint_LopTC.PerformClick(),
+                Function(dlg)
+                    in_ra = CType(dlg.grdBaoCao.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID_mon_tc"))).ToArray
+                    dlg.Close()
+                    Return False
+                End Function)
+            Assert.True(in_ra IsNot Nothing AndAlso {tc}.SequenceEqual(in_ra), If(in_ra Is Nothing, mdlMsg.ThongbaoCuoi, String.Join(",", in_ra)))
             f.optTruong.Checked = True
             dv = f.grvHocPhanTC.DataSource
             Assert.Equal({truong}, dv.Cast(Of DataRowView).Select(Function(r) CInt(r("ID_mon_tc"))).ToArray)

@@ -298,6 +298,23 @@ Namespace A1
         End Sub
 
         <Fact>
+        Public Sub DanhSach_SuaHocPhan_GiuLoc()
+            Dim tc As Integer = d.HocPhan(d.ID_mon, "SL", 1), truong As Integer = d.HocPhan(d.ID_mon2, "ST", 1)
+            Connect.ExecuteSql("UPDATE PLAN_PhamViDangKy_TC SET ID_khoa=0, ID_nganh=0, ID_chuyen_nganh=0 WHERE ID_mon_tc=?", truong)
+            Dim f As lorlaVia_LopHocPhanTinChi_DanhSach = MoDanhSach()
+            Dim dv As DataView = f.grvHocPhanTC.DataSource
+            f.grvHocPhanTC.FocusedRowHandle = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_mon_tc")) = tc)
+            A2.DuLieuA2.TraLoi(Of lorlaVia_LopHocPhanTinChi_TaoLop)(Sub() f.cmdEdit_HPTC.PerformClick(),
+                Function(dlg)
+                    dlg.Close()
+                    Return False
+                End Function)
+            dv = f.grvHocPhanTC.DataSource
+            Assert.Equal({tc}, dv.Cast(Of DataRowView).Select(Function(r) CInt(r("ID_mon_tc"))).ToArray)
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub PhanGiaoVien()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "GV", 1)
             Dim f = d.MoKeHoach()
