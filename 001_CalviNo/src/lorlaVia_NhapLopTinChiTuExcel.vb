@@ -653,8 +653,9 @@ Public Class lorlaVia_NhapLopTinChiTuExcel
                                         ESSLopTinChi.ID_cb = ID_cb
                                         ' A dot in the section name marks a lab row. The student
                                         ' is enrolled in the lecture section numbered by F_MANH
-                                        ' and also in a lab section under it. Without a dot, only
-                                        ' the lecture section is used.
+                                        ' and also in a lab section under it, unless the lab
+                                        ' number is 0. Without a dot, only the lecture section is
+                                        ' used.
                                         If Not Ten_lop_tc.IndexOf(".") < 0 Then
                                             Dim So_thuc_hanh As Integer = 1
                                             Dim ID_lop_lt As Integer
@@ -732,6 +733,8 @@ Public Class lorlaVia_NhapLopTinChiTuExcel
                                                     Else
                                                         ID_lop_tc = mclsMonTC.ESSMonTinChi(idx_mon_tc_Previous).dsLopTinChi.ESSLopTinChi(Idx).ID_lop_tc
                                                     End If
+                                                Else
+                                                    ID_lop_tc = ID_lop_lt
                                                 End If
                                             Catch ex As Exception
                                                 ' A failure while finding or creating the lab skips
@@ -764,8 +767,8 @@ Public Class lorlaVia_NhapLopTinChiTuExcel
                                                 strLySinhVienKhongCo = strLySinhVienKhongCo & Ma_svi & ","
                                             End If
                                         End If
-                                        ' ID_lop_tc is the lab section on the dotted path and the
-                                        ' lecture section otherwise.
+                                        ' ID_lop_tc is the lab section on the dotted path with a
+                                        ' lab number above 0 and the lecture section otherwise.
                                         If ID_sv > 0 And ID_lop_tc > 0 And Not clsLTC.KiemTraTonTai_ESSDanhSachLopTinChi_Import(ID_sv, ID_lop_tc) Then
                                             Dim ESSDanhSachLopTinChi As New ESSDanhSachLopTinChi
                                             ESSDanhSachLopTinChi.ID_sv = ID_sv

@@ -208,6 +208,24 @@ Namespace A1
             Assert.Equal("-", mdlMsg.ThongbaoCuoi)
         End Sub
 
+        ''' <summary>One group with two lecture sections: the first row names lab 2 ("K601.21"), the next no lab ("K601.01"), whose student stays out of lab 2.</summary>
+        <Fact>
+        Public Sub NhapDangKyTuExcel_LopThucHanhSo0()
+            Dim sv1 As Integer = d.SinhVien("L1"), sv2 As Integer = d.SinhVien("L2")
+            NhapDangKy("_dk3.xls", {New String() {"F_MASV", "F_MAMH", "F_SOTC", "F_TCHP", "F_MANH", "F_PHNHKEM", "TEN_LOP_TC"},
+                                      New String() {d.Ma & "L1", d.Ma & "M1", "3", "3", "N01", "", "K601.21"},
+                                      New String() {d.Ma & "L2", d.Ma & "M1", "3", "3", "N02", "", "K601.01"}})
+            Dim tc As Integer = DuLieuA1.Dem("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=? AND ID_mon=? AND Ky_hieu_lop_tc=?", d.Ky, d.ID_mon, d.Ma & "M1-K601")
+            ' Student, section number, lab (1) or lecture (0): sv1 in lecture 1 and lab 2, sv2 in lecture 2 and not in lab 2.
+            Dim kq As New List(Of Integer)
+            For Each x In {New Object() {sv1, 1, 0}, New Object() {sv1, 2, 1}, New Object() {sv2, 2, 0}, New Object() {sv2, 2, 1}}
+                kq.Add(DuLieuA1.Dem("SELECT COUNT(*) FROM STU_DanhSachLopTinChi ds INNER JOIN PLAN_LopTinChi_TC l ON ds.ID_lop_tc=l.ID_lop_tc" &
+                                    " WHERE l.ID_mon_tc=? AND ds.ID_sv=? AND l.STT_lop=? AND (l.ID_lop_lt>0)=?", tc, x(0), x(1), x(2)))
+            Next
+            Assert.True({1, 1, 1, 0}.SequenceEqual(kq), String.Join(",", kq) & " " & mdlMsg.ThongbaoCuoi)
+            Assert.Equal("-", mdlMsg.ThongbaoCuoi)
+        End Sub
+
         <Fact>
         Public Sub DangKyLopHanhChinh_VaHuy()
             Dim tc As Integer = d.HocPhan(d.ID_mon, "D", 1), lop As Integer = LopDau(tc)
