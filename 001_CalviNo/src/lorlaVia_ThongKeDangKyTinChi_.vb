@@ -280,7 +280,7 @@ Public Class lorlaVia_ThongKeDangKyTinChi_
         If Loader = False Then Exit Sub
         If grvDanhSach.DataSource Is Nothing Then Exit Sub
         Dim view As DataView = grvDanhSach.DataSource
-        If view.Count = 0 Then Exit Sub
+        If view.Table.Rows.Count = 0 Then Exit Sub
         ' The old filter is cleared first, so the new one is not combined with it.
         view.RowFilter = ""
         Dim condition As String = ""

@@ -55,6 +55,16 @@ Namespace A2
         End Sub
 
         <Fact>
+        Public Sub DoiLuaChon_SauLuaChonKhongCoLop_HienLaiCacLop()
+            Dim v = ThongKe()
+            f.optLopHuy.Checked = True
+            Assert.Equal(0, v.Count)
+            f.optLop.Checked = True
+            Assert.Equal(2, v.Count)
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub HuyLop_VaKhoiPhuc()
             Dim v = ThongKe()
             Dong(v, mLop(1))("Chon") = True
