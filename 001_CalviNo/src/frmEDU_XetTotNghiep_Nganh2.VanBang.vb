@@ -144,9 +144,9 @@ Partial Public Class frmEDU_XetTotNghiep_Nganh2
         Dim dtvSV As DataView = grvTotNghiep.DataSource
         For i As Integer = 0 To dtvSV.Count - 1
             If dtvSV(i)("Chon") Then
-                ' The update matches on ID_SV only, so every graduation record of that student
-                ' gets round 1. CInt throws if ID_SV is not numeric.
-                clsCapNhat_DSTotNghiep.Execute("Update Mark_DanhSachTotNghiep Set Lan_thu=1 WHERE ID_SV=" & CInt(dtvSV(i)("ID_SV")))
+                ' Only the student's record for this row's programme gets round 1. CInt throws if
+                ' ID_SV is not numeric.
+                clsCapNhat_DSTotNghiep.Execute("Update Mark_DanhSachTotNghiep Set Lan_thu=1 WHERE ID_SV=" & CInt(dtvSV(i)("ID_SV")) & " AND ID_dt=" & CInt(dtvSV(i)("ID_dt")))
             End If
         Next
         ' Reload so the grid shows the new round.
@@ -160,7 +160,7 @@ Partial Public Class frmEDU_XetTotNghiep_Nganh2
         For i As Integer = 0 To dtvSV.Count - 1
             If dtvSV(i)("Chon") Then
                 ' Same as above for round 2.
-                clsCapNhat_DSTotNghiep.Execute("Update Mark_DanhSachTotNghiep Set Lan_thu=2 WHERE ID_SV=" & CInt(dtvSV(i)("ID_SV")))
+                clsCapNhat_DSTotNghiep.Execute("Update Mark_DanhSachTotNghiep Set Lan_thu=2 WHERE ID_SV=" & CInt(dtvSV(i)("ID_SV")) & " AND ID_dt=" & CInt(dtvSV(i)("ID_dt")))
             End If
         Next
         trvLop1_Select()

@@ -41,6 +41,24 @@ Namespace E
         End Sub
 
         <Fact>
+        Public Sub Nganh2_DotXet_GiuDotChuongTrinhKhac()
+            Dim sv As Integer = d.SinhVien("DK")
+            Dim d1 As New DuLieuE
+            d1.TotNghiep(sv, "2022-2023", 3)
+            Dim f As frmEDU_XetTotNghiep_Nganh2 = Nganh2_MotSinhVien(sv)
+            f.SimpleButton2.PerformClick()
+            Assert.Equal(2, CInt(GiaTri("SELECT Lan_thu FROM MARK_DanhSachTotNghiep WHERE ID_sv = ? AND ID_dt = ?", sv, d.ID_dt)))
+            Assert.Equal(1, CInt(GiaTri("SELECT Lan_thu FROM MARK_DanhSachTotNghiep WHERE ID_sv = ? AND ID_dt = ?", sv, d1.ID_dt)))
+
+            Connect.ExecuteSql("UPDATE MARK_DanhSachTotNghiep SET Lan_thu = 2 WHERE ID_sv = ? AND ID_dt = ?", sv, d1.ID_dt)
+            CType(f.grcTotNghiep.DataSource, DataView)(0).Row("Chon") = True
+            f.SimpleButton1.PerformClick()
+            Assert.Equal(1, CInt(GiaTri("SELECT Lan_thu FROM MARK_DanhSachTotNghiep WHERE ID_sv = ? AND ID_dt = ?", sv, d.ID_dt)))
+            Assert.Equal(2, CInt(GiaTri("SELECT Lan_thu FROM MARK_DanhSachTotNghiep WHERE ID_sv = ? AND ID_dt = ?", sv, d1.ID_dt)))
+            f.Close()
+        End Sub
+
+        <Fact>
         Public Sub MienHoc_Luu_Xuat_Khoa()
             Dim mon As Integer = d.Mon("QP1", 2)
             Connect.ExecuteSql("INSERT INTO MARK_LoaiChungChiDanhSachMon_TC (ID_chung_chi, ID_dt, ID_mon) VALUES (2, ?, ?)", d.ID_dt, mon)
