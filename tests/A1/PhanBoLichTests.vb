@@ -36,6 +36,8 @@ Namespace A1
             Dim tep As String = IO.Path.Combine(IO.Path.GetTempPath, d.Ma & ten_tep)
             Dim wb As New NPOI.HSSF.UserModel.HSSFWorkbook
             Dim sh = wb.CreateSheet("DK")
+            ' The sheet's header row, then the rows given.
+            dong = {New String() {"F_MASV", "F_MAMH", "F_SOTC", "F_TCHP", "F_MANH", "F_PHNHKEM", "TEN_LOP_TC"}}.Concat(dong).ToArray
             For i As Integer = 0 To dong.Length - 1
                 Dim r = sh.CreateRow(i)
                 For c As Integer = 0 To dong(i).Length - 1
@@ -178,8 +180,7 @@ Namespace A1
         <Fact>
         Public Sub NhapDangKyTuExcel()
             Dim sv1 As Integer = d.SinhVien("I1"), sv2 As Integer = d.SinhVien("I2")
-            NhapDangKy("_dk.xls", {New String() {"F_MASV", "F_MAMH", "F_SOTC", "F_TCHP", "F_MANH", "F_PHNHKEM", "TEN_LOP_TC"},
-                                      New String() {d.Ma & "I1", d.Ma & "M1", "3", "4", "N01", "", "K601"},
+            NhapDangKy("_dk.xls", {New String() {d.Ma & "I1", d.Ma & "M1", "3", "4", "N01", "", "K601"},
                                       New String() {d.Ma & "I2", d.Ma & "M1", "3", "4", "N01", "", "K601"}})
             Assert.Equal("-", mdlMsg.ThongbaoCuoi)
             Dim tc As Integer = DuLieuA1.Dem("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=? AND ID_mon=? AND Ky_hieu_lop_tc=? AND He_so=4", d.Ky, d.ID_mon, d.Ma & "M1-K601")
@@ -192,8 +193,7 @@ Namespace A1
         Public Sub NhapDangKyTuExcel_HaiNhomVaMaCoNhay()
             Dim sv1 As Integer = d.SinhVien("J1"), sv2 As Integer = d.SinhVien("J2")
             Dim mon3 As Integer = d.MonHoc("M'3", 3, 45)
-            NhapDangKy("_dk2.xls", {New String() {"F_MASV", "F_MAMH", "F_SOTC", "F_TCHP", "F_MANH", "F_PHNHKEM", "TEN_LOP_TC"},
-                                      New String() {d.Ma & "J1", d.Ma & "M1", "3", "3", "N01", "", "K601"},
+            NhapDangKy("_dk2.xls", {New String() {d.Ma & "J1", d.Ma & "M1", "3", "3", "N01", "", "K601"},
                                       New String() {d.Ma & "J2", d.Ma & "M1", "3", "3", "N01", "", "K602"},
                                       New String() {d.Ma & "J1", d.Ma & "M1", "2", "2", "N01", "", "K601"},
                                       New String() {d.Ma & "J2", d.Ma & "M'3", "3", "3", "N01", "", "K601"}})
@@ -212,8 +212,7 @@ Namespace A1
         <Fact>
         Public Sub NhapDangKyTuExcel_LopThucHanhSo0()
             Dim sv1 As Integer = d.SinhVien("L1"), sv2 As Integer = d.SinhVien("L2")
-            NhapDangKy("_dk3.xls", {New String() {"F_MASV", "F_MAMH", "F_SOTC", "F_TCHP", "F_MANH", "F_PHNHKEM", "TEN_LOP_TC"},
-                                      New String() {d.Ma & "L1", d.Ma & "M1", "3", "3", "N01", "", "K601.21"},
+            NhapDangKy("_dk3.xls", {New String() {d.Ma & "L1", d.Ma & "M1", "3", "3", "N01", "", "K601.21"},
                                       New String() {d.Ma & "L2", d.Ma & "M1", "3", "3", "N02", "", "K601.01"}})
             Dim tc As Integer = DuLieuA1.Dem("SELECT ID_mon_tc FROM PLAN_MonTinChi_TC WHERE Ky_dang_ky=? AND ID_mon=? AND Ky_hieu_lop_tc=?", d.Ky, d.ID_mon, d.Ma & "M1-K601")
             ' Student, section number, lab (1) or lecture (0): sv1 in lecture 1 and lab 2, sv2 in lecture 2 and not in lab 2.
