@@ -133,13 +133,15 @@ Public Class lorlaVia_PhanLoaiHocBong
             ' combos stay enabled in every mode and act only as the grid filter.
             objPhanLoaiHocBong.Hoc_ky = CInt(dtHBLoaiHocBong(index)("Hoc_ky"))
             objPhanLoaiHocBong.Nam_hoc = CStr(dtHBLoaiHocBong(index)("Nam_hoc"))
+            ' The record is found by the row's own programme and grade, which the boxes may change.
+            Dim ID_he_cu As Integer = CInt(dtHBLoaiHocBong(index)("ID_he"))
+            Dim ID_xep_loai_hb_cu As Integer = CInt(dtHBLoaiHocBong(index)("ID_xep_loai_hb"))
             ' A programme or grade changed to one the term already lists is refused, as in Add.
-            If (objPhanLoaiHocBong.ID_he <> CInt(dtHBLoaiHocBong(index)("ID_he")) OrElse objPhanLoaiHocBong.ID_xep_loai_hb <> CInt(dtHBLoaiHocBong(index)("ID_xep_loai_hb"))) AndAlso objPhanLoaiHocBongBussi.CheckExist_PhanLoaiHocBong(objPhanLoaiHocBong.ID_he, objPhanLoaiHocBong.Hoc_ky, objPhanLoaiHocBong.Nam_hoc, objPhanLoaiHocBong.ID_xep_loai_hb) Then
+            If (objPhanLoaiHocBong.ID_he <> ID_he_cu OrElse objPhanLoaiHocBong.ID_xep_loai_hb <> ID_xep_loai_hb_cu) AndAlso objPhanLoaiHocBongBussi.CheckExist_PhanLoaiHocBong(objPhanLoaiHocBong.ID_he, objPhanLoaiHocBong.Hoc_ky, objPhanLoaiHocBong.Nam_hoc, objPhanLoaiHocBong.ID_xep_loai_hb) Then
                 Thongbao("Loại học bổng đã tồn tại bạn không thể thêm mới !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
             End If
-            ' The record is found by the row's own programme and grade, which the boxes may change.
-            objPhanLoaiHocBongBussi.CapNhat_PhanLoaiHocBong(objPhanLoaiHocBong, CInt(dtHBLoaiHocBong(index)("ID_he")), CInt(dtHBLoaiHocBong(index)("ID_xep_loai_hb")))
+            objPhanLoaiHocBongBussi.CapNhat_PhanLoaiHocBong(objPhanLoaiHocBong, ID_he_cu, ID_xep_loai_hb_cu)
 
             dtHBLoaiHocBong(index)("ID_he") = objPhanLoaiHocBong.ID_he
             dtHBLoaiHocBong(index)("Hoc_ky") = objPhanLoaiHocBong.Hoc_ky
